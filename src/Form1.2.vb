@@ -17,42 +17,43 @@ Partial Public Class Form1
     Friend WithEvents MenuItem21 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem22 As System.Windows.Forms.MenuItem
     Friend WithEvents tikuzhongliangLabel As System.Windows.Forms.Label
-    Friend WithEvents zhengqueRadioButton As System.Windows.Forms.RadioButton
-    Friend WithEvents cuowuRadioButton As System.Windows.Forms.RadioButton
-    Friend WithEvents cuotiliebiaoComboBox As System.Windows.Forms.ComboBox
-    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
-    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
-    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
-    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
-    Friend WithEvents CheckBox4 As System.Windows.Forms.CheckBox
-    Friend WithEvents tijiaoButton As System.Windows.Forms.Button
-    Friend WithEvents panduancuotizhengqueRadioButton As System.Windows.Forms.RadioButton
-    Friend WithEvents panduancuoticuowuRadioButton As System.Windows.Forms.RadioButton
-    Friend WithEvents danxuanRadioButton1 As System.Windows.Forms.RadioButton
-    Friend WithEvents danxuanRadioButton2 As System.Windows.Forms.RadioButton
-    Friend WithEvents danxuanRadioButton3 As System.Windows.Forms.RadioButton
-    Friend WithEvents danxuanRadioButton4 As System.Windows.Forms.RadioButton
-    Friend WithEvents duoxuanCheckBox1 As System.Windows.Forms.CheckBox
-    Friend WithEvents duoxuanCheckBox2 As System.Windows.Forms.CheckBox
-    Friend WithEvents duoxuanCheckBox3 As System.Windows.Forms.CheckBox
-    Friend WithEvents duoxuanCheckBox4 As System.Windows.Forms.CheckBox
-    Friend WithEvents duoxuanchutitjan As System.Windows.Forms.Button
-    Friend WithEvents tihaoLabel As System.Windows.Forms.Label
+    Friend WithEvents zhengqueRadioButton As New System.Windows.Forms.RadioButton
+    Friend WithEvents cuowuRadioButton As New System.Windows.Forms.RadioButton
+    Friend WithEvents cuotiliebiaoComboBox As New System.Windows.Forms.ComboBox
+    Friend WithEvents RadioButton1 As New System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton2 As New System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton3 As New System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton4 As New System.Windows.Forms.RadioButton
+    Friend WithEvents CheckBox1 As New System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox2 As New System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox3 As New System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox4 As New System.Windows.Forms.CheckBox
+    Friend WithEvents tijiaoButton As New System.Windows.Forms.Button
+    Friend WithEvents panduancuotizhengqueRadioButton As New System.Windows.Forms.RadioButton
+    Friend WithEvents panduancuoticuowuRadioButton As New System.Windows.Forms.RadioButton
+    Friend WithEvents danxuanRadioButton1 As New System.Windows.Forms.RadioButton
+    Friend WithEvents danxuanRadioButton2 As New System.Windows.Forms.RadioButton
+    Friend WithEvents danxuanRadioButton3 As New System.Windows.Forms.RadioButton
+    Friend WithEvents danxuanRadioButton4 As New System.Windows.Forms.RadioButton
+    Friend WithEvents duoxuanCheckBox1 As New System.Windows.Forms.CheckBox
+    Friend WithEvents duoxuanCheckBox2 As New System.Windows.Forms.CheckBox
+    Friend WithEvents duoxuanCheckBox3 As New System.Windows.Forms.CheckBox
+    Friend WithEvents duoxuanCheckBox4 As New System.Windows.Forms.CheckBox
+    Friend WithEvents duoxuanchutitjan As New System.Windows.Forms.Button
+    Friend WithEvents tihaoLabel As New System.Windows.Forms.Label
 
     ''' <summary>
     ''' Writes an exit record with its time to the shiyongjilu usage log, then closes the start
     ''' window.
     ''' </summary>
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
 
         ' Parts are not zero-padded, so minute 7 is written as "7分", not "07分".
         jilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
         shijian = "退出软件"
         datas.Open()
+        datacmd.CommandText = "select * from shiyongjilu"
         datacmd.Connection = datas
         dataada.SelectCommand = datacmd
         ' Clear first so Fill does not add rows to ones already loaded, which would inflate the

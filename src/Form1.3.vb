@@ -1,7 +1,7 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim guanggaojiludata As DataTable
+    Dim guanggaojiludata As New DataTable
     Dim guanggaojilushuliang As Integer
     Dim guanggaobianhao As Integer
     Public guanggaoqidongjsmiao As Integer
@@ -10,7 +10,7 @@ Partial Public Class Form1
     ''' Each block opens the shared connection, runs one query and closes it again, so the blocks
     ''' must not overlap.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The form starts in sequential mode on true/false questions, with every exam button
         ' disabled at load.
         chutimoshi = True

@@ -74,7 +74,7 @@ Partial Public Class Form1
     Friend WithEvents cuotiliexingLabel As System.Windows.Forms.Label
     Friend WithEvents MenuItem15 As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem16 As System.Windows.Forms.MenuItem
-    Friend WithEvents shitidaanxianshiLabel As System.Windows.Forms.Label
+    Friend WithEvents shitidaanxianshiLabel As New System.Windows.Forms.Label
     Friend WithEvents MenuItem17 As System.Windows.Forms.MenuItem
     Friend WithEvents julikaoshishijianLabel As System.Windows.Forms.Label
 
