@@ -302,17 +302,17 @@ Partial Public Class Form1
                 ' The new id is the existing row count plus 1. For example, 5 stored records give
                 ' id 6.
                 cuotibianhao = cuotijiluzhs + 1 '错题编号借已有错题记录总条数在加1作为新的编号
-                cuotitihao = databiaoge.Rows(a1).Item(1)
-                cuotishitinierong = databiaoge.Rows(a1).Item(2)
-                dxx1 = databiaoge.Rows(a1).Item(3)
-                dxx2 = databiaoge.Rows(a1).Item(4)
-                dxx3 = databiaoge.Rows(a1).Item(5)
-                dxx4 = databiaoge.Rows(a1).Item(6)
+                cuotitihao = databiaoge.Rows(a1 - 1).Item(1)
+                cuotishitinierong = databiaoge.Rows(a1 - 1).Item(2)
+                dxx1 = databiaoge.Rows(a1 - 1).Item(3)
+                dxx2 = databiaoge.Rows(a1 - 1).Item(4)
+                dxx3 = databiaoge.Rows(a1 - 1).Item(5)
+                dxx4 = databiaoge.Rows(a1 - 1).Item(6)
                 cuotidatijieguo = "错误"
-                shitidaan1 = databiaoge.Rows(a1).Item(7)
-                shitidaan2 = databiaoge.Rows(a1).Item(8)
-                shitidaan3 = databiaoge.Rows(a1).Item(9)
-                shitidaan4 = databiaoge.Rows(a1).Item(10)
+                shitidaan1 = databiaoge.Rows(a1 - 1).Item(7)
+                shitidaan2 = databiaoge.Rows(a1 - 1).Item(8)
+                shitidaan3 = databiaoge.Rows(a1 - 1).Item(9)
+                shitidaan4 = databiaoge.Rows(a1 - 1).Item(10)
                 Dim n4(11) As String
                 n4(0) = DateTime.Now.Date.Year.ToString
                 n4(1) = "年"

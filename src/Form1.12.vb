@@ -70,11 +70,10 @@ Partial Public Class Form1
                         ' preselected.
                         panduancuotizhengqueRadioButton.Checked = False
                         panduancuoticuowuRadioButton.Checked = False
-
-                    End If
                     ' Wrong-answer path. It follows the same steps as the correct path but
                     ' increments cuowushuliang.
-                    If panduancuoticuowuRadioButton.Text <> pdtdaan Then
+
+                    ElseIf panduancuoticuowuRadioButton.Text <> pdtdaan Then
                         cuowushuliang = cuowushuliang + 1
                         huidacuowuLabel.Text = "回答错误:" & cuowushuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
@@ -154,11 +153,10 @@ Partial Public Class Form1
                         shitineirongLabel.Text = dstnr
                         panduancuotizhengqueRadioButton.Checked = False
                         panduancuoticuowuRadioButton.Checked = False
-
-                    End If
                     ' Wrong-answer path for random mode. It matches the correct path except that
                     ' cuowushuliang is incremented.
-                    If panduancuoticuowuRadioButton.Text <> pdtdaan Then
+
+                    ElseIf panduancuoticuowuRadioButton.Text <> pdtdaan Then
                         cuowushuliang = cuowushuliang + 1
                         huidacuowuLabel.Text = "回答错误:" & cuowushuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
@@ -260,10 +258,9 @@ Partial Public Class Form1
                         shitineirongLabel.Text = dstnr
                         panduancuotizhengqueRadioButton.Checked = False
                         panduancuoticuowuRadioButton.Checked = False
-
-                    End If
                     ' Wrong-answer path: cuowushuliang and the completed count are incremented.
-                    If panduancuotizhengqueRadioButton.Text <> pdtdaan Then
+
+                    ElseIf panduancuotizhengqueRadioButton.Text <> pdtdaan Then
                         cuowushuliang = cuowushuliang + 1
                         huidacuowuLabel.Text = "回答错误:" & cuowushuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
@@ -335,10 +332,9 @@ Partial Public Class Form1
                         shitineirongLabel.Text = dstnr
                         panduancuotizhengqueRadioButton.Checked = False
                         panduancuoticuowuRadioButton.Checked = False
-
-                    End If
                     ' Wrong-answer path for random mode on this option.
-                    If panduancuotizhengqueRadioButton.Text <> pdtdaan Then
+
+                    ElseIf panduancuotizhengqueRadioButton.Text <> pdtdaan Then
                         cuowushuliang = cuowushuliang + 1
                         huidacuowuLabel.Text = "回答错误:" & cuowushuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1

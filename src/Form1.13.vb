@@ -14,7 +14,7 @@ Partial Public Class Form1
         Else
             ' select * means the rows are read by column position below. The table must keep this
             ' layout: 0 is the number, 1 the question number, 2 the text, 3 to 6 the four options
-            ' and 7 the answer.
+            ' 7 the answer given and 8 the right one.
             datacmd.CommandText = "select * from danxuanticuotijilu"
             datacmd.Connection = datas
             dataada.SelectCommand = datacmd
@@ -30,7 +30,7 @@ Partial Public Class Form1
             If shitiliexing = "单选错题" Then
                 If chutimoshizhuangtai = "顺序模式" Then
                     '顺序模式的内容
-                    If danxuanRadioButton1.Text = danxuanshitidaan Then
+                    If danxuanRadioButton1.Text = dstda Then
                         zhengqueshuliang = zhengqueshuliang + 1
                         huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
@@ -54,7 +54,7 @@ Partial Public Class Form1
                         cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1)(4)
                         cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1)(5)
                         cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1)(6)
-                        danxuanshitidaan = cuotiguanlishujujilu.Rows(a1)(7)
+                        dstda = cuotiguanlishujujilu.Rows(a1)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = danxuanshitineirong
@@ -82,7 +82,7 @@ Partial Public Class Form1
                         cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1)(4)
                         cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1)(5)
                         cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1)(6)
-                        dstda = cuotiguanlishujujilu.Rows(a1)(7)
+                        dstda = cuotiguanlishujujilu.Rows(a1)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
@@ -122,7 +122,7 @@ Partial Public Class Form1
                         cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi)(4)
                         cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi)(5)
                         cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi)(6)
-                        dstda = cuotiguanlishujujilu.Rows(suijishushuzhi)(7)
+                        dstda = cuotiguanlishujujilu.Rows(suijishushuzhi)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
@@ -150,7 +150,7 @@ Partial Public Class Form1
                         cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi)(4)
                         cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi)(5)
                         cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi)(6)
-                        dstda = cuotiguanlishujujilu.Rows(suijishushuzhi)(7)
+                        dstda = cuotiguanlishujujilu.Rows(suijishushuzhi)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
@@ -204,7 +204,7 @@ Partial Public Class Form1
                         cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1)(4)
                         cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1)(5)
                         cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1)(6)
-                        dstda = cuotiguanlishujujilu.Rows(a1)(7)
+                        dstda = cuotiguanlishujujilu.Rows(a1)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
@@ -232,7 +232,7 @@ Partial Public Class Form1
                         cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1)(4)
                         cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1)(5)
                         cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1)(6)
-                        dstda = cuotiguanlishujujilu.Rows(a1)(7)
+                        dstda = cuotiguanlishujujilu.Rows(a1)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
@@ -271,7 +271,7 @@ Partial Public Class Form1
                         cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi)(4)
                         cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi)(5)
                         cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi)(6)
-                        dstda = cuotiguanlishujujilu.Rows(suijishushuzhi)(7)
+                        dstda = cuotiguanlishujujilu.Rows(suijishushuzhi)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
@@ -299,7 +299,7 @@ Partial Public Class Form1
                         cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi)(4)
                         cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi)(5)
                         cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi)(6)
-                        dstda = cuotiguanlishujujilu.Rows(suijishushuzhi)(7)
+                        dstda = cuotiguanlishujujilu.Rows(suijishushuzhi)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr

@@ -28,7 +28,7 @@ Partial Public Class Form1
         If shitiliexing = "单选错题" Then
             If chutimoshizhuangtai = "顺序模式" Then
                 ' The answer is judged by exact string equality between the option's displayed
-                ' text and column 7. Any difference in whitespace or punctuation counts as wrong.
+                ' text and column 8. Any difference in whitespace or punctuation counts as wrong.
                 If danxuanRadioButton3.Text = dstda Then
                     zhengqueshuliang = zhengqueshuliang + 1
                     huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
@@ -56,7 +56,7 @@ Partial Public Class Form1
                     cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
                     cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
                     cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
-                    dstda = cuotiguanlishujujilu.Rows(a1).Item(7)
+                    dstda = cuotiguanlishujujilu.Rows(a1).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
@@ -82,7 +82,7 @@ Partial Public Class Form1
                     cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
                     cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
                     cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
-                    dstda = cuotiguanlishujujilu.Rows(a1).Item(7)
+                    dstda = cuotiguanlishujujilu.Rows(a1).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
@@ -124,7 +124,7 @@ Partial Public Class Form1
                     cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
                     cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
                     cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
-                    dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(7)
+                    dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
@@ -152,7 +152,7 @@ Partial Public Class Form1
                     cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
                     cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
                     cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
-                    dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(7)
+                    dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
@@ -199,7 +199,7 @@ Partial Public Class Form1
                     cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
                     cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
                     cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
-                    dstda = cuotiguanlishujujilu.Rows(a1).Item(7)
+                    dstda = cuotiguanlishujujilu.Rows(a1).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
@@ -225,7 +225,7 @@ Partial Public Class Form1
                     cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
                     cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
                     cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
-                    dstda = cuotiguanlishujujilu.Rows(a1).Item(7)
+                    dstda = cuotiguanlishujujilu.Rows(a1).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
@@ -256,7 +256,7 @@ Partial Public Class Form1
                     cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
                     cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
                     cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
-                    dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(7)
+                    dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
@@ -284,7 +284,7 @@ Partial Public Class Form1
                     cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
                     cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
                     cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
-                    dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(7)
+                    dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr

@@ -19,53 +19,53 @@ Partial Public Class Form1
       MsgBox("多选错题没有试题内容了", vbOKOnly, "提示")
       Exit Sub
     End If
-    daanshuliang = cuotiguanlishujujilu.Rows(a1).Item(11)  '定义一个正确答案参数，正确答案数量，变量类型为 Integer (整数类型)
+    daanshuliang = Enumerable.Range(8, 4).Count(Function(lie) Len(cuotiguanlishujujilu.Rows(a1).Item(lie).ToString) <> 0) '正确答案数量
     Dim xuanzhognyi As Boolean = False
     Dim xuanzhonger As Boolean = False
     Dim xuanzhongsan As Boolean = False
     Dim xuanzhongsi As Boolean = False
 
-    ' Option 1 counts only when it is ticked, its text equals column 7, and at least one answer
+    ' Option 1 counts only when it is ticked, its text equals column 8, and at least one answer
     ' column is non-empty. Exit For keeps the comparison to a single pass. The next three loops do
-    ' the same for options 2, 3 and 4 with columns 8, 9 and 10.
-    For yi = 7 To 10
+    ' the same for options 2, 3 and 4 with columns 9, 10 and 11.
+    For yi = 8 To 11
       If Len(cuotiguanlishujujilu.Rows(a1).Item(yi).ToString) <> 0 And duoxuanCheckBox1.Checked = True Then
-        If duoxuanCheckBox1.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(7).ToString Then
+        If duoxuanCheckBox1.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(8).ToString Then
           xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
           xuanzhognyi = True
         End If
         Exit For
       End If
     Next yi
-    For er = 7 To 10
+    For er = 8 To 11
       If Len(cuotiguanlishujujilu.Rows(a1).Item(er).ToString) <> 0 And duoxuanCheckBox2.Checked = True Then
-        If duoxuanCheckBox2.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(8).ToString Then
+        If duoxuanCheckBox2.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(9).ToString Then
           xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
           xuanzhonger = True
         End If
         Exit For
       End If
     Next er
-    For san = 7 To 10
+    For san = 8 To 11
       If Len(cuotiguanlishujujilu.Rows(a1).Item(san).ToString) <> 0 And duoxuanCheckBox3.Checked = True Then
-        If duoxuanCheckBox3.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(9).ToString Then
+        If duoxuanCheckBox3.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(10).ToString Then
           xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
           xuanzhongsan = True
         End If
         Exit For
       End If
     Next san
-    For si = 7 To 10
+    For si = 8 To 11
       If Len(cuotiguanlishujujilu.Rows(a1).Item(si).ToString) <> 0 And duoxuanCheckBox4.Checked = True Then
-        If duoxuanCheckBox4.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(10).ToString Then
+        If duoxuanCheckBox4.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(11).ToString Then
           xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
           xuanzhongsi = True
         End If
         Exit For
       End If
     Next si
-    ' The answer is correct when the number of matching ticked options equals column 11. For
-    ' example, column 11 holds 2 and options 1 and 3 are ticked and match, so 2 = 2.
+    ' The answer is correct when the number of matching ticked options equals the number of
+    ' non-empty answer columns. For example, 2 answers and options 1 and 3 ticked and matching give 2 = 2.
     If xuanzhongzhengqueshuliang = daanshuliang Then
       shitizhengque = True
       shitizhengqueshuliang = shitizhengqueshuliang + 1
@@ -110,7 +110,6 @@ Partial Public Class Form1
         kaoshijishiTimer1.Enabled = False
         Exit Sub
       End If
-      a1 = a1 + 1
 
       xianzaishijianTimer1.Enabled = True
       ' Columns 0 to 6 fill the next question and its four option boxes.
@@ -151,8 +150,8 @@ Partial Public Class Form1
       shijidandianshizhonei(11) = "秒"
       kaishishijian = String.Concat(shijidandianshizhonei)    '将字符串数组中的元素连接起来构成一个字符串。
       ' ProgressBar throws ArgumentOutOfRangeException when Value is outside Minimum..Maximum, so
-      ' the question number must fall within the bar's range.
-      jindutiaoProgressBar1.Value = dsth
+      ' the record number is shown: it runs from 1 to the number of records.
+      jindutiaoProgressBar1.Value = dstbh
 
       ' Setting Checked in code raises no Click event, so the counter kept by the checkbox Click
       ' handlers is not changed here.
@@ -203,7 +202,6 @@ Partial Public Class Form1
         kaoshijishiTimer1.Enabled = False
         Exit Sub
       End If
-      a1 = a1 + 1
 
       xianzaishijianTimer1.Enabled = True
       dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
@@ -241,7 +239,7 @@ Partial Public Class Form1
       shijidandianshizhonei(10) = System.DateTime.Now.Second.ToString     '秒，0 到 59 的整数
       shijidandianshizhonei(11) = "秒"
       kaishishijian = String.Concat(shijidandianshizhonei)    '将字符串数组中的元素连接起来构成一个字符串。
-      jindutiaoProgressBar1.Value = dsth
+      jindutiaoProgressBar1.Value = dstbh
 
       duoxuanCheckBox1.Checked = False
       duoxuanCheckBox2.Checked = False

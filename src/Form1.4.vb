@@ -89,7 +89,7 @@ Partial Public Class Form1
                 dxx2 = databiaoge.Rows(a1).Item(4)
                 dxx3 = databiaoge.Rows(a1).Item(5)
                 dxx4 = databiaoge.Rows(a1).Item(6)
-                panduanshitidaan = databiaoge.Rows(a1).Item(7)
+                danxuanshitidaan = databiaoge.Rows(a1).Item(7)
                 shitibianhaoLabel.Text = "试题编号:" & dsth
                 shitineirongLabel.Text = danxuanshitineirong
                 ' The four option texts go to RadioButton1 to RadioButton4, in column order.
@@ -256,6 +256,7 @@ Partial Public Class Form1
             If shitiliexing = "判断试题" Then
                 ' Randomize reseeds Rnd from the system timer, so each start draws from a fresh
                 ' sequence rather than repeating the one from the last run.
+                a1 = 0
                 Randomize()
                 ' Rnd returns a value from 0 up to but not including 1, and Int truncates. The
                 ' index therefore lies between zhuixiaoshuzhi and zhuidashuzhi - 1, so with 0 and
@@ -302,6 +303,7 @@ Partial Public Class Form1
             ' Random single-choice branch, using the single-choice column layout with a random row
             ' index.
             If shitiliexing = "单选试题" Then
+                a1 = 0
                 Randomize()
                 ' The same index rule applies: from zhuixiaoshuzhi to zhuidashuzhi - 1, and below
                 ' databiaoge.Rows.Count.
@@ -354,6 +356,7 @@ Partial Public Class Form1
             If shitiliexing = "多选试题" Then
                 Randomize()
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
+                a1 = suijishushuzhi
                 xianzaishijianTimer1.Enabled = True
                 dstbh = databiaoge.Rows(suijishushuzhi).Item(0)
                 dsth = databiaoge.Rows(suijishushuzhi).Item(1)
@@ -397,6 +400,7 @@ Partial Public Class Form1
             End If
             ' Random term branch, using the term layout with a random row index.
             If shitiliexing = "名词解释" Then
+                a1 = 0
                 Randomize()
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
                 xianzaishijianTimer1.Enabled = True
@@ -434,6 +438,7 @@ Partial Public Class Form1
             End If
             ' Random essay branch, using the essay layout with a random row index.
             If shitiliexing = "问答试题" Then
+                a1 = 0
                 Randomize()
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
                 xianzaishijianTimer1.Enabled = True
@@ -483,7 +488,7 @@ Partial Public Class Form1
                 panduanshitineirong = cuotiguanlishujujilu.Rows(a1).Item(2)
                 ' In wrong-answer judgment rows the answer is read from column 4. Column 3 is not
                 ' read here.
-                panduanshitidaan = cuotiguanlishujujilu.Rows(a1).Item(4)
+                pdtdaan = cuotiguanlishujujilu.Rows(a1).Item(4)
                 ' Wrong-answer branches show both the id (column 0) and the number (column 1), on
                 ' separate labels.
                 shitibianhaoLabel.Text = "试题编号:" & dstbh
@@ -528,7 +533,7 @@ Partial Public Class Form1
                 dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
                 dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                 panduanshitineirong = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
-                panduanshitidaan = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
+                pdtdaan = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
                 shitibianhaoLabel.Text = "试题编号:" & dstbh
                 tihaoLabel.Text = "试题题号:" & dsth
                 shitineirongLabel.Text = panduanshitineirong
@@ -561,8 +566,8 @@ Partial Public Class Form1
             End If
             '''''''''''''''''''''''''''''''''''''''''''''''''''随机模式'''''''''''''''''''''''''''''''
         End If
-        ' Single-choice wrong-answer rows use the single-choice layout: text in column 2, options
-        ' in columns 3 to 6, answer in column 7.
+        ' Single-choice wrong-answer rows: text in column 2, options in columns 3 to 6, the given
+        ' answer in column 7 and the right one in column 8.
         If shitiliexing = "单选错题" Then
             If chutimoshizhuangtai = "顺序模式" Then
                 a1 = 0
@@ -576,7 +581,7 @@ Partial Public Class Form1
                 cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
                 cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
                 cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
-                danxuanshitidaan = cuotiguanlishujujilu.Rows(a1).Item(7)
+                dstda = cuotiguanlishujujilu.Rows(a1).Item(8)
                 shitibianhaoLabel.Text = "试题编号:" & dstbh
                 tihaoLabel.Text = "试题题号:" & dsth
                 shitineirongLabel.Text = danxuanshitineirong
@@ -626,7 +631,7 @@ Partial Public Class Form1
                 cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
                 cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
                 ' The answer is read from the same random row as the options.
-                danxuanshitidaan = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(7)
+                dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8)
                 shitibianhaoLabel.Text = "试题编号:" & dstbh
                 tihaoLabel.Text = "试题题号:" & dsth
                 shitineirongLabel.Text = danxuanshitineirong
@@ -680,10 +685,10 @@ Partial Public Class Form1
                 shitibianhaoLabel.Text = "试题编号:" & dstbh
                 tihaoLabel.Text = "试题题号:" & dsth
                 shitineirongLabel.Text = duoxuanshitineirong
-                danxuanRadioButton1.Text = cuotimushidxx1
-                danxuanRadioButton2.Text = cuotimushidxx2
-                danxuanRadioButton3.Text = cuotimushidxx3
-                danxuanRadioButton4.Text = cuotimushidxx4
+                duoxuanCheckBox1.Text = cuotimushidxx1
+                duoxuanCheckBox2.Text = cuotimushidxx2
+                duoxuanCheckBox3.Text = cuotimushidxx3
+                duoxuanCheckBox4.Text = cuotimushidxx4
                 kaishikaoshiButton.Enabled = False
                 zantingkaoshiButton.Enabled = True
                 tiaoguobentiButton.Enabled = True
@@ -701,6 +706,7 @@ Partial Public Class Form1
                 Randomize()
                 ' The random row must be below cuotiguanlishujujilu.Rows.Count.
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
+                a1 = suijishushuzhi
                 xianzaishijianTimer1.Enabled = True
                 dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
                 dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
@@ -714,10 +720,10 @@ Partial Public Class Form1
                 shitibianhaoLabel.Text = "试题编号:" & dstbh
                 tihaoLabel.Text = "试题题号:" & dsth
                 shitineirongLabel.Text = duoxuanshitineirong
-                danxuanRadioButton1.Text = cuotimushidxx1
-                danxuanRadioButton2.Text = cuotimushidxx2
-                danxuanRadioButton3.Text = cuotimushidxx3
-                danxuanRadioButton4.Text = cuotimushidxx4
+                duoxuanCheckBox1.Text = cuotimushidxx1
+                duoxuanCheckBox2.Text = cuotimushidxx2
+                duoxuanCheckBox3.Text = cuotimushidxx3
+                duoxuanCheckBox4.Text = cuotimushidxx4
                 kaishikaoshiButton.Enabled = False
                 zantingkaoshiButton.Enabled = True
                 tiaoguobentiButton.Enabled = True

@@ -560,7 +560,7 @@ Partial Public Class Form1
                 shitineirongLabel.Text = panduanshitineirong '显示判断试题内容
                 ' In the mistake table the true/false answer sits in column 4, while in the
                 ' question table it is column 3.
-                panduanshitidaan = cuotiguanlishujujilu.Rows(a1).Item(4) '判断试题答案
+                pdtdaan = cuotiguanlishujujilu.Rows(a1).Item(4) '判断试题答案
 
                 jindutiaoProgressBar1.Value = dstbh '进度条显示
 
@@ -591,7 +591,7 @@ Partial Public Class Form1
                 dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
                 dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1) '读取试题题号
                 danxuanshitineirong = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2) '读试题内容
-                danxuanshitidaan = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4) '读试题答案
+                pdtdaan = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4) '读试题答案
 
                 shitibianhaoLabel.Text = "试题编号:" & dstbh '把试题编号显示
                 tihaoLabel.Text = "试题题号:" & dsth '把试题题号显示
@@ -652,7 +652,7 @@ Partial Public Class Form1
 
                 ' The single-choice answer is column 7, the same position as in the question
                 ' table.
-                danxuanshitidaan = cuotiguanlishujujilu.Rows(a1).Item(7) '单选试题答案
+                dstda = cuotiguanlishujujilu.Rows(a1).Item(8) '单选试题答案
 
                 ' The mistake set writes to the danxuanRadioButton controls, not to RadioButton1
                 ' to 4 used by the question set.
@@ -696,7 +696,7 @@ Partial Public Class Form1
                 cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5) '读单选试题选项3
                 cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6) '读单选试题选项4
 
-                danxuanshitidaan = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(7) '读单选试题答案
+                dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8) '读单选试题答案
 
                 danxuanRadioButton1.Text = (cuotimushidxx1)
                 danxuanRadioButton2.Text = (cuotimushidxx2)

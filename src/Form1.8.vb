@@ -8,7 +8,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Mistakes table, reloaded on every answer; only its row count is used here.
     ''' </summary>
-    Private cuotiguanlishujujilu As DataTable '数据集
+    Private cuotiguanlishujujilu As New DataTable '数据集
     ''' <summary>
     ''' Switches to sequential order and re-enables the random-mode button so the user can switch
     ''' back.
@@ -133,15 +133,15 @@ Partial Public Class Form1
             jindutiaoProgressBar1.Value = dsth
 
             cuotibianhao = cuotijiluzhs + 1
-            cuotitihao = databiaoge.Rows(a1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1).Item(2)
+            cuotitihao = databiaoge.Rows(a1 - 1).Item(1)
+            cuotishitinierong = databiaoge.Rows(a1 - 1).Item(2)
 
-            cuotimushidxx1 = databiaoge.Rows(a1).Item(3)
-            cuotimushidxx2 = databiaoge.Rows(a1).Item(4)
-            cuotimushidxx3 = databiaoge.Rows(a1).Item(5)
-            cuotimushidxx4 = databiaoge.Rows(a1).Item(6)
+            cuotimushidxx1 = databiaoge.Rows(a1 - 1).Item(3)
+            cuotimushidxx2 = databiaoge.Rows(a1 - 1).Item(4)
+            cuotimushidxx3 = databiaoge.Rows(a1 - 1).Item(5)
+            cuotimushidxx4 = databiaoge.Rows(a1 - 1).Item(6)
             cuotidatijieguo = RadioButton1.Text.ToString
-            cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
+            cuotizhengquedaan = databiaoge.Rows(a1 - 1).Item(7)
             ' The parts are not zero-padded: a month of 3 gives "3月", so these strings do not sort
             ' as text in time order.
             cuotijilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
@@ -238,15 +238,15 @@ Partial Public Class Form1
             jindutiaoProgressBar1.Value = dsth
 
             cuotibianhao = cuotijiluzhs + 1
-            cuotitihao = databiaoge.Rows(a1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1).Item(2)
+            cuotitihao = databiaoge.Rows(a1 - 1).Item(1)
+            cuotishitinierong = databiaoge.Rows(a1 - 1).Item(2)
 
-            cuotimushidxx1 = databiaoge.Rows(a1).Item(3)
-            cuotimushidxx2 = databiaoge.Rows(a1).Item(4)
-            cuotimushidxx3 = databiaoge.Rows(a1).Item(5)
-            cuotimushidxx4 = databiaoge.Rows(a1).Item(6)
+            cuotimushidxx1 = databiaoge.Rows(a1 - 1).Item(3)
+            cuotimushidxx2 = databiaoge.Rows(a1 - 1).Item(4)
+            cuotimushidxx3 = databiaoge.Rows(a1 - 1).Item(5)
+            cuotimushidxx4 = databiaoge.Rows(a1 - 1).Item(6)
             cuotidatijieguo = RadioButton2.Text.ToString
-            cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
+            cuotizhengquedaan = databiaoge.Rows(a1 - 1).Item(7)
             cuotijilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
 
             '顺序记录,记入数据库
@@ -331,14 +331,14 @@ Partial Public Class Form1
             jindutiaoProgressBar1.Value = dsth
 
             cuotibianhao = cuotijiluzhs + 1
-            cuotitihao = databiaoge.Rows(a1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1).Item(2)
-            cuotimushidxx1 = databiaoge.Rows(a1).Item(3)
-            cuotimushidxx2 = databiaoge.Rows(a1).Item(4)
-            cuotimushidxx3 = databiaoge.Rows(a1).Item(5)
-            cuotimushidxx4 = databiaoge.Rows(a1).Item(6)
+            cuotitihao = databiaoge.Rows(a1 - 1).Item(1)
+            cuotishitinierong = databiaoge.Rows(a1 - 1).Item(2)
+            cuotimushidxx1 = databiaoge.Rows(a1 - 1).Item(3)
+            cuotimushidxx2 = databiaoge.Rows(a1 - 1).Item(4)
+            cuotimushidxx3 = databiaoge.Rows(a1 - 1).Item(5)
+            cuotimushidxx4 = databiaoge.Rows(a1 - 1).Item(6)
             cuotidatijieguo = RadioButton3.Text.ToString
-            cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
+            cuotizhengquedaan = databiaoge.Rows(a1 - 1).Item(7)
             cuotijilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
 
             datas.Open()

@@ -49,14 +49,14 @@ Partial Public Class Form1
             ' 编号 is the log's row count plus one. With five logged rows the new row gets 6. It
             ' stays unique only while existing 编号 run from 1 to n without gaps.
             cuotibianhao = cuotijiluzhs + 1
-            cuotitihao = databiaoge.Rows(a1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1).Item(2)
-            cuotimushidxx1 = databiaoge.Rows(a1).Item(3)
-            cuotimushidxx2 = databiaoge.Rows(a1).Item(4)
-            cuotimushidxx3 = databiaoge.Rows(a1).Item(5)
-            cuotimushidxx4 = databiaoge.Rows(a1).Item(6)
+            cuotitihao = databiaoge.Rows(a1 - 1).Item(1)
+            cuotishitinierong = databiaoge.Rows(a1 - 1).Item(2)
+            cuotimushidxx1 = databiaoge.Rows(a1 - 1).Item(3)
+            cuotimushidxx2 = databiaoge.Rows(a1 - 1).Item(4)
+            cuotimushidxx3 = databiaoge.Rows(a1 - 1).Item(5)
+            cuotimushidxx4 = databiaoge.Rows(a1 - 1).Item(6)
             cuotidatijieguo = RadioButton4.Text.ToString()
-            cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
+            cuotizhengquedaan = databiaoge.Rows(a1 - 1).Item(7)
             ' The fields are not zero-padded, so 9:05:07 is written as 9时5分7秒.
             cuotijilushijian = "" + Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + _
            Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + _

@@ -4,14 +4,30 @@ Imports Mono.Data.Sqlite
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' What the tests share: a fresh tiku.mdb in a new working folder, reading and seeding it, pumping
-''' the message loop, and answering the message boxes that the program shows.
+''' What the tests share: a fresh tiku.mdb in a new working folder, reading and seeding it, clicking,
+''' pumping the message loop, and answering the message boxes that the program shows.
 ''' </summary>
 Public Module Helpers
 
-    ''' <summary>Makes a new working folder holding tiku.mdb made from tiku.sql, with the browser stand-in on PATH.</summary>
+    ''' <summary>
+    ''' Closes what an earlier test left open, gives the program the shared state of a new process,
+    ''' and makes a new working folder holding tiku.mdb made from tiku.sql, with the browser
+    ''' stand-in on PATH.
+    ''' </summary>
     Public Function FreshDatabase() As String
+        For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+            open.Dispose()
+        Next
         datas.Close()
+        For Each field As FieldInfo In GetType(Form1).Assembly.GetType("教育考试复习助理.Module1").GetFields()
+            If field.FieldType Is GetType(DataTable) Then
+                field.SetValue(Nothing, New DataTable)
+            ElseIf field.FieldType.IsValueType Then
+                field.SetValue(Nothing, Activator.CreateInstance(field.FieldType))
+            ElseIf field.FieldType Is GetType(String) Then
+                field.SetValue(Nothing, Nothing)
+            End If
+        Next
         Dim folder As String = Path.Combine(Path.GetTempPath(), "tiku-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Environment.CurrentDirectory = folder
@@ -47,10 +63,30 @@ Public Module Helpers
         Return Rows(sql).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()).ToList()
     End Function
 
+    ''' <summary>
+    ''' Three questions of each kind: 判断题i (正确 for odd i), 单选题i (options Ai to Di, right Bi),
+    ''' 多选题i (options Ai to Di, right Ai and Ci), 名词i and 问答i (answers 名词答案i, 问答答案i).
+    ''' </summary>
+    Public Sub SeedQuestions()
+        For i As Integer = 1 To 3
+            Exec("insert into panduanguanlitiku values(?,?,?,?)", i, i, "判断题" & i, If(i Mod 2 = 1, "正确", "错误"))
+            Exec("insert into danxuanguanlitiku values(?,?,?,?,?,?,?,?,?)", i, i, "单选题" & i, "A" & i, "B" & i, "C" & i, "D" & i, "B" & i, " ")
+            Exec("insert into duoxiangxuanzheshitiguanli values(?,?,?,?,?,?,?,?,?,?,?,?)", i, i, "多选题" & i, "A" & i, "B" & i, "C" & i, "D" & i, "A" & i, "", "C" & i, "", 2)
+            Exec("insert into mingcijieshiguanlitiku values(?,?,?,?)", i, i, "名词" & i, "名词答案" & i)
+            Exec("insert into wendashitiguanlitiku values(?,?,?,?)", i, i, "问答" & i, "问答答案" & i)
+        Next
+    End Sub
+
     ''' <summary>The main window as the program shows it: its default instance.</summary>
     Public Function MainWindow() As Form1
         Return Global.教育考试复习助理.My.MyProject.Forms.Form1
     End Function
+
+    ''' <summary>Clicks a control as a user does; a check box toggles.</summary>
+    Public Sub ClickOn(control As Control)
+        If Not control.Enabled Then Throw New InvalidOperationException(control.Name & " is disabled")
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
 
     ''' <summary>Lets the message loop run (timers tick) for the given time.</summary>
     Public Sub Pump(milliseconds As Integer)

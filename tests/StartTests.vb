@@ -4,7 +4,7 @@ Imports System.Diagnostics
 Public Class StartTests
 
     Private Shared Function Run(file As String, arguments As String) As String
-        Using p As Process = Process.Start(New ProcessStartInfo(file, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Using p As System.Diagnostics.Process = System.Diagnostics.Process.Start(New ProcessStartInfo(file, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Dim output As String = p.StandardOutput.ReadToEnd()
             p.WaitForExit()
             Return output.Trim()
@@ -17,7 +17,7 @@ Public Class StartTests
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "教育考试复习助理.exe")
         Dim info As New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False}
         info.EnvironmentVariables("MONO_IOMAP") = "all"
-        Using program As Process = Process.Start(info)
+        Using program As System.Diagnostics.Process = System.Diagnostics.Process.Start(info)
             Dim window As String = Nothing
             For i As Integer = 1 To 120
                 window = Run("xdotool", "search --name .").Split(ChrW(10)).FirstOrDefault(Function(w) w <> "" AndAlso Run("xdotool", "getwindowname " & w) = "警告")
