@@ -10,15 +10,6 @@ Public Class ExamTests
         main.Show()
     End Sub
 
-    ''' <summary>Two recorded wrong questions of each kind, for the 错题模式 reviews.</summary>
-    Private Shared Sub SeedWrongQuestions()
-        For i As Integer = 2 To 3
-            Exec("insert into panduanticuotijilu values(?,?,?,?,?,'t')", i - 1, i, "判断题" & i, If(i = 2, "正确", "错误"), If(i = 2, "错误", "正确"))
-            Exec("insert into danxuanticuotijilu values(?,?,?,?,?,?,?,?,?,'t')", i - 1, i, "单选题" & i, "A" & i, "B" & i, "C" & i, "D" & i, "A" & i, "B" & i)
-            Exec("insert into duoxiangxuanzhenticuotijilu values(?,?,?,?,?,?,?,'错误',?,'',?,'','t')", i - 1, i, "多选题" & i, "A" & i, "B" & i, "C" & i, "D" & i, "A" & i, "C" & i)
-        Next
-    End Sub
-
     ''' <summary>Chooses a kind: one of the five kind buttons, or 错题模式 and one of its review kinds.</summary>
     Private Sub Choose(kind As String)
         Select Case kind

@@ -77,6 +77,15 @@ Public Module Helpers
         Next
     End Sub
 
+    ''' <summary>Two recorded wrong questions of each kind, for the 错题模式 reviews.</summary>
+    Public Sub SeedWrongQuestions()
+        For i As Integer = 2 To 3
+            Exec("insert into panduanticuotijilu values(?,?,?,?,?,'t')", i - 1, i, "判断题" & i, If(i = 2, "正确", "错误"), If(i = 2, "错误", "正确"))
+            Exec("insert into danxuanticuotijilu values(?,?,?,?,?,?,?,?,?,'t')", i - 1, i, "单选题" & i, "A" & i, "B" & i, "C" & i, "D" & i, "A" & i, "B" & i)
+            Exec("insert into duoxiangxuanzhenticuotijilu values(?,?,?,?,?,?,?,'错误',?,'',?,'','t')", i - 1, i, "多选题" & i, "A" & i, "B" & i, "C" & i, "D" & i, "A" & i, "C" & i)
+        Next
+    End Sub
+
     ''' <summary>The main window as the program shows it: its default instance.</summary>
     Public Function MainWindow() As Form1
         Return Global.教育考试复习助理.My.MyProject.Forms.Form1
@@ -86,6 +95,10 @@ Public Module Helpers
     Public Sub ClickOn(control As Control)
         If Not control.Enabled Then Throw New InvalidOperationException(control.Name & " is disabled")
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    Public Sub DoubleClickOn(control As Control)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
     ''' <summary>Lets the message loop run (timers tick) for the given time.</summary>
@@ -124,7 +137,7 @@ Public Class MessageBoxes
             Dim wanted As Button = buttons.First()
             If answers.Count > 0 Then
                 Dim answer As DialogResult = answers.Dequeue()
-                wanted = buttons.First(Function(b) b.DialogResult = answer)
+                wanted = buttons.First(Function(b) b.Text.Replace("&", "") = answer.ToString())
             End If
             wanted.PerformClick()
         Next
