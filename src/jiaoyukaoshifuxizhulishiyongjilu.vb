@@ -1,12 +1,11 @@
 Public Class jiaoyukaoshifuxizhulishiyongjilu
-    Protected biaoming As String = "shiyongjilu"
 
     Private Sub jiaoyukaoshifuxizhulishiyongjilu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The database file is looked up in the current working directory, so the program must be
         ' started from the folder containing tiku.mdb.
         datas.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;data source= " & CurDir() & "\tiku.mdb"
         datas.Open()
-        datacmd.CommandText = "select * from " & biaoming
+        datacmd.CommandText = "select * from shiyongjilu"
         datacmd.Connection = datas
         dataada.SelectCommand = datacmd
         ' Fill appends rows, so the table is emptied first to keep the count to this read only.
@@ -41,7 +40,7 @@ Public Class jiaoyukaoshifuxizhulishiyongjilu
         Dim xiaoxi As MsgBoxResult = MsgBox("您确定要全部删除使用记录的内容吗？将不可恢复", MsgBoxStyle.YesNoCancel, "删除提示")
         If xiaoxi = MsgBoxResult.Yes Then
             datas.Open()
-            datacmd.CommandText = "DELETE * from " & biaoming
+            datacmd.CommandText = "DELETE * from shiyongjilu "
             datacmd.Connection = datas
             dataada.SelectCommand = datacmd
             shiyongjilubiaoge.Reset()

@@ -15,7 +15,7 @@ Public Class shijianshezhi
     Dim jiaoyukaoshibianhao As Integer
     Dim jiaoyukaoshuzhs As Integer
     Private Sub shijianshezhi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        datas.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;data source= " & CurDir() & "\tiku.mdb"
+        datalianjie.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;data source= " & CurDir() & "\tiku.mdb"
         datalianjie.Open()
         datacmd.CommandText = "select * from daoshutianshu"
         datacmd.Connection = datalianjie
