@@ -211,6 +211,70 @@ Partial Public Class Form1
             huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
             wanchengshitishuliang = wanchengshitishuliang + 1
             wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
+            datacmd.CommandText = "select * from duoxiangxuanzhenticuotijilu"
+            datacmd.Connection = datas
+            dataada.SelectCommand = datacmd
+            ' Reset clears the table's rows and schema. Without it, Fill would add to the rows
+            ' from the last fill and the row count would grow with every wrong answer.
+            cuotiguanlishujujilu.Reset()
+            dataada.Fill(cuotiguanlishujujilu)
+            cuotijiluzhs = cuotiguanlishujujilu.Rows.Count  '获取错题记录表的行数，即已有的错题记录总条数
+            ' Leaving the connection closed here keeps the Open call before the insert from
+            ' failing on a connection that is already open.
+            datas.Close()
+            ' The new id is the existing row count plus 1. For example, 5 stored records give
+            ' id 6.
+            cuotibianhao = cuotijiluzhs + 1 '错题编号借已有错题记录总条数在加1作为新的编号
+            cuotitihao = databiaoge.Rows(a1).Item(1)
+            cuotishitinierong = databiaoge.Rows(a1).Item(2)
+            dxx1 = databiaoge.Rows(a1).Item(3)
+            dxx2 = databiaoge.Rows(a1).Item(4)
+            dxx3 = databiaoge.Rows(a1).Item(5)
+            dxx4 = databiaoge.Rows(a1).Item(6)
+            cuotidatijieguo = "错误"
+            shitidaan1 = databiaoge.Rows(a1).Item(7)
+            shitidaan2 = databiaoge.Rows(a1).Item(8)
+            shitidaan3 = databiaoge.Rows(a1).Item(9)
+            shitidaan4 = databiaoge.Rows(a1).Item(10)
+            Dim n4(11) As String
+            n4(0) = DateTime.Now.Date.Year.ToString
+            n4(1) = "年"
+            n4(2) = DateTime.Now.Date.Month.ToString
+            n4(3) = "月"
+            n4(4) = DateTime.Now.Date.Day.ToString
+            n4(5) = "日"
+            n4(6) = DateTime.Now.Hour.ToString
+            n4(7) = "时"
+            n4(8) = DateTime.Now.Minute.ToString
+            n4(9) = "分"
+            n4(10) = DateTime.Now.Second.ToString
+            n4(11) = "秒"
+            cuotijilushijian = String.Concat(n4)
+            datas.Open()
+            ' The command object is shared, so parameters left over from an earlier use are
+            ' removed before the insert binds its own.
+            datacmd.Parameters.Clear()
+            ' OleDb binds "?" placeholders by position and ignores parameter names. The
+            ' AddWithValue calls below must stay in the same order as this column list.
+            datacmd.CommandText = "insert into duoxiangxuanzhenticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,试题答案1,试题答案2,试题答案3,试题答案4,记录时间) values(?,?,?,?,?,?,?,?,?,?,?,?,?)"
+            datacmd.Parameters.AddWithValue("@bianhao", CStr(cuotibianhao))
+            datacmd.Parameters.AddWithValue("@tihao", CStr(cuotitihao))
+            datacmd.Parameters.AddWithValue("@neirong", cuotishitinierong)
+            datacmd.Parameters.AddWithValue("@xuanxiang1", dxx1)
+            datacmd.Parameters.AddWithValue("@xuanxiang2", dxx2)
+            datacmd.Parameters.AddWithValue("@xuanxiang3", dxx3)
+            datacmd.Parameters.AddWithValue("@xuanxiang4", dxx4)
+            datacmd.Parameters.AddWithValue("@jieguo", cuotidatijieguo)
+            datacmd.Parameters.AddWithValue("@daan1", shitidaan1)
+            datacmd.Parameters.AddWithValue("@daan2", shitidaan2)
+            datacmd.Parameters.AddWithValue("@daan3", shitidaan3)
+            datacmd.Parameters.AddWithValue("@daan4", shitidaan4)
+            datacmd.Parameters.AddWithValue("@shijian", cuotijilushijian)
+            datacmd.Connection = datas
+            datacmd.ExecuteNonQuery()
+            ' Clearing again leaves the shared command with no parameters for the next caller.
+            datacmd.Parameters.Clear()
+            datas.Close()
             a1 = a1 + 1
             If a1 > duoxuanshitizhs - 1 Then
                 MsgBox("多项选择题没有试题内容了", 0, "提示")
@@ -288,70 +352,6 @@ Partial Public Class Form1
                 CheckBox3.Checked = False
                 CheckBox4.Checked = False
                 duoxuananniuxzsl = 0
-                datacmd.CommandText = "select * from duoxiangxuanzhenticuotijilu"
-                datacmd.Connection = datas
-                dataada.SelectCommand = datacmd
-                ' Reset clears the table's rows and schema. Without it, Fill would add to the rows
-                ' from the last fill and the row count would grow with every wrong answer.
-                cuotiguanlishujujilu.Reset()
-                dataada.Fill(cuotiguanlishujujilu)
-                cuotijiluzhs = cuotiguanlishujujilu.Rows.Count  '获取错题记录表的行数，即已有的错题记录总条数
-                ' Leaving the connection closed here keeps the Open call before the insert from
-                ' failing on a connection that is already open.
-                datas.Close()
-                ' The new id is the existing row count plus 1. For example, 5 stored records give
-                ' id 6.
-                cuotibianhao = cuotijiluzhs + 1 '错题编号借已有错题记录总条数在加1作为新的编号
-                cuotitihao = databiaoge.Rows(a1 - 1).Item(1)
-                cuotishitinierong = databiaoge.Rows(a1 - 1).Item(2)
-                dxx1 = databiaoge.Rows(a1 - 1).Item(3)
-                dxx2 = databiaoge.Rows(a1 - 1).Item(4)
-                dxx3 = databiaoge.Rows(a1 - 1).Item(5)
-                dxx4 = databiaoge.Rows(a1 - 1).Item(6)
-                cuotidatijieguo = "错误"
-                shitidaan1 = databiaoge.Rows(a1 - 1).Item(7)
-                shitidaan2 = databiaoge.Rows(a1 - 1).Item(8)
-                shitidaan3 = databiaoge.Rows(a1 - 1).Item(9)
-                shitidaan4 = databiaoge.Rows(a1 - 1).Item(10)
-                Dim n4(11) As String
-                n4(0) = DateTime.Now.Date.Year.ToString
-                n4(1) = "年"
-                n4(2) = DateTime.Now.Date.Month.ToString
-                n4(3) = "月"
-                n4(4) = DateTime.Now.Date.Day.ToString
-                n4(5) = "日"
-                n4(6) = DateTime.Now.Hour.ToString
-                n4(7) = "时"
-                n4(8) = DateTime.Now.Minute.ToString
-                n4(9) = "分"
-                n4(10) = DateTime.Now.Second.ToString
-                n4(11) = "秒"
-                cuotijilushijian = String.Concat(n4)
-                datas.Open()
-                ' The command object is shared, so parameters left over from an earlier use are
-                ' removed before the insert binds its own.
-                datacmd.Parameters.Clear()
-                ' OleDb binds "?" placeholders by position and ignores parameter names. The
-                ' AddWithValue calls below must stay in the same order as this column list.
-                datacmd.CommandText = "insert into duoxiangxuanzhenticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,试题答案1,试题答案2,试题答案3,试题答案4,记录时间) values(?,?,?,?,?,?,?,?,?,?,?,?,?)"
-                datacmd.Parameters.AddWithValue("@bianhao", CStr(cuotibianhao))
-                datacmd.Parameters.AddWithValue("@tihao", CStr(cuotitihao))
-                datacmd.Parameters.AddWithValue("@neirong", cuotishitinierong)
-                datacmd.Parameters.AddWithValue("@xuanxiang1", dxx1)
-                datacmd.Parameters.AddWithValue("@xuanxiang2", dxx2)
-                datacmd.Parameters.AddWithValue("@xuanxiang3", dxx3)
-                datacmd.Parameters.AddWithValue("@xuanxiang4", dxx4)
-                datacmd.Parameters.AddWithValue("@jieguo", cuotidatijieguo)
-                datacmd.Parameters.AddWithValue("@daan1", shitidaan1)
-                datacmd.Parameters.AddWithValue("@daan2", shitidaan2)
-                datacmd.Parameters.AddWithValue("@daan3", shitidaan3)
-                datacmd.Parameters.AddWithValue("@daan4", shitidaan4)
-                datacmd.Parameters.AddWithValue("@shijian", cuotijilushijian)
-                datacmd.Connection = datas
-                datacmd.ExecuteNonQuery()
-                ' Clearing again leaves the shared command with no parameters for the next caller.
-                datacmd.Parameters.Clear()
-                datas.Close()
             End If
         End If
     End Sub

@@ -256,13 +256,13 @@ Partial Public Class Form1
             If shitiliexing = "判断试题" Then
                 ' Randomize reseeds Rnd from the system timer, so each start draws from a fresh
                 ' sequence rather than repeating the one from the last run.
-                a1 = 0
                 Randomize()
                 ' Rnd returns a value from 0 up to but not including 1, and Int truncates. The
                 ' index therefore lies between zhuixiaoshuzhi and zhuidashuzhi - 1, so with 0 and
                 ' 20 it is 0 to 19. zhuidashuzhi itself is never picked, and it must not exceed
                 ' databiaoge.Rows.Count or Rows(...) throws.
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
+                a1 = suijishushuzhi
                 xianzaishijianTimer1.Enabled = True
                 ' Every cell is read from the same randomly chosen row, so id, text and answer
                 ' stay consistent.
@@ -303,11 +303,11 @@ Partial Public Class Form1
             ' Random single-choice branch, using the single-choice column layout with a random row
             ' index.
             If shitiliexing = "单选试题" Then
-                a1 = 0
                 Randomize()
                 ' The same index rule applies: from zhuixiaoshuzhi to zhuidashuzhi - 1, and below
                 ' databiaoge.Rows.Count.
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
+                a1 = suijishushuzhi
                 xianzaishijianTimer1.Enabled = True
                 dstbh = databiaoge.Rows(suijishushuzhi).Item(0)
                 dsth = databiaoge.Rows(suijishushuzhi).Item(1)

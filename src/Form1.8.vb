@@ -104,9 +104,7 @@ Partial Public Class Form1
         ' The count becomes the next 编号: with 5 saved mistakes the new record gets 6.
         cuotijiluzhs = cuotiguanlishujujilu.Rows.Count
 
-        a1 = a1 + 1
-        ' a1 is advanced before this test and stays advanced. Once it reaches danxuanshitizhs (50
-        ' for rows 0 to 49), every later click exits here, before the answer on screen is scored.
+        ' a1 is the row on screen. Past the last row (a1 = danxuanshitizhs) every click exits here.
         If a1 > danxuanshitizhs - 1 Then
             MsgBox("单选题没有试题内容了", , "提示")
             Exit Sub
@@ -133,15 +131,15 @@ Partial Public Class Form1
             jindutiaoProgressBar1.Value = dsth
 
             cuotibianhao = cuotijiluzhs + 1
-            cuotitihao = databiaoge.Rows(a1 - 1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1 - 1).Item(2)
+            cuotitihao = databiaoge.Rows(a1).Item(1)
+            cuotishitinierong = databiaoge.Rows(a1).Item(2)
 
-            cuotimushidxx1 = databiaoge.Rows(a1 - 1).Item(3)
-            cuotimushidxx2 = databiaoge.Rows(a1 - 1).Item(4)
-            cuotimushidxx3 = databiaoge.Rows(a1 - 1).Item(5)
-            cuotimushidxx4 = databiaoge.Rows(a1 - 1).Item(6)
+            cuotimushidxx1 = databiaoge.Rows(a1).Item(3)
+            cuotimushidxx2 = databiaoge.Rows(a1).Item(4)
+            cuotimushidxx3 = databiaoge.Rows(a1).Item(5)
+            cuotimushidxx4 = databiaoge.Rows(a1).Item(6)
             cuotidatijieguo = RadioButton1.Text.ToString
-            cuotizhengquedaan = databiaoge.Rows(a1 - 1).Item(7)
+            cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
             ' The parts are not zero-padded: a month of 3 gives "3月", so these strings do not sort
             ' as text in time order.
             cuotijilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
@@ -173,6 +171,8 @@ Partial Public Class Form1
 
         End If
 
+        a1 = a1 + 1
+        If a1 > danxuanshitizhs - 1 Then MsgBox("单选题没有试题内容了", , "提示") : Exit Sub
         ' The next question is read into the shared fields that the next click compares against.
         dstbh = databiaoge.Rows(a1).Item(0)
         dsth = databiaoge.Rows(a1).Item(1)
@@ -216,7 +216,6 @@ Partial Public Class Form1
         Dataada.Fill(cuotiguanlishujujilu)
         cuotijiluzhs = cuotiguanlishujujilu.Rows.Count
 
-        a1 = a1 + 1
         If a1 > danxuanshitizhs - 1 Then
             MsgBox("单选题没有试题内容了", , "提示")
             Exit Sub
@@ -238,15 +237,15 @@ Partial Public Class Form1
             jindutiaoProgressBar1.Value = dsth
 
             cuotibianhao = cuotijiluzhs + 1
-            cuotitihao = databiaoge.Rows(a1 - 1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1 - 1).Item(2)
+            cuotitihao = databiaoge.Rows(a1).Item(1)
+            cuotishitinierong = databiaoge.Rows(a1).Item(2)
 
-            cuotimushidxx1 = databiaoge.Rows(a1 - 1).Item(3)
-            cuotimushidxx2 = databiaoge.Rows(a1 - 1).Item(4)
-            cuotimushidxx3 = databiaoge.Rows(a1 - 1).Item(5)
-            cuotimushidxx4 = databiaoge.Rows(a1 - 1).Item(6)
+            cuotimushidxx1 = databiaoge.Rows(a1).Item(3)
+            cuotimushidxx2 = databiaoge.Rows(a1).Item(4)
+            cuotimushidxx3 = databiaoge.Rows(a1).Item(5)
+            cuotimushidxx4 = databiaoge.Rows(a1).Item(6)
             cuotidatijieguo = RadioButton2.Text.ToString
-            cuotizhengquedaan = databiaoge.Rows(a1 - 1).Item(7)
+            cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
             cuotijilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
 
             '顺序记录,记入数据库
@@ -270,6 +269,8 @@ Partial Public Class Form1
             datas.Close()
         End If
 
+        a1 = a1 + 1
+        If a1 > danxuanshitizhs - 1 Then MsgBox("单选题没有试题内容了", , "提示") : Exit Sub
         dstbh = databiaoge.Rows(a1).Item(0)
         dsth = databiaoge.Rows(a1).Item(1)
         danxuanshitineirong = databiaoge.Rows(a1).Item(2)
@@ -309,7 +310,6 @@ Partial Public Class Form1
         Dataada.Fill(cuotiguanlishujujilu)
         cuotijiluzhs = cuotiguanlishujujilu.Rows.Count
 
-        a1 = a1 + 1
         If a1 > danxuanshitizhs - 1 Then
             MsgBox("单选题没有试题内容了", , "提示")
             Exit Sub
@@ -331,14 +331,14 @@ Partial Public Class Form1
             jindutiaoProgressBar1.Value = dsth
 
             cuotibianhao = cuotijiluzhs + 1
-            cuotitihao = databiaoge.Rows(a1 - 1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1 - 1).Item(2)
-            cuotimushidxx1 = databiaoge.Rows(a1 - 1).Item(3)
-            cuotimushidxx2 = databiaoge.Rows(a1 - 1).Item(4)
-            cuotimushidxx3 = databiaoge.Rows(a1 - 1).Item(5)
-            cuotimushidxx4 = databiaoge.Rows(a1 - 1).Item(6)
+            cuotitihao = databiaoge.Rows(a1).Item(1)
+            cuotishitinierong = databiaoge.Rows(a1).Item(2)
+            cuotimushidxx1 = databiaoge.Rows(a1).Item(3)
+            cuotimushidxx2 = databiaoge.Rows(a1).Item(4)
+            cuotimushidxx3 = databiaoge.Rows(a1).Item(5)
+            cuotimushidxx4 = databiaoge.Rows(a1).Item(6)
             cuotidatijieguo = RadioButton3.Text.ToString
-            cuotizhengquedaan = databiaoge.Rows(a1 - 1).Item(7)
+            cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
             cuotijilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
 
             datas.Open()
@@ -361,6 +361,8 @@ Partial Public Class Form1
             datas.Close()
         End If
 
+        a1 = a1 + 1
+        If a1 > danxuanshitizhs - 1 Then MsgBox("单选题没有试题内容了", , "提示") : Exit Sub
         dstbh = databiaoge.Rows(a1).Item(0)
         dsth = databiaoge.Rows(a1).Item(1)
         danxuanshitineirong = databiaoge.Rows(a1).Item(2)

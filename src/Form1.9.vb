@@ -21,7 +21,6 @@ Partial Public Class Form1
 
         ' a1 is the zero-based row index into databiaoge, valid from 0 to danxuanshitizhs - 1.
         ' Reaching the end exits before any grading or logging happens.
-        a1 = a1 + 1
         If a1 > danxuanshitizhs - 1 Then
             MsgBox("单选题没有试题内容了", , "提示")
             Exit Sub
@@ -49,14 +48,14 @@ Partial Public Class Form1
             ' 编号 is the log's row count plus one. With five logged rows the new row gets 6. It
             ' stays unique only while existing 编号 run from 1 to n without gaps.
             cuotibianhao = cuotijiluzhs + 1
-            cuotitihao = databiaoge.Rows(a1 - 1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1 - 1).Item(2)
-            cuotimushidxx1 = databiaoge.Rows(a1 - 1).Item(3)
-            cuotimushidxx2 = databiaoge.Rows(a1 - 1).Item(4)
-            cuotimushidxx3 = databiaoge.Rows(a1 - 1).Item(5)
-            cuotimushidxx4 = databiaoge.Rows(a1 - 1).Item(6)
+            cuotitihao = databiaoge.Rows(a1).Item(1)
+            cuotishitinierong = databiaoge.Rows(a1).Item(2)
+            cuotimushidxx1 = databiaoge.Rows(a1).Item(3)
+            cuotimushidxx2 = databiaoge.Rows(a1).Item(4)
+            cuotimushidxx3 = databiaoge.Rows(a1).Item(5)
+            cuotimushidxx4 = databiaoge.Rows(a1).Item(6)
             cuotidatijieguo = RadioButton4.Text.ToString()
-            cuotizhengquedaan = databiaoge.Rows(a1 - 1).Item(7)
+            cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
             ' The fields are not zero-padded, so 9:05:07 is written as 9时5分7秒.
             cuotijilushijian = "" + Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + _
            Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + _
@@ -88,6 +87,8 @@ Partial Public Class Form1
 
         ' This loads the next row into the current-question fields. From here on, danxuanshitidaan
         ' holds the answer the next click is graded against.
+        a1 = a1 + 1
+        If a1 > danxuanshitizhs - 1 Then MsgBox("单选题没有试题内容了", , "提示") : Exit Sub
         dstbh = databiaoge.Rows(a1).Item(0)
         dsth = databiaoge.Rows(a1).Item(1)
         danxuanshitineirong = databiaoge.Rows(a1).Item(2)

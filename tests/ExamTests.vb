@@ -133,6 +133,7 @@ Public Class ExamTests
             ClickOn(main.RadioButton2)
             Assert.Contains("单选题没有试题内容了", boxes.Texts)
         End Using
+        Assert.Equal("回答正确:2", main.huidazhengqueLabel.Text)
     End Sub
 
     <Fact>
@@ -163,6 +164,34 @@ Public Class ExamTests
             ClickOn(main.tijiaoButton)
             Assert.Contains("多项选择题没有试题内容了", boxes.Texts)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Answer_InRandomOrder_RecordsTheWrongQuestionThatWasShown()
+        Open()
+        Order(True)
+        For Each kind As String In {"判断试题", "单选试题", "多选试题"}
+            Choose(kind)
+            ClickOn(main.kaishikaoshiButton)
+            Dim shown As String = main.shitineirongLabel.Text
+            Using New MessageBoxes
+                Select Case kind
+                    Case "判断试题"
+                        Dim right As String = Values("select 试题答案 from panduanguanlitiku where 试题内容='" & shown & "'").Single()
+                        ClickOn(If(right = "正确", main.cuowuRadioButton, main.zhengqueRadioButton))
+                        Assert.Equal({shown}, Values("select 试题内容 from panduanticuotijilu"))
+                    Case "单选试题"
+                        ClickOn(main.RadioButton1)
+                        Assert.Equal({shown}, Values("select 试题内容 from danxuanticuotijilu"))
+                    Case "多选试题"
+                        ClickOn(main.CheckBox1)
+                        ClickOn(main.CheckBox2)
+                        ClickOn(main.tijiaoButton)
+                        Assert.Equal({shown}, Values("select 试题内容 from duoxiangxuanzhenticuotijilu"))
+                End Select
+            End Using
+            If main.tuichukaochangButton.Enabled Then ClickOn(main.tuichukaochangButton)
+        Next
     End Sub
 
     <Fact>
