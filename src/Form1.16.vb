@@ -6,23 +6,24 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Removes every kind's answer controls from the screen, as each kind's handler does first.
+    ''' Switches the screen to a question kind, as each kind's handler does: refused while an exam
+    ''' runs; otherwise every kind's answer controls are removed and this kind's are put one under
+    ''' another from the top of the answer area, the answer label last.
     ''' </summary>
-    Private Sub yichudaankongjian()
-        For Each kongjian As Control In New Control() {zhengqueRadioButton, cuowuRadioButton, RadioButton1, RadioButton2, RadioButton3, RadioButton4,
+    Private Function huanti(ByVal tixing As String, ByVal ParamArray kongjian() As Control) As Boolean
+        If Not kaishikaoshiButton.Enabled Then
+            MsgBox("正在考试中，不能换题", , "提示")
+            Return False
+        End If
+        shitiliexing = tixing
+        shitiliexingLabel.Text = "试题类型:" & tixing
+        For Each yichu As Control In New Control() {zhengqueRadioButton, cuowuRadioButton, RadioButton1, RadioButton2, RadioButton3, RadioButton4,
                 CheckBox1, CheckBox2, CheckBox3, CheckBox4, tijiaoButton, shitidaanxianshiLabel, panduancuotizhengqueRadioButton, panduancuoticuowuRadioButton,
                 danxuanRadioButton1, danxuanRadioButton2, danxuanRadioButton3, danxuanRadioButton4,
                 duoxuanCheckBox1, duoxuanCheckBox2, duoxuanCheckBox3, duoxuanCheckBox4, duoxuanchutitjan}
-            GroupBox2.Controls.Remove(kongjian)
+            GroupBox2.Controls.Remove(yichu)
         Next
         GroupBox3.Controls.Remove(cuotiliebiaoComboBox)
-    End Sub
-
-    ''' <summary>
-    ''' Puts a kind's answer controls one under another from the top of the answer area, the answer
-    ''' label last.
-    ''' </summary>
-    Private Sub tianjiadaankongjian(ByVal ParamArray kongjian() As Control)
         For i As Integer = 0 To kongjian.Length - 1
             GroupBox2.Controls.Add(kongjian(i))
             kongjian(i).Location = New Point(25, 270 + 30 * i)
@@ -30,7 +31,8 @@ Partial Public Class Form1
             kongjian(i).BringToFront()
         Next
         shitidaanxianshiLabel.Text = "试题答案:"
-    End Sub
+        Return True
+    End Function
 
     ''' <summary>
     ''' Loads a question bank into databiaoge and sets the totals, the question range and the progress
@@ -53,40 +55,19 @@ Partial Public Class Form1
     End Function
 
     Private Sub panduanshitiButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles panduanshitiButton.Click
-        If Not kaishikaoshiButton.Enabled Then
-            MsgBox("正在考试中，不能换题", , "提示")
-            Exit Sub
-        End If
-        shitiliexing = "判断试题"
-        shitiliexingLabel.Text = "试题类型:判断试题"
-        yichudaankongjian()
-        tianjiadaankongjian(zhengqueRadioButton, cuowuRadioButton, shitidaanxianshiLabel)
+        If Not huanti("判断试题", zhengqueRadioButton, cuowuRadioButton, shitidaanxianshiLabel) Then Exit Sub
         zhengqueRadioButton.Enabled = True
         cuowuRadioButton.Enabled = True
         panduanshitizhs = zairutiku("panduanguanlitiku")
     End Sub
 
     Private Sub danxuanshitiButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles danxuanshitiButton.Click
-        If Not kaishikaoshiButton.Enabled Then
-            MsgBox("正在考试中，不能换题", , "提示")
-            Exit Sub
-        End If
-        shitiliexing = "单选试题"
-        shitiliexingLabel.Text = "试题类型:单选试题"
-        yichudaankongjian()
-        tianjiadaankongjian(RadioButton1, RadioButton2, RadioButton3, RadioButton4, shitidaanxianshiLabel)
+        If Not huanti("单选试题", RadioButton1, RadioButton2, RadioButton3, RadioButton4, shitidaanxianshiLabel) Then Exit Sub
         danxuanshitizhs = zairutiku("danxuanguanlitiku")
     End Sub
 
     Private Sub duoxuanButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles duoxuanButton.Click
-        If Not kaishikaoshiButton.Enabled Then
-            MsgBox("正在考试中，不能换题", , "提示")
-            Exit Sub
-        End If
-        shitiliexing = "多选试题"
-        shitiliexingLabel.Text = "试题类型:多选试题"
-        yichudaankongjian()
-        tianjiadaankongjian(CheckBox1, CheckBox2, CheckBox3, CheckBox4, tijiaoButton, shitidaanxianshiLabel)
+        If Not huanti("多选试题", CheckBox1, CheckBox2, CheckBox3, CheckBox4, tijiaoButton, shitidaanxianshiLabel) Then Exit Sub
         tijiaoButton.Text = "提交"
         duoxuanshitizhs = zairutiku("duoxiangxuanzheshitiguanli")
     End Sub

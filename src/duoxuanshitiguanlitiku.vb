@@ -174,9 +174,10 @@ Public Class duoxuanshitiguanlitiku
         datacmd.CommandText = "update duoxiangxuanzheshitiguanli set 编号=?,题号=? where 编号=?"
         For hang As Integer = 0 To duoxuanshitizhs - 1
             If hang = dangqianxuandinghang Then Continue For
+            Dim xinbianhao As Integer = If(hang < dangqianxuandinghang, hang + 1, hang)
             datacmd.Parameters.Clear()
-            datacmd.Parameters.AddWithValue("@bianhao", If(hang < dangqianxuandinghang, hang + 1, hang))
-            datacmd.Parameters.AddWithValue("@tihao", If(hang < dangqianxuandinghang, hang + 1, hang))
+            datacmd.Parameters.AddWithValue("@bianhao", xinbianhao)
+            datacmd.Parameters.AddWithValue("@tihao", xinbianhao)
             datacmd.Parameters.AddWithValue("@jiubianhao", databiaoge.Rows(hang).Item(0))
             datacmd.ExecuteNonQuery()
         Next
