@@ -205,6 +205,7 @@ Partial Public Class Form1
             panduancuotizhengqueRadioButton.TabIndex = 1
             panduancuotizhengqueRadioButton.Text = "正确"
             panduancuotizhengqueRadioButton.UseVisualStyleBackColor = True
+            panduancuotizhengqueRadioButton.BringToFront()
 
             GroupBox2.Controls.Add(panduancuoticuowuRadioButton)
             panduancuoticuowuRadioButton.Location = New System.Drawing.Point(25, 300)
@@ -213,6 +214,11 @@ Partial Public Class Form1
             panduancuoticuowuRadioButton.TabIndex = 2
             panduancuoticuowuRadioButton.Text = "错误"
             panduancuoticuowuRadioButton.UseVisualStyleBackColor = True
+            panduancuoticuowuRadioButton.BringToFront()
+            GroupBox2.Controls.Add(shitidaanxianshiLabel)
+            shitidaanxianshiLabel.Location = New System.Drawing.Point(25, 330)
+            shitidaanxianshiLabel.Size = New System.Drawing.Size(1035, 20)
+            shitidaanxianshiLabel.Text = "试题答案:"
         End If
 
 
@@ -262,6 +268,7 @@ Partial Public Class Form1
             danxuanRadioButton1.TabIndex = 1
             danxuanRadioButton1.Text = "错题单选一"
             danxuanRadioButton1.UseVisualStyleBackColor = True
+            danxuanRadioButton1.BringToFront()
 
             GroupBox2.Controls.Add(danxuanRadioButton2)
             danxuanRadioButton2.Location = New System.Drawing.Point(25, 300)
@@ -270,6 +277,7 @@ Partial Public Class Form1
             danxuanRadioButton2.TabIndex = 2
             danxuanRadioButton2.Text = "错题单选二"
             danxuanRadioButton2.UseVisualStyleBackColor = True
+            danxuanRadioButton2.BringToFront()
 
 
             GroupBox2.Controls.Add(danxuanRadioButton3)
@@ -279,6 +287,7 @@ Partial Public Class Form1
             danxuanRadioButton3.TabIndex = 3
             danxuanRadioButton3.Text = "错题单选三"
             danxuanRadioButton3.UseVisualStyleBackColor = True
+            danxuanRadioButton3.BringToFront()
 
 
             GroupBox2.Controls.Add(danxuanRadioButton4)
@@ -288,6 +297,11 @@ Partial Public Class Form1
             danxuanRadioButton4.TabIndex = 4
             danxuanRadioButton4.Text = "错题单选四"
             danxuanRadioButton4.UseVisualStyleBackColor = True
+            danxuanRadioButton4.BringToFront()
+            GroupBox2.Controls.Add(shitidaanxianshiLabel)
+            shitidaanxianshiLabel.Location = New System.Drawing.Point(25, 390)
+            shitidaanxianshiLabel.Size = New System.Drawing.Size(1035, 20)
+            shitidaanxianshiLabel.Text = "试题答案:"
 
         End If
         If shitiliexing = "多选错题" Then
@@ -335,6 +349,7 @@ Partial Public Class Form1
             duoxuanCheckBox1.TabIndex = 1
             duoxuanCheckBox1.Text = "错题多选一"
             duoxuanCheckBox1.UseVisualStyleBackColor = True
+            duoxuanCheckBox1.BringToFront()
 
             GroupBox2.Controls.Add(duoxuanCheckBox2)
             duoxuanCheckBox2.Location = New System.Drawing.Point(25, 300)
@@ -343,6 +358,7 @@ Partial Public Class Form1
             duoxuanCheckBox2.TabIndex = 2
             duoxuanCheckBox2.Text = "错题多选二"
             duoxuanCheckBox2.UseVisualStyleBackColor = True
+            duoxuanCheckBox2.BringToFront()
 
             GroupBox2.Controls.Add(duoxuanCheckBox3)
             duoxuanCheckBox3.Location = New System.Drawing.Point(25, 330)
@@ -351,6 +367,7 @@ Partial Public Class Form1
             duoxuanCheckBox3.TabIndex = 3
             duoxuanCheckBox3.Text = "错题多选三"
             duoxuanCheckBox3.UseVisualStyleBackColor = True
+            duoxuanCheckBox3.BringToFront()
 
             GroupBox2.Controls.Add(duoxuanCheckBox4)
             duoxuanCheckBox4.Location = New System.Drawing.Point(25, 360)
@@ -359,12 +376,19 @@ Partial Public Class Form1
             duoxuanCheckBox4.TabIndex = 4
             duoxuanCheckBox4.Text = "错题多选四"
             duoxuanCheckBox4.UseVisualStyleBackColor = True
+            duoxuanCheckBox4.BringToFront()
 
             ' Only the multiple-choice mode gets this submit button.
             GroupBox2.Controls.Add(duoxuanchutitjan)
             duoxuanchutitjan.Location = New System.Drawing.Point(25, 390)
             duoxuanchutitjan.Name = "duoxuanchutitjan"
             duoxuanchutitjan.Text = "提交"
+            duoxuanchutitjan.BringToFront()
+            ' The answer label sits beside the submit button, above the exam buttons.
+            GroupBox2.Controls.Add(shitidaanxianshiLabel)
+            shitidaanxianshiLabel.Location = New System.Drawing.Point(110, 393)
+            shitidaanxianshiLabel.Size = New System.Drawing.Size(950, 20)
+            shitidaanxianshiLabel.Text = "试题答案:"
         End If
 
     End Sub

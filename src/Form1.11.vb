@@ -4,8 +4,8 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Grades the current multiple-choice question and advances the session. A question counts as
-    ''' right when the number of matched options equals the answer count stored in column 11 of the
-    ''' row. For example, if column 11 holds 2 and checkboxes 1 and 3 match columns 7 and 9, then 2
+    ''' right when the number of matched options and the number ticked both equal the answer count
+    ''' stored in column 11 of the row. For example, if column 11 holds 2 and checkboxes 1 and 3 match columns 7 and 9, then 2
     ''' = 2 and the answer is right. Row columns are used as 0 id, 1 question number, 2 text, 3 to 6
     ''' options, 7 to 10 answers, and 11 answer count.
     ''' </summary>
@@ -108,7 +108,7 @@ Partial Public Class Form1
                 End If
             End If
         Next
-        If xuanzhongzhengqueshuliang = daanshuliang Then
+        If xuanzhongzhengqueshuliang = daanshuliang And duoxuananniuxzsl = daanshuliang Then
             shitizhengque = True
             shitizhengqueshuliang = shitizhengqueshuliang + 1
             huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
@@ -137,8 +137,8 @@ Partial Public Class Form1
                 tiaoguoshitiLabel.Text = "跳过试题"
                 wanchengshitiLabel.Text = "完成试题:"
                 tiaoguoshitishuliang = 0
-                zhengqueshuliang = 0
-                cuowushuliang = 0
+                shitizhengqueshuliang = 0
+                shiticuowushuliang = 0
                 CheckBox1.Text = "多选一"
                 CheckBox2.Text = "多选二"
                 CheckBox3.Text = "多选三"
@@ -202,11 +202,7 @@ Partial Public Class Form1
                 ' question starts with no options chosen.
                 duoxuananniuxzsl = 0
             End If
-        End If
-        ' This test works only because the right-answer branch never changes the matched count or
-        ' the answer count. That branch either exits or leaves both values as they were, so this
-        ' branch cannot run for the same submission.
-        If xuanzhongzhengqueshuliang <> daanshuliang Then
+        Else
             shiticuowushuliang = shiticuowushuliang + 1
             huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
             wanchengshitishuliang = wanchengshitishuliang + 1
@@ -295,8 +291,8 @@ Partial Public Class Form1
                 tiaoguoshitiLabel.Text = "跳过试题"
                 wanchengshitiLabel.Text = "完成试题:"
                 tiaoguoshitishuliang = 0
-                zhengqueshuliang = 0
-                cuowushuliang = 0
+                shitizhengqueshuliang = 0
+                shiticuowushuliang = 0
                 CheckBox1.Text = "多选一"
                 CheckBox2.Text = "多选二"
                 CheckBox3.Text = "多选三"

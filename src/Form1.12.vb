@@ -30,8 +30,8 @@ Partial Public Class Form1
                 ' clicks from being scored.
                 If panduancuoticuowuRadioButton.Checked Then
                     If panduancuoticuowuRadioButton.Text = pdtdaan Then
-                        zhengqueshuliang = zhengqueshuliang + 1
-                        huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
+                        shitizhengqueshuliang = shitizhengqueshuliang + 1
+                        huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         ' ProgressBar.Value throws ArgumentOutOfRangeException outside
@@ -71,11 +71,11 @@ Partial Public Class Form1
                         panduancuotizhengqueRadioButton.Checked = False
                         panduancuoticuowuRadioButton.Checked = False
                     ' Wrong-answer path. It follows the same steps as the correct path but
-                    ' increments cuowushuliang.
+                    ' increments shiticuowushuliang.
 
                     ElseIf panduancuoticuowuRadioButton.Text <> pdtdaan Then
-                        cuowushuliang = cuowushuliang + 1
-                        huidacuowuLabel.Text = "回答错误:" & cuowushuliang
+                        shiticuowushuliang = shiticuowushuliang + 1
+                        huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         jindutiaoProgressBar1.Value = dstbh
@@ -112,8 +112,8 @@ Partial Public Class Form1
             If chutimoshizhuangtai = "随机模式" Then
                 If panduancuoticuowuRadioButton.Checked Then
                     If panduancuoticuowuRadioButton.Text = pdtdaan Then
-                        zhengqueshuliang = zhengqueshuliang + 1
-                        huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
+                        shitizhengqueshuliang = shitizhengqueshuliang + 1
+                        huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         jindutiaoProgressBar1.Value = dstbh
@@ -142,7 +142,7 @@ Partial Public Class Form1
                         ' and 10 is never produced. The index must stay below cuotijiluzhs or Rows
                         ' throws IndexOutOfRangeException.
                         suijishushuzhi = CInt(Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi))
-                        dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                        dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                         ' The question number, content and answer all come from the randomly
                         ' chosen row, so they stay consistent with one another.
                         dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
@@ -154,11 +154,11 @@ Partial Public Class Form1
                         panduancuotizhengqueRadioButton.Checked = False
                         panduancuoticuowuRadioButton.Checked = False
                     ' Wrong-answer path for random mode. It matches the correct path except that
-                    ' cuowushuliang is incremented.
+                    ' shiticuowushuliang is incremented.
 
                     ElseIf panduancuoticuowuRadioButton.Text <> pdtdaan Then
-                        cuowushuliang = cuowushuliang + 1
-                        huidacuowuLabel.Text = "回答错误:" & cuowushuliang
+                        shiticuowushuliang = shiticuowushuliang + 1
+                        huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         jindutiaoProgressBar1.Value = dstbh
@@ -184,7 +184,7 @@ Partial Public Class Form1
                         ' Same index range as the correct path: from zhuixiaoshuzhi up to, but not
                         ' including, zhuidashuzhi.
                         suijishushuzhi = CInt(Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi))
-                        dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                        dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                         dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                         dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
                         pdtdaan = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
@@ -223,8 +223,8 @@ Partial Public Class Form1
                 ' Only a click that leaves this option checked is scored.
                 If panduancuotizhengqueRadioButton.Checked Then
                     If panduancuotizhengqueRadioButton.Text = pdtdaan Then
-                        zhengqueshuliang = zhengqueshuliang + 1
-                        huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
+                        shitizhengqueshuliang = shitizhengqueshuliang + 1
+                        huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         ' The bar takes the number of the question just answered, so it has to lie
@@ -258,11 +258,11 @@ Partial Public Class Form1
                         shitineirongLabel.Text = dstnr
                         panduancuotizhengqueRadioButton.Checked = False
                         panduancuoticuowuRadioButton.Checked = False
-                    ' Wrong-answer path: cuowushuliang and the completed count are incremented.
+                    ' Wrong-answer path: shiticuowushuliang and the completed count are incremented.
 
                     ElseIf panduancuotizhengqueRadioButton.Text <> pdtdaan Then
-                        cuowushuliang = cuowushuliang + 1
-                        huidacuowuLabel.Text = "回答错误:" & cuowushuliang
+                        shiticuowushuliang = shiticuowushuliang + 1
+                        huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         jindutiaoProgressBar1.Value = dstbh
@@ -298,8 +298,8 @@ Partial Public Class Form1
             If chutimoshizhuangtai = "随机模式" Then
                 If panduancuotizhengqueRadioButton.Checked Then
                     If panduancuotizhengqueRadioButton.Text = pdtdaan Then
-                        zhengqueshuliang = zhengqueshuliang + 1
-                        huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
+                        shitizhengqueshuliang = shitizhengqueshuliang + 1
+                        huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         jindutiaoProgressBar1.Value = dstbh
@@ -323,7 +323,7 @@ Partial Public Class Form1
                         ' The random index lies from zhuixiaoshuzhi up to zhuidashuzhi - 1 and
                         ' must be a valid row index after the refill.
                         suijishushuzhi = CInt(Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi))
-                        dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                        dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                         dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                         dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
                         pdtdaan = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
@@ -335,8 +335,8 @@ Partial Public Class Form1
                     ' Wrong-answer path for random mode on this option.
 
                     ElseIf panduancuotizhengqueRadioButton.Text <> pdtdaan Then
-                        cuowushuliang = cuowushuliang + 1
-                        huidacuowuLabel.Text = "回答错误:" & cuowushuliang
+                        shiticuowushuliang = shiticuowushuliang + 1
+                        huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         jindutiaoProgressBar1.Value = dstbh
@@ -360,7 +360,7 @@ Partial Public Class Form1
                         ' Same random index range as above. Content, question number and answer
                         ' come from that row.
                         suijishushuzhi = CInt(Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi))
-                        dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                        dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                         dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                         dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
                         pdtdaan = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)

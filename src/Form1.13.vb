@@ -31,8 +31,8 @@ Partial Public Class Form1
                 If chutimoshizhuangtai = "顺序模式" Then
                     '顺序模式的内容
                     If danxuanRadioButton1.Text = dstda Then
-                        zhengqueshuliang = zhengqueshuliang + 1
-                        huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
+                        shitizhengqueshuliang = shitizhengqueshuliang + 1
+                        huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         ' The progress bar is set from the number of the question just answered,
@@ -65,8 +65,8 @@ Partial Public Class Form1
                         danxuanRadioButton3.Text = cuotimushidxx3
                         danxuanRadioButton4.Text = cuotimushidxx4
                     ElseIf danxuanRadioButton1.Text <> dstda Then
-                        cuowushuliang = cuowushuliang + 1
-                        huidacuowuLabel.Text = "回答错误:" & cuowushuliang
+                        shiticuowushuliang = shiticuowushuliang + 1
+                        huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         jindutiaoProgressBar1.Value = dstbh
@@ -97,8 +97,8 @@ Partial Public Class Form1
                 If chutimoshizhuangtai = "随机模式" Then
                     '随机模式的内容
                     If danxuanRadioButton1.Text = dstda Then
-                        zhengqueshuliang = zhengqueshuliang + 1
-                        huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
+                        shitizhengqueshuliang = shitizhengqueshuliang + 1
+                        huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         jindutiaoProgressBar1.Value = dstbh
@@ -113,9 +113,7 @@ Partial Public Class Form1
                         ' zhuixiaoshuzhi up to zhuidashuzhi - 1. For example, with 0 and 5 the row
                         ' is 0 to 4. zhuidashuzhi must not exceed the row count, or Rows() throws.
                         suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
-                        ' The number label and the progress bar follow sequence position a1. The
-                        ' question text, options and answer come from the randomly drawn row.
-                        dstbh = cuotiguanlishujujilu.Rows(a1)(0)
+                        dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi)(0)
                         dsth = cuotiguanlishujujilu.Rows(suijishushuzhi)(1)
                         dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi)(2)
                         cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi)(3)
@@ -131,8 +129,8 @@ Partial Public Class Form1
                         danxuanRadioButton3.Text = cuotimushidxx3
                         danxuanRadioButton4.Text = cuotimushidxx4
                     ElseIf danxuanRadioButton1.Text <> dstda Then
-                        cuowushuliang = cuowushuliang + 1
-                        huidacuowuLabel.Text = "回答错误:" & cuowushuliang
+                        shiticuowushuliang = shiticuowushuliang + 1
+                        huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         jindutiaoProgressBar1.Value = dstbh
@@ -143,7 +141,7 @@ Partial Public Class Form1
                         End If
                         Randomize()
                         suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
-                        dstbh = cuotiguanlishujujilu.Rows(a1)(0)
+                        dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi)(0)
                         dsth = cuotiguanlishujujilu.Rows(suijishushuzhi)(1)
                         dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi)(2)
                         cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi)(3)
@@ -183,8 +181,8 @@ Partial Public Class Form1
                 If chutimoshizhuangtai = "顺序模式" Then
                     '顺序模式的内容
                     If danxuanRadioButton2.Text = dstda Then
-                        zhengqueshuliang = zhengqueshuliang + 1
-                        huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
+                        shitizhengqueshuliang = shitizhengqueshuliang + 1
+                        huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         ' The progress bar takes the number of the question being answered, so it
@@ -213,8 +211,8 @@ Partial Public Class Form1
                         danxuanRadioButton3.Text = cuotimushidxx3
                         danxuanRadioButton4.Text = cuotimushidxx4
                     ElseIf danxuanRadioButton2.Text <> dstda Then
-                        cuowushuliang = cuowushuliang + 1
-                        huidacuowuLabel.Text = "回答错误:" & cuowushuliang
+                        shiticuowushuliang = shiticuowushuliang + 1
+                        huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         jindutiaoProgressBar1.Value = dstbh
@@ -245,8 +243,8 @@ Partial Public Class Form1
                 If chutimoshizhuangtai = "随机模式" Then
                     '随机模式的内容
                     If danxuanRadioButton2.Text = dstda Then
-                        zhengqueshuliang = zhengqueshuliang + 1
-                        huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
+                        shitizhengqueshuliang = shitizhengqueshuliang + 1
+                        huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         jindutiaoProgressBar1.Value = dstbh
@@ -262,9 +260,7 @@ Partial Public Class Form1
                         ' The range is half-open: zhuixiaoshuzhi is included and zhuidashuzhi is
                         ' not. With 0 and 5, rows 0 to 4 can be drawn.
                         suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
-                        ' Column 0 comes from row a1, not from the drawn row. The number label and
-                        ' progress therefore count answers in order.
-                        dstbh = cuotiguanlishujujilu.Rows(a1)(0)
+                        dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi)(0)
                         dsth = cuotiguanlishujujilu.Rows(suijishushuzhi)(1)
                         dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi)(2)
                         cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi)(3)
@@ -280,8 +276,8 @@ Partial Public Class Form1
                         danxuanRadioButton3.Text = cuotimushidxx3
                         danxuanRadioButton4.Text = cuotimushidxx4
                     ElseIf danxuanRadioButton2.Text <> dstda Then
-                        cuowushuliang = cuowushuliang + 1
-                        huidacuowuLabel.Text = "回答错误:" & cuowushuliang
+                        shiticuowushuliang = shiticuowushuliang + 1
+                        huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
                         wanchengshitishuliang = wanchengshitishuliang + 1
                         wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                         jindutiaoProgressBar1.Value = dstbh
@@ -292,7 +288,7 @@ Partial Public Class Form1
                         End If
                         Randomize()
                         suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
-                        dstbh = cuotiguanlishujujilu.Rows(a1)(0)
+                        dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi)(0)
                         dsth = cuotiguanlishujujilu.Rows(suijishushuzhi)(1)
                         dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi)(2)
                         cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi)(3)

@@ -30,8 +30,8 @@ Partial Public Class Form1
                 ' The answer is judged by exact string equality between the option's displayed
                 ' text and column 8. Any difference in whitespace or punctuation counts as wrong.
                 If danxuanRadioButton3.Text = dstda Then
-                    zhengqueshuliang = zhengqueshuliang + 1
-                    huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
+                    shitizhengqueshuliang = shitizhengqueshuliang + 1
+                    huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
                     wanchengshitishuliang = wanchengshitishuliang + 1
                     wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                     ' This uses the number of the question just answered, set before a1 moves on.
@@ -65,8 +65,8 @@ Partial Public Class Form1
                     danxuanRadioButton3.Text = cuotimushidxx3
                     danxuanRadioButton4.Text = cuotimushidxx4
                 Else
-                    cuowushuliang = cuowushuliang + 1
-                    huidacuowuLabel.Text = "回答错误:" & cuowushuliang
+                    shiticuowushuliang = shiticuowushuliang + 1
+                    huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
                     wanchengshitishuliang = wanchengshitishuliang + 1
                     wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                     jindutiaoProgressBar1.Value = dstbh
@@ -96,8 +96,8 @@ Partial Public Class Form1
             ' click.
             If chutimoshizhuangtai = "随机模式" Then
                 If danxuanRadioButton3.Text = dstda Then
-                    zhengqueshuliang = zhengqueshuliang + 1
-                    huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
+                    shitizhengqueshuliang = shitizhengqueshuliang + 1
+                    huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
                     wanchengshitishuliang = wanchengshitishuliang + 1
                     wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                     jindutiaoProgressBar1.Value = dstbh
@@ -115,9 +115,7 @@ Partial Public Class Form1
                     ' Int(4.95) = 4. zhuidashuzhi must not exceed the row count, or Rows() is
                     ' indexed out of range.
                     suijishushuzhi = CInt(Int(((zhuidashuzhi - zhuixiaoshuzhi) * Rnd()) + zhuixiaoshuzhi))
-                    ' The question number and the next progress value still follow a1 in table
-                    ' order. The text, options and answer come from the random row.
-                    dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                    dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                     dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                     dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
                     cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
@@ -133,8 +131,8 @@ Partial Public Class Form1
                     danxuanRadioButton3.Text = cuotimushidxx3
                     danxuanRadioButton4.Text = cuotimushidxx4
                 Else
-                    cuowushuliang = cuowushuliang + 1
-                    huidacuowuLabel.Text = "回答错误:" & cuowushuliang
+                    shiticuowushuliang = shiticuowushuliang + 1
+                    huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
                     wanchengshitishuliang = wanchengshitishuliang + 1
                     wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                     jindutiaoProgressBar1.Value = dstbh
@@ -145,7 +143,7 @@ Partial Public Class Form1
                     End If
                     Randomize()
                     suijishushuzhi = CInt(Int(((zhuidashuzhi - zhuixiaoshuzhi) * Rnd()) + zhuixiaoshuzhi))
-                    dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                    dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                     dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                     dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
                     cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
@@ -182,8 +180,8 @@ Partial Public Class Form1
         If shitiliexing = "单选错题" Then
             If chutimoshizhuangtai = "顺序模式" Then
                 If danxuanRadioButton4.Text = dstda Then
-                    zhengqueshuliang = zhengqueshuliang + 1
-                    huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
+                    shitizhengqueshuliang = shitizhengqueshuliang + 1
+                    huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
                     wanchengshitishuliang = wanchengshitishuliang + 1
                     wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                     jindutiaoProgressBar1.Value = dstbh
@@ -208,8 +206,8 @@ Partial Public Class Form1
                     danxuanRadioButton3.Text = cuotimushidxx3
                     danxuanRadioButton4.Text = cuotimushidxx4
                 Else
-                    cuowushuliang = cuowushuliang + 1
-                    huidacuowuLabel.Text = "回答错误:" & cuowushuliang
+                    shiticuowushuliang = shiticuowushuliang + 1
+                    huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
                     wanchengshitishuliang = wanchengshitishuliang + 1
                     wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                     jindutiaoProgressBar1.Value = dstbh
@@ -237,8 +235,8 @@ Partial Public Class Form1
             End If
             If chutimoshizhuangtai = "随机模式" Then
                 If danxuanRadioButton4.Text = dstda Then
-                    zhengqueshuliang = zhengqueshuliang + 1
-                    huidazhengqueLabel.Text = "回答正确:" & zhengqueshuliang
+                    shitizhengqueshuliang = shitizhengqueshuliang + 1
+                    huidazhengqueLabel.Text = "回答正确:" & shitizhengqueshuliang
                     wanchengshitishuliang = wanchengshitishuliang + 1
                     wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                     jindutiaoProgressBar1.Value = dstbh
@@ -249,7 +247,7 @@ Partial Public Class Form1
                     End If
                     Randomize()
                     suijishushuzhi = CInt(Int(((zhuidashuzhi - zhuixiaoshuzhi) * Rnd()) + zhuixiaoshuzhi))
-                    dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                    dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                     dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                     dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
                     cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
@@ -265,8 +263,8 @@ Partial Public Class Form1
                     danxuanRadioButton3.Text = cuotimushidxx3
                     danxuanRadioButton4.Text = cuotimushidxx4
                 Else
-                    cuowushuliang = cuowushuliang + 1
-                    huidacuowuLabel.Text = "回答错误:" & cuowushuliang
+                    shiticuowushuliang = shiticuowushuliang + 1
+                    huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
                     wanchengshitishuliang = wanchengshitishuliang + 1
                     wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
                     jindutiaoProgressBar1.Value = dstbh
@@ -277,7 +275,7 @@ Partial Public Class Form1
                     End If
                     Randomize()
                     suijishushuzhi = CInt(Int(((zhuidashuzhi - zhuixiaoshuzhi) * Rnd()) + zhuixiaoshuzhi))
-                    dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                    dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                     dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                     dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
                     cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)

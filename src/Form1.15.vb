@@ -64,9 +64,12 @@ Partial Public Class Form1
         Exit For
       End If
     Next si
-    ' The answer is correct when the number of matching ticked options equals the number of
-    ' non-empty answer columns. For example, 2 answers and options 1 and 3 ticked and matching give 2 = 2.
-    If xuanzhongzhengqueshuliang = daanshuliang Then
+    ' The answer is correct when the number of matching ticked options and the number ticked both
+    ' equal the number of non-empty answer columns. For example, 2 answers and options 1 and 3 ticked and matching give 2 = 2.
+    ' Every path below unticks the boxes, so the ticked count starts again from 0.
+    Dim duile As Boolean = xuanzhongzhengqueshuliang = daanshuliang And duoxuananniuxzsl = daanshuliang
+    duoxuananniuxzsl = 0
+    If duile Then
       shitizhengque = True
       shitizhengqueshuliang = shitizhengqueshuliang + 1
       huidazhengqueLabel.Text = "回答正确:" + CStr(shitizhengqueshuliang)
@@ -96,8 +99,8 @@ Partial Public Class Form1
         tiaoguoshitiLabel.Text = "跳过试题"
         wanchengshitiLabel.Text = "完成试题:"
         tiaoguoshitishuliang = 0
-        zhengqueshuliang = 0
-        cuowushuliang = 0
+        shitizhengqueshuliang = 0
+        shiticuowushuliang = 0
         duoxuanCheckBox1.Text = "错题多选一"
         duoxuanCheckBox2.Text = "错题多选二"
         duoxuanCheckBox3.Text = "错题多选三"
@@ -153,15 +156,12 @@ Partial Public Class Form1
       ' the record number is shown: it runs from 1 to the number of records.
       jindutiaoProgressBar1.Value = dstbh
 
-      ' Setting Checked in code raises no Click event, so the counter kept by the checkbox Click
-      ' handlers is not changed here.
       duoxuanCheckBox1.Checked = False
       duoxuanCheckBox2.Checked = False
       duoxuanCheckBox3.Checked = False
       duoxuanCheckBox4.Checked = False
     End If
-    ' The first branch changes neither count, so only one of the two branches runs.
-    If xuanzhongzhengqueshuliang <> daanshuliang Then
+    If Not duile Then
       shiticuowushuliang = shiticuowushuliang + 1
       huidacuowuLabel.Text = "回答错误:" + CStr(shiticuowushuliang)
       wanchengshitishuliang = wanchengshitishuliang + 1
@@ -188,8 +188,8 @@ Partial Public Class Form1
         tiaoguoshitiLabel.Text = "跳过试题"
         wanchengshitiLabel.Text = "完成试题:"
         tiaoguoshitishuliang = 0
-        zhengqueshuliang = 0
-        cuowushuliang = 0
+        shitizhengqueshuliang = 0
+        shiticuowushuliang = 0
         duoxuanCheckBox1.Text = "错题多选一"
         duoxuanCheckBox2.Text = "错题多选二"
         duoxuanCheckBox3.Text = "错题多选三"

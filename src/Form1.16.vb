@@ -26,7 +26,7 @@ Partial Public Class Form1
         GroupBox3.Controls.Remove(cuotiliebiaoComboBox)
         For i As Integer = 0 To kongjian.Length - 1
             GroupBox2.Controls.Add(kongjian(i))
-            kongjian(i).Location = New Point(25, 270 + 30 * i)
+            kongjian(i).Location = New Point(25, 270 + 24 * i)
             If Not TypeOf kongjian(i) Is Button Then kongjian(i).Size = New Size(1035, 20)
             kongjian(i).BringToFront()
         Next
@@ -117,9 +117,13 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Submits the paper: the exam is scored and ended as 停止考试 does.
+    ''' Submits the paper: the exam is scored and ended as 停止考试 does, only while it runs.
     ''' </summary>
     Private Sub tijiaoshijuanButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tijiaoshijuanButton.Click
+        If kaishikaoshiButton.Enabled Then
+            MsgBox("请先开始考试", , "提示")
+            Exit Sub
+        End If
         tingzhikaoshiButton_Click(sender, e)
     End Sub
 

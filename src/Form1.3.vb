@@ -55,6 +55,7 @@ Partial Public Class Form1
         Me.zhengqueRadioButton.TabIndex = 1
         Me.zhengqueRadioButton.Text = "正确"
         Me.zhengqueRadioButton.UseVisualStyleBackColor = True
+        Me.zhengqueRadioButton.BringToFront()
 
         Me.GroupBox2.Controls.Add(Me.cuowuRadioButton)
         Me.cuowuRadioButton.Location = New System.Drawing.Point(25, 300)
@@ -63,6 +64,7 @@ Partial Public Class Form1
         Me.cuowuRadioButton.TabIndex = 2
         Me.cuowuRadioButton.Text = "错误"
         Me.cuowuRadioButton.UseVisualStyleBackColor = True
+        Me.cuowuRadioButton.BringToFront()
 
         Me.GroupBox2.Controls.Add(Me.shitidaanxianshiLabel)
         Me.shitidaanxianshiLabel.Location = New System.Drawing.Point(25, 350)
@@ -78,8 +80,8 @@ Partial Public Class Form1
         RadioButton3.TabStop = False
         RadioButton4.TabStop = False
 
-        zhengqueshuliang = 0
-        cuowushuliang = 0
+        shitizhengqueshuliang = 0
+        shiticuowushuliang = 0
         cuotibianhao = 0
         suijishitibianhao = 0
         wanchengshitishuliang = 0

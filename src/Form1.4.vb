@@ -19,6 +19,8 @@ Partial Public Class Form1
                 ' Sequential mode always starts at the first row, whatever a1 held from a previous
                 ' exam.
                 a1 = 0
+                zhengqueRadioButton.Enabled = True
+                cuowuRadioButton.Enabled = True
                 xianzaishijianTimer1.Enabled = True
                 ' Row 0 must exist. An empty databiaoge makes Rows(0) throw here, before the
                 ' labels and buttons change, but the timer enabled on the line above stays on.
@@ -263,6 +265,8 @@ Partial Public Class Form1
                 ' databiaoge.Rows.Count or Rows(...) throws.
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
                 a1 = suijishushuzhi
+                zhengqueRadioButton.Enabled = True
+                cuowuRadioButton.Enabled = True
                 xianzaishijianTimer1.Enabled = True
                 ' Every cell is read from the same randomly chosen row, so id, text and answer
                 ' stay consistent.
@@ -530,7 +534,7 @@ Partial Public Class Form1
                 ' smaller than the question bank. zhuidashuzhi has to be set for this table.
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
                 xianzaishijianTimer1.Enabled = True
-                dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                 dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                 panduanshitineirong = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
                 pdtdaan = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
@@ -623,7 +627,7 @@ Partial Public Class Form1
                 ' The random row must be below cuotiguanlishujujilu.Rows.Count.
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
                 xianzaishijianTimer1.Enabled = True
-                dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                 dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                 danxuanshitineirong = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
                 cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)

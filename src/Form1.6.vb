@@ -385,6 +385,7 @@ Partial Public Class Form1
             CheckBox2.Checked = False
             CheckBox3.Checked = False
             CheckBox4.Checked = False
+            duoxuananniuxzsl = 0
             xianzaishijianTimer1.Enabled = False
             kaoshijishiTimer1.Enabled = False
             shitidaanxianshiLabel.Text = "试题答案:"
@@ -436,7 +437,6 @@ Partial Public Class Form1
             kaoshichengji.chutimushiLabel.Text = "出题模式:" + chutimoshizhuangtai
             kaoshichengji.Show()
 
-            mcjsdangqiankaoci = mcjsdangqiankaoci + 1
             datas.Open()
             datacmd.CommandText = "update kaocitongji set 名词解释考次=? where 编号=?"
             datacmd.Parameters.Clear()
@@ -526,7 +526,7 @@ Partial Public Class Form1
             dataada.SelectCommand = datacmd
             kaocitongjibiaoge.Clear()
             dataada.Fill(kaocitongjibiaoge)
-            wdtdangqiankaoci = kaocitongjibiaoge.Rows(0).Item(4)
+            wdtdangqiankaoci = kaocitongjibiaoge.Rows(0).Item(5)
             wdtdangqiankaoci = wdtdangqiankaoci + 1
             datas.Close()
 
@@ -542,7 +542,6 @@ Partial Public Class Form1
             kaoshichengji.chutimushiLabel.Text = "出题模式:" + chutimoshizhuangtai
             kaoshichengji.Show()
 
-            wdtdangqiankaoci = wdtdangqiankaoci + 1
             datas.Open()
             datacmd.CommandText = "update kaocitongji set 问答试题考次=? where 编号=?"
             datacmd.Parameters.Clear()
@@ -637,10 +636,8 @@ Partial Public Class Form1
                 tiaoguoshitiLabel.Text = "跳过试题"
                 wanchengshitiLabel.Text = "完成试题:"
                 tiaoguoshitishuliang = 0
-                ' These lines reset zhengqueshuliang and cuowushuliang, which are not the
-                ' shitizhengqueshuliang and shiticuowushuliang shown in the window.
-                zhengqueshuliang = 0
-                cuowushuliang = 0
+                shitizhengqueshuliang = 0
+                shiticuowushuliang = 0
                 xianzaishijianTimer1.Enabled = False
                 kaoshijishiTimer1.Enabled = False
                 shitidaanxianshiLabel.Text = "试题答案:"
@@ -678,8 +675,8 @@ Partial Public Class Form1
                 tiaoguoshitiLabel.Text = "跳过试题"
                 wanchengshitiLabel.Text = "完成试题:"
                 tiaoguoshitishuliang = 0
-                zhengqueshuliang = 0
-                cuowushuliang = 0
+                shitizhengqueshuliang = 0
+                shiticuowushuliang = 0
                 xianzaishijianTimer1.Enabled = False
                 kaoshijishiTimer1.Enabled = False
                 shitidaanxianshiLabel.Text = "试题答案:"
@@ -730,8 +727,8 @@ Partial Public Class Form1
                 tiaoguoshitiLabel.Text = "跳过试题"
                 wanchengshitiLabel.Text = "完成试题:"
                 tiaoguoshitishuliang = 0
-                zhengqueshuliang = 0
-                cuowushuliang = 0
+                shitizhengqueshuliang = 0
+                shiticuowushuliang = 0
                 xianzaishijianTimer1.Enabled = False
                 kaoshijishiTimer1.Enabled = False
                 shitidaanxianshiLabel.Text = "试题答案:"
@@ -776,8 +773,8 @@ Partial Public Class Form1
                 tiaoguoshitiLabel.Text = "跳过试题"
                 wanchengshitiLabel.Text = "完成试题:"
                 tiaoguoshitishuliang = 0
-                zhengqueshuliang = 0
-                cuowushuliang = 0
+                shitizhengqueshuliang = 0
+                shiticuowushuliang = 0
                 xianzaishijianTimer1.Enabled = False
                 kaoshijishiTimer1.Enabled = False
                 shitidaanxianshiLabel.Text = "试题答案:"
@@ -810,6 +807,7 @@ Partial Public Class Form1
                 duoxuanCheckBox2.Checked = False
                 duoxuanCheckBox3.Checked = False
                 duoxuanCheckBox4.Checked = False
+                duoxuananniuxzsl = 0
                 xianzaishijianLabel.Text = "现在时间:"
                 shitibianhaoLabel.Text = "试题编号:"
                 tihaoLabel.Text = "试题题号:"
@@ -828,8 +826,8 @@ Partial Public Class Form1
                 tiaoguoshitiLabel.Text = "跳过试题"
                 wanchengshitiLabel.Text = "完成试题:"
                 tiaoguoshitishuliang = 0
-                zhengqueshuliang = 0
-                cuowushuliang = 0
+                shitizhengqueshuliang = 0
+                shiticuowushuliang = 0
                 xianzaishijianTimer1.Enabled = False
                 kaoshijishiTimer1.Enabled = False
                 shitidaanxianshiLabel.Text = "试题答案:"
@@ -856,6 +854,7 @@ Partial Public Class Form1
                 duoxuanCheckBox2.Checked = False
                 duoxuanCheckBox3.Checked = False
                 duoxuanCheckBox4.Checked = False
+                duoxuananniuxzsl = 0
                 xianzaishijianLabel.Text = "现在时间:"
                 shitibianhaoLabel.Text = "试题编号:"
                 tihaoLabel.Text = "试题题号:"
@@ -874,8 +873,8 @@ Partial Public Class Form1
                 tiaoguoshitiLabel.Text = "跳过试题"
                 wanchengshitiLabel.Text = "完成试题:"
                 tiaoguoshitishuliang = 0
-                zhengqueshuliang = 0
-                cuowushuliang = 0
+                shitizhengqueshuliang = 0
+                shiticuowushuliang = 0
                 xianzaishijianTimer1.Enabled = False
                 kaoshijishiTimer1.Enabled = False
                 shitidaanxianshiLabel.Text = "试题答案:"

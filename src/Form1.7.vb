@@ -265,7 +265,7 @@ Partial Public Class Form1
             If shitiliexing = "判断试题" Then
                 '如果试题类型是判断试题
 
-                If suijishitibianhao > (datazhs - 1) Then
+                If suijishitibianhao > (zhuidashuzhi - 1) Then
                     MsgBox("判断题没有试题内容了", , "提示")
                     Exit Sub
                 End If
@@ -294,8 +294,8 @@ Partial Public Class Form1
                 xianshidaanButton.Enabled = True
 
                 ' suijishitibianhao is both the random-mode count and the progress bar value. It
-                ' can reach datazhs on the last allowed skip, so the bar Maximum must be at least
-                ' datazhs or the setter throws.
+                ' can reach zhuidashuzhi on the last allowed skip, so the bar Maximum must be at least
+                ' zhuidashuzhi or the setter throws.
                 suijishitibianhao = suijishitibianhao + 1
                 ' The count is raised after the row is read. The bar therefore shows how many
                 ' random questions have been shown, including this one.
@@ -308,7 +308,7 @@ Partial Public Class Form1
             If shitiliexing = "单选试题" Then
                 '如果试题类型是单选试题
 
-                If suijishitibianhao > (datazhs - 1) Then
+                If suijishitibianhao > (zhuidashuzhi - 1) Then
                     MsgBox("单选题没有试题内容了", , "提示")
                     Exit Sub
                 End If
@@ -370,7 +370,7 @@ Partial Public Class Form1
             If shitiliexing = "多选试题" Then
                 '如果是多选试题
 
-                If suijishitibianhao > (datazhs - 1) Then
+                If suijishitibianhao > (zhuidashuzhi - 1) Then
                     MsgBox("多选题没有试题内容了", , "提示")
                     Exit Sub
                 End If
@@ -431,7 +431,7 @@ Partial Public Class Form1
             If shitiliexing = "名词解释" Then
                 '如果是名词解释试题
 
-                If suijishitibianhao > (datazhs - 1) Then
+                If suijishitibianhao > (zhuidashuzhi - 1) Then
                     MsgBox("名词解释没有试题内容了", , "提示")
                     Exit Sub
                 End If
@@ -483,7 +483,7 @@ Partial Public Class Form1
             If shitiliexing = "问答试题" Then
                 '如果是问答试题
 
-                If suijishitibianhao > (datazhs - 1) Then
+                If suijishitibianhao > (zhuidashuzhi - 1) Then
                     MsgBox("问答试题没有试题内容了", , "提示")
                     Exit Sub
                 End If
@@ -585,10 +585,7 @@ Partial Public Class Form1
 
                 xianzaishijianTimer1.Enabled = True ' 启用时间计算器
 
-                ' The question number comes from row a1, but the title number, content and answer
-                ' come from the random row suijishushuzhi. The shown fields can therefore belong
-                ' to different records.
-                dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                 dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1) '读取试题题号
                 danxuanshitineirong = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2) '读试题内容
                 pdtdaan = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4) '读试题答案
@@ -683,9 +680,7 @@ Partial Public Class Form1
                 Randomize()
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
 
-                ' As in the true/false mistake branch, the number comes from row a1 while the
-                ' other fields come from the random row.
-                dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                 shitibianhaoLabel.Text = "试题编号:" & dstbh '把试题编号显示
                 dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1) '读取单选试题题号
                 tihaoLabel.Text = "试题题号:" & dsth '把试题题号显示
@@ -771,9 +766,7 @@ Partial Public Class Form1
                 Randomize()
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
 
-                ' The number is read from row a1; the title number, content, options and answer
-                ' are read from row suijishushuzhi.
-                dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
+                dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                 shitibianhaoLabel.Text = "试题编号:" & dstbh '把试题编号显示
                 dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1) '读取试题题号
                 tihaoLabel.Text = "试题题号:" & dsth '把试题题号显示
@@ -800,6 +793,11 @@ Partial Public Class Form1
 
         End If
 
+        ' Every branch that moves on ends here, so the next question starts with no option ticked.
+        For Each xuanxiang As CheckBox In New CheckBox() {CheckBox1, CheckBox2, CheckBox3, CheckBox4, duoxuanCheckBox1, duoxuanCheckBox2, duoxuanCheckBox3, duoxuanCheckBox4}
+            xuanxiang.Checked = False
+        Next
+        duoxuananniuxzsl = 0
     End Sub
 
 End Class

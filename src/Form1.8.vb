@@ -58,12 +58,14 @@ Partial Public Class Form1
         tiaoguoshitiLabel.Text = "跳过试题:" '跳过试题:000
         huidazhengqueLabel.Text = "回答正确:"
         huidacuowuLabel.Text = "回答错误:"
+        wanchengshitiLabel.Text = "完成试题:"
         chutimoshiLabel.Text = "出题模式:"
 
         '下面的数据重新计算
-        zhengqueshuliang = 0
-        cuowushuliang = 0
+        shitizhengqueshuliang = 0
+        shiticuowushuliang = 0
         tiaoguoshitishuliang = 0
+        wanchengshitishuliang = 0
         kaishishijian = ""
         tijiaoshijian = ""
 

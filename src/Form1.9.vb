@@ -154,6 +154,7 @@ Partial Public Class Form1
         GroupBox3.Controls.Add(cuotiliebiaoComboBox)
         cuotiliebiaoComboBox.Location = New Point(15, 260)
         cuotiliebiaoComboBox.Size = New Size(70, 20)
+        cuotiliebiaoComboBox.BringToFront()
         ' The items are cleared first so entering this mode again does not repeat the three
         ' entries.
         cuotiliebiaoComboBox.Items.Clear()
@@ -213,6 +214,7 @@ Partial Public Class Form1
         shitidaanxianshiLabel.TabIndex = 1
         shitidaanxianshiLabel.BorderStyle = BorderStyle.None
         shitidaanxianshiLabel.Text = "名词解释参考答案显示:"
+        shitidaanxianshiLabel.BringToFront()
 
 
         ' The connection is opened here, so Fill leaves it open until the Close below.
@@ -274,6 +276,7 @@ Partial Public Class Form1
         shitidaanxianshiLabel.TabIndex = 1
         shitidaanxianshiLabel.BorderStyle = BorderStyle.None
         shitidaanxianshiLabel.Text = "问答试题参考答案显示:"
+        shitidaanxianshiLabel.BringToFront()
 
 
         ' This follows the same load sequence as the term-definition mode, using the essay table.

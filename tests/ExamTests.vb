@@ -55,11 +55,11 @@ Public Class ExamTests
         Assert.Equal("问答试题参考答案显示:", main.shitidaanxianshiLabel.Text)
         Choose("判断错题")
         Assert.Equal("试题总数:2题", main.shitizhongshuLabel.Text)
-        Assert.True(Shown(main.panduancuotizhengqueRadioButton, main.panduancuoticuowuRadioButton))
+        Assert.True(Shown(main.panduancuotizhengqueRadioButton, main.panduancuoticuowuRadioButton, main.shitidaanxianshiLabel))
         Choose("单选错题")
-        Assert.True(Shown(main.danxuanRadioButton1, main.danxuanRadioButton4))
+        Assert.True(Shown(main.danxuanRadioButton1, main.danxuanRadioButton4, main.shitidaanxianshiLabel))
         Choose("多选错题")
-        Assert.True(Shown(main.duoxuanCheckBox1, main.duoxuanCheckBox4, main.duoxuanchutitjan))
+        Assert.True(Shown(main.duoxuanCheckBox1, main.duoxuanCheckBox4, main.duoxuanchutitjan, main.shitidaanxianshiLabel))
         Assert.False(Shown(main.danxuanRadioButton1))
     End Sub
 
@@ -90,6 +90,10 @@ Public Class ExamTests
                 If kind = "多选试题" Then Assert.Matches("^D\d$", main.CheckBox4.Text)
                 logged += 1
                 Assert.Equal(logged, Rows("select * from kaoshijilu").Rows.Count)
+                Using New MessageBoxes
+                    ClickOn(main.tiaoguobentiButton)
+                End Using
+                Assert.Equal("跳过试题:1", main.tiaoguoshitiLabel.Text)
                 ClickOn(main.tuichukaochangButton)
             Next
         Next
@@ -113,6 +117,10 @@ Public Class ExamTests
             ClickOn(main.cuowuRadioButton)
             Assert.Contains("判断题没有试题内容了", boxes.Texts)
         End Using
+        ClickOn(main.tijiaoshijuanButton)
+        ClickOn(main.kaishikaoshiButton)
+        ClickOn(main.zhengqueRadioButton)
+        Assert.Equal("回答正确:1", main.huidazhengqueLabel.Text)
     End Sub
 
     <Fact>
@@ -153,6 +161,7 @@ Public Class ExamTests
         Assert.Equal("多选题2", main.shitineirongLabel.Text)
         ClickOn(main.CheckBox1)
         ClickOn(main.CheckBox2)
+        ClickOn(main.CheckBox3)
         ClickOn(main.tijiaoButton)
         Assert.Equal("回答错误:1", main.huidacuowuLabel.Text)
         Dim wrong As DataRow = Rows("select 试题内容, 试题答案1, 试题答案2, 试题答案3 from duoxiangxuanzhenticuotijilu").Rows.Cast(Of DataRow).Single()
@@ -163,7 +172,14 @@ Public Class ExamTests
             ClickOn(main.CheckBox3)
             ClickOn(main.tijiaoButton)
             Assert.Contains("多项选择题没有试题内容了", boxes.Texts)
+            ClickOn(main.kaishikaoshiButton)
+            ClickOn(main.CheckBox1)
+            ClickOn(main.tiaoguobentiButton)
+            ClickOn(main.CheckBox1)
+            ClickOn(main.CheckBox3)
+            ClickOn(main.tijiaoButton)
         End Using
+        Assert.Equal("回答正确:1", main.huidazhengqueLabel.Text)
     End Sub
 
     <Fact>
@@ -210,8 +226,9 @@ Public Class ExamTests
                 ClickOn(main.tiaoguobentiButton)
                 Assert.Contains(kind & "没有试题内容了", boxes.Texts)
             End Using
-            ClickOn(main.tuichukaochangButton)
+            ClickOn(main.tijiaoshijuanButton)
         Next
+        Assert.Equal({"1|1"}, Values("select 名词解释考次||'|'||问答试题考次 from kaocitongji"))
     End Sub
 
     ''' <summary>Starts a review in the given order; returns the question on screen, which must be a recorded one.</summary>
@@ -220,6 +237,7 @@ Public Class ExamTests
         Order(random)
         ClickOn(main.kaishikaoshiButton)
         Assert.Contains(main.shitineirongLabel.Text, {"判断题2", "判断题3", "单选题2", "单选题3", "多选题2", "多选题3"})
+        Assert.Equal("试题编号:" & (Val(main.shitineirongLabel.Text.Last()) - 1), main.shitibianhaoLabel.Text)
         Return main.shitineirongLabel.Text
     End Function
 
@@ -228,16 +246,19 @@ Public Class ExamTests
         Open()
         SeedWrongQuestions()
         Assert.Equal("判断题2", StartReview("判断错题", False))
+        ClickOn(main.xianshidaanButton)
+        Assert.Equal("试题答案:错误", main.shitidaanxianshiLabel.Text)
         ClickOn(main.panduancuoticuowuRadioButton)
         Assert.Equal("回答正确:1", main.huidazhengqueLabel.Text)
         Assert.Equal("回答错误:", main.huidacuowuLabel.Text)
         Assert.Equal("判断题3", main.shitineirongLabel.Text)
         Using boxes As New MessageBoxes
             ClickOn(main.panduancuoticuowuRadioButton)
-            Assert.Equal(1, cuowushuliang)
             Assert.Contains("判断错题没有试题内容了", boxes.Texts)
         End Using
-        ClickOn(main.tuichukaochangButton)
+        ClickOn(main.tijiaoshijuanButton)
+        Dim score As kaoshichengji = Global.教育考试复习助理.My.MyProject.Forms.kaoshichengji
+        Assert.Equal({"正确试题:1", "错误试题:1"}, {score.zhengqueshitiLabel.Text, score.cuowushitiLabel.Text})
         Dim question As String = StartReview("判断错题", True)
         ClickOn(If(question = "判断题2", main.panduancuoticuowuRadioButton, main.panduancuotizhengqueRadioButton))
         Assert.Equal("回答正确:1", main.huidazhengqueLabel.Text)
@@ -268,16 +289,20 @@ Public Class ExamTests
         Assert.Equal("多选题2", StartReview("多选错题", False))
         Assert.Equal("A2", main.duoxuanCheckBox1.Text)
         ClickOn(main.duoxuanCheckBox1)
+        ClickOn(main.duoxuanCheckBox2)
         ClickOn(main.duoxuanCheckBox3)
         ClickOn(main.duoxuanchutitjan)
-        Assert.Equal("回答正确:1", main.huidazhengqueLabel.Text)
+        Assert.Equal("回答错误:1", main.huidacuowuLabel.Text)
         Assert.Equal("多选题3", main.shitineirongLabel.Text)
+        ClickOn(main.duoxuanCheckBox1)
+        ClickOn(main.duoxuanCheckBox3)
         Using boxes As New MessageBoxes
-            ClickOn(main.duoxuanCheckBox2)
             ClickOn(main.duoxuanchutitjan)
-            Assert.Equal(1, shiticuowushuliang)
+            Assert.Contains("多选错题没有试题内容了", boxes.Texts)
         End Using
+        Assert.True(shitizhengque)
         ClickOn(main.tuichukaochangButton)
+        shitizhengque = False
         Dim question As String = StartReview("多选错题", True)
         Assert.Equal("A" & question.Last(), main.duoxuanCheckBox1.Text)
         ClickOn(main.duoxuanCheckBox1)
@@ -285,7 +310,7 @@ Public Class ExamTests
         Using boxes As New MessageBoxes
             ClickOn(main.duoxuanchutitjan)
         End Using
-        Assert.Equal(2, shitizhengqueshuliang)
+        Assert.True(shitizhengque)
     End Sub
 
     <Fact>
@@ -310,6 +335,9 @@ Public Class ExamTests
         Assert.Equal("跳过试题:1", score.tiaoguoshitiLabel.Text)
         Assert.Equal({"1"}, Values("select 判断试题考次 from kaocitongji"))
         Assert.Equal({"1|1|1|判断试题"}, Values("select 当前考次||'|'||正确试题||'|'||跳过试题||'|'||试题类型 from kaoshichengjijilu"))
+        Using New MessageBoxes
+            ClickOn(main.tijiaoshijuanButton)
+        End Using
 
         ClickOn(main.kaishikaoshiButton)
         ClickOn(main.zantingkaoshiButton)
@@ -318,9 +346,12 @@ Public Class ExamTests
         Assert.Equal(2, Rows("select * from kaoshichengjijilu").Rows.Count)
 
         ClickOn(main.kaishikaoshiButton)
+        ClickOn(main.zhengqueRadioButton)
         ClickOn(main.tuichukaochangButton)
         Assert.Equal("", main.shitineirongLabel.Text)
-        Assert.True(main.kaishikaoshiButton.Enabled)
+        ClickOn(main.kaishikaoshiButton)
+        ClickOn(main.zhengqueRadioButton)
+        Assert.Equal({"回答正确:1", "完成试题:1"}, {main.huidazhengqueLabel.Text, main.wanchengshitiLabel.Text})
     End Sub
 
     <Fact>
