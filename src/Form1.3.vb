@@ -141,9 +141,9 @@ Partial Public Class Form1
         End If
         If daoshutishudata.Rows.Count <> 0 Then
             shijiangeshi = daoshutishudata.Rows(0)(2)
-            ' DateDiff with "d" counts day boundaries from now until the stored exam date. It
+            ' DateDiff with "d" counts the days from today's date until the stored exam date. It
             ' gives 0 on the exam day and a negative number after it.
-            tianshuxianshiLabel.Text = (DateDiff("d", Now, shijiangeshi))
+            tianshuxianshiLabel.Text = (DateDiff("d", Today, shijiangeshi))
             datas.Close()
         End If
 
@@ -246,11 +246,7 @@ Partial Public Class Form1
             datas.Close()
             guangaojilu = guanggaojiludata.Rows(0)(1).ToString()
             ' The stored day of the month is the only key, so the promotion is skipped whenever
-            ' today's day number matches, even in a different month. This early exit also skips
-            ' loading the session counters below.
-            If guangaojilu = System.DateTime.Now.Date.Day Then
-                Exit Sub
-            End If
+            ' today's day number matches, even in a different month.
             If guangaojilu <> System.DateTime.Now.Date.Day Then
                 guanggaoqidongjsmiao = 10
                 guanggaoqidongjs.Enabled = True

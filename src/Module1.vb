@@ -20,8 +20,8 @@ Module Module1
 
     Public a1, suijishushuzhi, suijishitibianhao, dstbh, dsth, cuotitihao, cuotibianhao, cuotijiluzhs As Integer
     Public zhuixiaoshuzhi, zhuidashuzhi, dangqianxuandinghang, daanshuliang, xuanzhongzhengqueshuliang, duoxuananniuxzsl As Integer
-    Public panduanshitizhs, danxuanshitizhs, duoxuanshitizhs, mingcijieshizhs, wendashitizhs, tikuzhs, datazhs As Integer
-    Public zhengqueshuliang, cuowushuliang, tiaoguoshitishuliang, wanchengshitishuliang, shitizhengqueshuliang, shiticuowushuliang As Integer
+    Public panduanshitizhs, danxuanshitizhs, duoxuanshitizhs, mingcijieshizhs, wendashitizhs, tikuzhs As Integer
+    Public tiaoguoshitishuliang, wanchengshitishuliang, shitizhengqueshuliang, shiticuowushuliang As Integer
     Public kaoshijilubianhao, kaoshijiluzhongshu, shiyongjilubianhao, shiyongjiluzhongshu, chengjitongjibianhao, chengjitongjishujuzhongshu, kaocitongji As Integer
     Public dangqiankaoci, pdtdangqiankaoci, danxtdangqiankaoci, duoxtdangqiankaoci, mcjsdangqiankaoci, wdtdangqiankaoci As Integer
     Public kaoshijishishi, kaoshijishifen, kaoshijishimiao, zihaoshezhibianhao, zihaoshezhizihao As Integer

@@ -42,6 +42,9 @@ Public Class chengjitongji
         datas.Close()  '再关闭连接
 
         chengjitongjiListView.Items.Clear()  ' 清除试题列表里面的所有条目
+        ' The record's values are the loop's own, so the exam screen keeps its kind, mode, times and counts.
+        Dim a1, dangqiankaoci, zhengqueshuliang, cuowushuliang, tiaoguoshitishuliang, datazhs As Integer
+        Dim kaishishijian, tijiaoshijian, shitiliexing, chutimoshizhuangtai As String
         For a1 = 0 To chengjitongjishujuzhongshu - 1 Step 1
             chengjitongjibianhao = chengjitongjibiaoge.Rows(a1).Item(0)
             dangqiankaoci = chengjitongjibiaoge.Rows(a1).Item(1)
@@ -98,8 +101,8 @@ Public Class chengjitongji
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' Only the true/false count (column 1) decides whether there is anything to reset.
-        If kaocitongjibiaoge.Rows(0).Item(1).ToString = 0 Then
+        ' There is nothing to reset only when all five counts (columns 1 to 5) are 0.
+        If Enumerable.Range(1, 5).All(Function(lie) kaocitongjibiaoge.Rows(0).Item(lie).ToString = 0) Then
             MsgBox("没有任何考次记录", , "友情提示")
             Exit Sub
         End If

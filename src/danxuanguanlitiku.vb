@@ -34,12 +34,12 @@ Public Class danxuanguanlitiku
         shitishuliangLabel.Text = "试题数量:" & danxuanshitizhs & "题"
 
 
-        ' With an empty table nothing below runs, so the list is not filled and the overall total
+        ' With an empty table nothing below runs, so the list stays empty and the overall total
         ' is not computed.
+        danxuanListView.Items.Clear()
         If danxuanshitizhs = 0 Then
             Exit Sub
         End If
-        danxuanListView.Items.Clear()
 
 
         ' Rows are added in table order, so the list index equals the databiaoge row index.

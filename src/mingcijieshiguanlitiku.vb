@@ -481,12 +481,12 @@ wwwwxxxx:
         datas.Close()
 
         shitishuliangLabel.Text = "试题数量:" & mingcijieshizhs & "题"
-        ' With no rows, the list keeps the four blank items the designer adds, and the totals
-        ' below are not computed. The total label then keeps its designer text.
+        ' With no rows, the list is left empty and the totals below are not computed. The total
+        ' label then keeps its designer text.
+        mingcijieshiListView.Items.Clear()
         If mingcijieshizhs = 0 Then Return
 
         '试题表加载到列表框
-        mingcijieshiListView.Items.Clear()
         For a1 = 0 To mingcijieshizhs - 1 Step 1
             dstbh = databiaoge.Rows(a1).Item(0)
             dsth = databiaoge.Rows(a1).Item(1)

@@ -18,10 +18,10 @@ Public Class panduanguanliku
 
         '///////////////////////////////////////////
         '读取所有判断试题内容,显示到listview
-        If panduanshitizhs = 0 Then Exit Sub
-        ' The sub has already returned if the table is empty. In that case the list keeps its
-        ' designer placeholder items and the bank total is not loaded.
         panduanListView.Items.Clear()
+        If panduanshitizhs = 0 Then Exit Sub
+        ' The sub has already returned if the table is empty. In that case the list is left empty
+        ' and the bank total is not loaded.
         For a1 = 0 To panduanshitizhs - 1
             dstbh = databiaoge.Rows(a1)(0)
             dsth = databiaoge.Rows(a1)(1)

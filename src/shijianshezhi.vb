@@ -36,7 +36,7 @@ Public Class shijianshezhi
             jiaoyukaoshimingchengTextBox.Text = jiaoyukaoshimingcheng
             shijiangeshi = databiaoge.Rows(0).Item(2)
             jiaoyukaomingchengLabel.Text = "教育考试名称:" & jiaoyukaoshimingcheng
-            julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Now, shijiangeshi)
+            julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Today, shijiangeshi)
 
             datalianjie.Close()
         End If
@@ -70,13 +70,13 @@ Public Class shijianshezhi
                 ' 9 end in ".6.9". Button1 saves this string as 教育考试时间.
                 shijiangeshi = dangqiannian & "." & dangqianye & "." & dangqianri
                 julikaoshishijianLabel.Text = "距离考试时间:"
-                julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Now, shijiangeshi)
+                julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Today, shijiangeshi)
             End If
             If dangqianri > Now.Day Then
                 xuandingkaoshishijianLabel.Text = "选定考试时间:" & dangqiannian & "年" & dangqianye & "月" & dangqianri & "日"
                 shijiangeshi = dangqiannian & "." & dangqianye & "." & dangqianri
                 julikaoshishijianLabel.Text = "距离考试时间:"
-                julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Now, shijiangeshi)
+                julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Today, shijiangeshi)
             End If
         End If
 
@@ -85,13 +85,13 @@ Public Class shijianshezhi
                 xuandingkaoshishijianLabel.Text = "选定考试时间:" & dangqiannian & "年" & dangqianye & "月" & dangqianri & "日"
                 shijiangeshi = dangqiannian & "." & dangqianye & "." & dangqianri
                 julikaoshishijianLabel.Text = "距离考试时间:"
-                julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Now, shijiangeshi)
+                julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Today, shijiangeshi)
             End If
             If dangqianri < Now.Day Then
                 xuandingkaoshishijianLabel.Text = "选定考试时间:" & dangqiannian & "年" & dangqianye & "月" & dangqianri & "日"
                 shijiangeshi = dangqiannian & "." & dangqianye & "." & dangqianri
                 julikaoshishijianLabel.Text = "距离考试时间:"
-                julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Now, shijiangeshi)
+                julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Today, shijiangeshi)
             End If
         End If
 
@@ -100,12 +100,12 @@ Public Class shijianshezhi
             If dangqianye < Now.Month Then
                 xuandingkaoshishijianLabel.Text = "选定考试时间:" & dangqiannian & "年" & dangqianye & "月" & dangqianri & "日"
                 shijiangeshi = dangqiannian & "." & dangqianye & "." & dangqianri
-                julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Now, shijiangeshi)
+                julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Today, shijiangeshi)
             End If
             If dangqianri < Now.Day Then
                 xuandingkaoshishijianLabel.Text = "选定考试时间:" & dangqiannian & "年" & dangqianye & "月" & dangqianri & "日"
                 shijiangeshi = dangqiannian & "." & dangqianye & "." & dangqianri
-                julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Now, shijiangeshi)
+                julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Today, shijiangeshi)
             End If
         End If
     End Sub
@@ -152,7 +152,7 @@ Public Class shijianshezhi
         jiaoyukaoshimingcheng = databiaoge.Rows(0).Item(1)
         ' DateDiff with "d" counts midnights crossed and ignores the time of day. From the 1st at
         ' 23:00 to the 9th of the same month it gives 8.
-        shengyutian = DateDiff("d", Now, databiaoge.Rows(0).Item(2))
+        shengyutian = DateDiff("d", Today, databiaoge.Rows(0).Item(2))
         jiaoyukaomingchengLabel.Text = "教育考试名称:" & jiaoyukaoshimingcheng
         julikaoshishijianLabel.Text = "距离考试时间:" & shengyutian
         ' Pushes the new countdown to the main window as well.

@@ -417,10 +417,10 @@ Public Class wendashitiguanlitiku
         shitishuliangLabel.Text = "试题数量:" & wendashitizhs & "题"
         ' With an empty bank this returns before filling the list and before the bank totals, so
         ' tikuzhongliangLabel keeps its designer text.
+        wendashitiListView.Items.Clear()
         If wendashitizhs = 0 Then
             Exit Sub
         End If
-        wendashitiListView.Items.Clear()
         For a1 = 0 To wendashitizhs - 1
             dstbh = databiaoge.Rows(a1).Item(0)
             dsth = databiaoge.Rows(a1).Item(1)

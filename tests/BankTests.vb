@@ -20,7 +20,8 @@ Public Class BankTests
         SeedQuestions()
         Dim main As Form1 = MainWindow()
         main.Show()
-        CType(GetType(Form1).GetProperty(menu, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main), MenuItem).PerformClick()
+        Dim openBank = Sub() CType(GetType(Form1).GetProperty(menu, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main), MenuItem).PerformClick()
+        openBank()
         Dim bank As Form = Application.OpenForms(formName)
         Dim find = Function(name As String) bank.Controls.Find(name, True).Single()
         Dim list As ListView = CType(find(listName), ListView)
@@ -84,6 +85,8 @@ Public Class BankTests
         Assert.Equal(0, list.Items.Count)
         ClickOn(buttons(5))
         Assert.True(bank.IsDisposed)
+        openBank()
+        Assert.Equal(0, CType(Application.OpenForms(formName).Controls.Find(listName, True).Single(), ListView).Items.Count)
     End Sub
 
     <Fact>

@@ -22,12 +22,15 @@ Public Class RecordTests
     Public Sub Scores_ListTheExamAndTheCounts_DeletingEmptiesThem()
         Open()
         TakeAnExam()
+        ClickOn(main.danxuanshitiButton)
         main.MenuItem16.PerformClick()
         Dim scores As chengjitongji = Global.教育考试复习助理.My.MyProject.Forms.chengjitongji
         Assert.Equal(1, scores.chengjitongjiListView.Items.Count)
         Assert.Equal("判断试题", scores.chengjitongjiListView.Items(0).SubItems(8).Text)
         Assert.Equal("判断试题考次:1", scores.panduanshitikaociLabel.Text)
         Assert.Equal("单选试题考次:0", scores.danxuanshitikaociLabel.Text)
+        ClickOn(main.kaishikaoshiButton)
+        Assert.Equal("开始单选试题考试", Values("select 记录事件 from kaoshijilu order by 编号").Last())
         Using boxes As New MessageBoxes
             ClickOn(scores.Button1)
             ClickOn(scores.Button1)
@@ -39,6 +42,13 @@ Public Class RecordTests
         Assert.Empty(Values("select * from kaoshichengjijilu"))
         Assert.Equal("判断试题考次:0", scores.panduanshitikaociLabel.Text)
         Assert.Equal({"0"}, Values("select 判断试题考次 from kaocitongji"))
+        Exec("update kaocitongji set 问答试题考次=1")
+        scores.Close()
+        main.MenuItem16.PerformClick()
+        Using boxes As New MessageBoxes
+            ClickOn(Global.教育考试复习助理.My.MyProject.Forms.chengjitongji.Button2)
+            Assert.Equal({"您确定要全部删除考次记录吗？将不可恢复", "删除完毕"}, boxes.Texts)
+        End Using
     End Sub
 
     <Fact>
@@ -73,7 +83,7 @@ Public Class RecordTests
         main.MenuItem5.PerformClick()
         Dim plan As shijianshezhi = Global.教育考试复习助理.My.MyProject.Forms.shijianshezhi
         Dim examDay As Date = Date.Today.AddYears(1).AddDays(-1)
-        Dim daysLeft As Long = DateDiff("d", Now, examDay)
+        Dim daysLeft As Integer = (examDay - Date.Today).Days
         plan.DateTimePicker1.Value = examDay
         Assert.Equal("距离考试时间:" & daysLeft, plan.julikaoshishijianLabel.Text)
         plan.jiaoyukaoshimingchengTextBox.Text = ""
@@ -87,6 +97,10 @@ Public Class RecordTests
         Assert.Equal(1, Rows("select * from daoshutianshu").Rows.Count)
         Assert.Equal(CStr(daysLeft), main.tianshuxianshiLabel.Text)
         Assert.Equal("教师资格考试", main.jiaoyukaomingchengLabel.Text)
+        main.Close()
+        main = MainWindow()
+        main.Show()
+        Assert.Equal(CStr(daysLeft), main.tianshuxianshiLabel.Text)
         ClickOn(plan.Button2)
         Assert.Equal("", plan.jiaoyukaoshimingchengTextBox.Text)
         Using New MessageBoxes
@@ -131,9 +145,11 @@ Public Class RecordTests
         Pump(2500)
         Assert.Equal({"http://www.2345.com/?kAFFILIATE_ID"}, File.ReadAllLines("xdg-open.log"))
         Assert.Equal({CStr(Date.Now.Day)}, Values("select 日期 from guanggaojilu"))
+        Exec("update kaocitongji set 判断试题考次=3")
         main.Close()
         main = MainWindow()
         main.Show()
         Assert.False(main.guanggaoqidongjs.Enabled)
+        Assert.Equal(3, pdtdangqiankaoci)
     End Sub
 End Class
