@@ -139,6 +139,7 @@ Partial Public Class Form1
                 tiaoguoshitishuliang = 0
                 shitizhengqueshuliang = 0
                 shiticuowushuliang = 0
+                wanchengshitishuliang = 0
                 CheckBox1.Text = "多选一"
                 CheckBox2.Text = "多选二"
                 CheckBox3.Text = "多选三"
@@ -293,6 +294,7 @@ Partial Public Class Form1
                 tiaoguoshitishuliang = 0
                 shitizhengqueshuliang = 0
                 shiticuowushuliang = 0
+                wanchengshitishuliang = 0
                 CheckBox1.Text = "多选一"
                 CheckBox2.Text = "多选二"
                 CheckBox3.Text = "多选三"

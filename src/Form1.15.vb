@@ -101,6 +101,7 @@ Partial Public Class Form1
         tiaoguoshitishuliang = 0
         shitizhengqueshuliang = 0
         shiticuowushuliang = 0
+        wanchengshitishuliang = 0
         duoxuanCheckBox1.Text = "错题多选一"
         duoxuanCheckBox2.Text = "错题多选二"
         duoxuanCheckBox3.Text = "错题多选三"
@@ -190,6 +191,7 @@ Partial Public Class Form1
         tiaoguoshitishuliang = 0
         shitizhengqueshuliang = 0
         shiticuowushuliang = 0
+        wanchengshitishuliang = 0
         duoxuanCheckBox1.Text = "错题多选一"
         duoxuanCheckBox2.Text = "错题多选二"
         duoxuanCheckBox3.Text = "错题多选三"

@@ -638,6 +638,7 @@ Partial Public Class Form1
                 tiaoguoshitishuliang = 0
                 shitizhengqueshuliang = 0
                 shiticuowushuliang = 0
+                wanchengshitishuliang = 0
                 xianzaishijianTimer1.Enabled = False
                 kaoshijishiTimer1.Enabled = False
                 shitidaanxianshiLabel.Text = "试题答案:"
@@ -677,6 +678,7 @@ Partial Public Class Form1
                 tiaoguoshitishuliang = 0
                 shitizhengqueshuliang = 0
                 shiticuowushuliang = 0
+                wanchengshitishuliang = 0
                 xianzaishijianTimer1.Enabled = False
                 kaoshijishiTimer1.Enabled = False
                 shitidaanxianshiLabel.Text = "试题答案:"
@@ -729,6 +731,7 @@ Partial Public Class Form1
                 tiaoguoshitishuliang = 0
                 shitizhengqueshuliang = 0
                 shiticuowushuliang = 0
+                wanchengshitishuliang = 0
                 xianzaishijianTimer1.Enabled = False
                 kaoshijishiTimer1.Enabled = False
                 shitidaanxianshiLabel.Text = "试题答案:"
@@ -775,6 +778,7 @@ Partial Public Class Form1
                 tiaoguoshitishuliang = 0
                 shitizhengqueshuliang = 0
                 shiticuowushuliang = 0
+                wanchengshitishuliang = 0
                 xianzaishijianTimer1.Enabled = False
                 kaoshijishiTimer1.Enabled = False
                 shitidaanxianshiLabel.Text = "试题答案:"
@@ -828,6 +832,7 @@ Partial Public Class Form1
                 tiaoguoshitishuliang = 0
                 shitizhengqueshuliang = 0
                 shiticuowushuliang = 0
+                wanchengshitishuliang = 0
                 xianzaishijianTimer1.Enabled = False
                 kaoshijishiTimer1.Enabled = False
                 shitidaanxianshiLabel.Text = "试题答案:"
@@ -875,6 +880,7 @@ Partial Public Class Form1
                 tiaoguoshitishuliang = 0
                 shitizhengqueshuliang = 0
                 shiticuowushuliang = 0
+                wanchengshitishuliang = 0
                 xianzaishijianTimer1.Enabled = False
                 kaoshijishiTimer1.Enabled = False
                 shitidaanxianshiLabel.Text = "试题答案:"

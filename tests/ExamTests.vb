@@ -261,7 +261,7 @@ Public Class ExamTests
         Assert.Equal({"正确试题:1", "错误试题:1"}, {score.zhengqueshitiLabel.Text, score.cuowushitiLabel.Text})
         Dim question As String = StartReview("判断错题", True)
         ClickOn(If(question = "判断题2", main.panduancuoticuowuRadioButton, main.panduancuotizhengqueRadioButton))
-        Assert.Equal("回答正确:1", main.huidazhengqueLabel.Text)
+        Assert.Equal({"回答正确:1", "完成试题:1"}, {main.huidazhengqueLabel.Text, main.wanchengshitiLabel.Text})
     End Sub
 
     <Fact>
