@@ -5,9 +5,9 @@ Partial Public Class Form1
     ''' <summary>
     ''' Grades the current multiple-choice question and advances the session. A question counts as
     ''' right when the number of matched options and the number ticked both equal the answer count
-    ''' stored in column 11 of the row. For example, if column 11 holds 2 and checkboxes 1 and 3 match columns 7 and 9, then 2
-    ''' = 2 and the answer is right. Row columns are used as 0 id, 1 question number, 2 text, 3 to 6
-    ''' options, 7 to 10 answers, and 11 answer count.
+    ''' stored in column 11 of the row. For example, if column 11 holds 2 and checkboxes 1 and 3 are
+    ''' ticked and match columns 7 and 9, then 2 = 2 and the answer is right. Row columns are used as
+    ''' 0 id, 1 question number, 2 text, 3 to 6 options, 7 to 10 answers, and 11 answer count.
     ''' </summary>
     Private Sub tijiaoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tijiaoButton.Click
         ' An enabled start button means no session is running. Submitting is refused until a

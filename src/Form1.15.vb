@@ -65,8 +65,9 @@ Partial Public Class Form1
       End If
     Next si
     ' The answer is correct when the number of matching ticked options and the number ticked both
-    ' equal the number of non-empty answer columns. For example, 2 answers and options 1 and 3 ticked and matching give 2 = 2.
-    ' Every path below unticks the boxes, so the ticked count starts again from 0.
+    ' equal the number of non-empty answer columns. For example, 2 answers and options 1 and 3
+    ' ticked and matching give 2 = 2. Every path below unticks the boxes, so the ticked count
+    ' starts again from 0.
     Dim duile As Boolean = xuanzhongzhengqueshuliang = daanshuliang And duoxuananniuxzsl = daanshuliang
     duoxuananniuxzsl = 0
     If duile Then

@@ -42,7 +42,8 @@ Public Class chengjitongji
         datas.Close()  '再关闭连接
 
         chengjitongjiListView.Items.Clear()  ' 清除试题列表里面的所有条目
-        ' The record's values are the loop's own, so the exam screen keeps its kind, mode, times and counts.
+        ' The record's values are the loop's own, so the exam screen keeps its kind, mode, times and
+        ' counts.
         Dim a1, dangqiankaoci, zhengqueshuliang, cuowushuliang, tiaoguoshitishuliang, datazhs As Integer
         Dim kaishishijian, tijiaoshijian, shitiliexing, chutimoshizhuangtai As String
         For a1 = 0 To chengjitongjishujuzhongshu - 1 Step 1
