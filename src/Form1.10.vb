@@ -167,9 +167,9 @@ Partial Public Class Form1
             shitizhongshuLabel.Text = "试题总数:" & cuotijiluzhs & "题"
             datas.Close()
 
-            ' The review range runs from 1 to the record count; with no records the upper bound is
+            ' The review rows run from 0 to the record count - 1; with no records the upper bound is
             ' 0.
-            zhuixiaoshuzhi = 1
+            zhuixiaoshuzhi = 0
             zhuidashuzhi = cuotijiluzhs
             jindutiaoProgressBar1.Minimum = 0
             ' With an empty table the bar's range collapses to 0..0.
@@ -234,7 +234,7 @@ Partial Public Class Form1
             shitizhongshuLabel.Text = "试题总数:" & cuotijiluzhs & "题"
             datas.Close()
 
-            zhuixiaoshuzhi = 1
+            zhuixiaoshuzhi = 0
             zhuidashuzhi = cuotijiluzhs
             jindutiaoProgressBar1.Minimum = 0
             jindutiaoProgressBar1.Maximum = cuotijiluzhs
@@ -316,7 +316,7 @@ Partial Public Class Form1
             shitizhongshuLabel.Text = "试题总数:" & cuotijiluzhs & "题"
             datas.Close()
 
-            zhuixiaoshuzhi = 1
+            zhuixiaoshuzhi = 0
             zhuidashuzhi = cuotijiluzhs
             jindutiaoProgressBar1.Minimum = 0
             jindutiaoProgressBar1.Maximum = cuotijiluzhs

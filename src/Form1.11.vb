@@ -117,7 +117,7 @@ Partial Public Class Form1
             a1 = a1 + 1
             ' After the last question, the form is returned to its pre-session state. The start
             ' button is enabled again, so the guard at the top blocks further submits until a new
-            ' session begins.
+            ' session begins. The right, wrong and done counts stay for 提交试卷.
             If a1 > duoxuanshitizhs - 1 Then
                 MsgBox("多项选择题没有试题内容了", 0, "提示")
                 xianzaishijianLabel.Text = "现在时间:"
@@ -137,9 +137,6 @@ Partial Public Class Form1
                 tiaoguoshitiLabel.Text = "跳过试题"
                 wanchengshitiLabel.Text = "完成试题:"
                 tiaoguoshitishuliang = 0
-                shitizhengqueshuliang = 0
-                shiticuowushuliang = 0
-                wanchengshitishuliang = 0
                 CheckBox1.Text = "多选一"
                 CheckBox2.Text = "多选二"
                 CheckBox3.Text = "多选三"
@@ -292,9 +289,6 @@ Partial Public Class Form1
                 tiaoguoshitiLabel.Text = "跳过试题"
                 wanchengshitiLabel.Text = "完成试题:"
                 tiaoguoshitishuliang = 0
-                shitizhengqueshuliang = 0
-                shiticuowushuliang = 0
-                wanchengshitishuliang = 0
                 CheckBox1.Text = "多选一"
                 CheckBox2.Text = "多选二"
                 CheckBox3.Text = "多选三"

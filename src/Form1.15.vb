@@ -79,8 +79,8 @@ Partial Public Class Form1
       a1 = a1 + 1
       '单选初题没有试题内容
       If a1 > cuotijiluzhs - 1 Then
-        ' End of the rows: restore placeholder texts, zero the counters, stop both timers and
-        ' re-enable start, so a new test can begin.
+        ' End of the rows: restore placeholder texts, zero the skip count, stop both timers and
+        ' re-enable start, so a new test can begin. The other counts stay for 提交试卷.
         MsgBox("多选错题没有试题内容了", vbOKOnly, "提示")
         xianzaishijianLabel.Text = "现在时间:"
         shitibianhaoLabel.Text = "试题编号:"
@@ -100,9 +100,6 @@ Partial Public Class Form1
         tiaoguoshitiLabel.Text = "跳过试题"
         wanchengshitiLabel.Text = "完成试题:"
         tiaoguoshitishuliang = 0
-        shitizhengqueshuliang = 0
-        shiticuowushuliang = 0
-        wanchengshitishuliang = 0
         duoxuanCheckBox1.Text = "错题多选一"
         duoxuanCheckBox2.Text = "错题多选二"
         duoxuanCheckBox3.Text = "错题多选三"
@@ -190,9 +187,6 @@ Partial Public Class Form1
         tiaoguoshitiLabel.Text = "跳过试题"
         wanchengshitiLabel.Text = "完成试题:"
         tiaoguoshitishuliang = 0
-        shitizhengqueshuliang = 0
-        shiticuowushuliang = 0
-        wanchengshitishuliang = 0
         duoxuanCheckBox1.Text = "错题多选一"
         duoxuanCheckBox2.Text = "错题多选二"
         duoxuanCheckBox3.Text = "错题多选三"

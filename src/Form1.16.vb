@@ -46,7 +46,7 @@ Partial Public Class Form1
         databiaoge.Reset()
         dataada.Fill(databiaoge)
         datas.Close()
-        zhuixiaoshuzhi = 1
+        zhuixiaoshuzhi = 0
         zhuidashuzhi = databiaoge.Rows.Count
         shitizhongshuLabel.Text = "试题总数:" & zhuidashuzhi & "题"
         jindutiaoProgressBar1.Minimum = 0
@@ -117,14 +117,16 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Submits the paper: the exam is scored and ended as 停止考试 does, only while it runs.
+    ''' Submits the paper: the exam is scored and ended as 暂停考试 then 停止考试 do, only while it
+    ''' runs or has answers not yet scored.
     ''' </summary>
     Private Sub tijiaoshijuanButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tijiaoshijuanButton.Click
-        If kaishikaoshiButton.Enabled Then
+        If kaishikaoshiButton.Enabled And wanchengshitishuliang = 0 Then
             MsgBox("请先开始考试", , "提示")
             Exit Sub
         End If
         tingzhikaoshiButton_Click(sender, e)
+        zantingkaoshiButton.Enabled = False
     End Sub
 
     ''' <summary>

@@ -41,9 +41,9 @@ Partial Public Class Form1
         shitizhongshuLabel.Text = "试题总数:" & panduanshitizhs & "题"
         datas.Close()
 
-        ' The question range runs from 1 to the true/false total. With an empty table the progress
+        ' The question rows run from 0 to the true/false total - 1. With an empty table the progress
         ' bar maximum is 0.
-        zhuixiaoshuzhi = 1
+        zhuixiaoshuzhi = 0
         zhuidashuzhi = panduanshitizhs
         jindutiaoProgressBar1.Minimum = 0
         jindutiaoProgressBar1.Maximum = panduanshitizhs

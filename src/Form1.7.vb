@@ -276,10 +276,11 @@ Partial Public Class Form1
                 '产生一个随机数,为下标变量.随机数是介于1,和最后一行之间的.
                 Randomize()
                 ' Rnd returns values from 0 up to but not including 1, and Int truncates down. The
-                ' row index therefore runs from zhuixiaoshuzhi to zhuidashuzhi - 1. With 1 and 10,
-                ' rows 1 through 9 can be drawn and row 10 never is. Each draw is independent, so
+                ' row index therefore runs from zhuixiaoshuzhi to zhuidashuzhi - 1. With 0 and 10,
+                ' rows 0 through 9 can be drawn and row 10 never is. Each draw is independent, so
                 ' the same row can come up more than once.
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
+                a1 = suijishushuzhi
 
 
                 ' The row is drawn fresh on each skip. Nothing here records which rows were
@@ -318,6 +319,7 @@ Partial Public Class Form1
                 '产生一个随机数,为下标变量.随机数是介于第1行,和最后一行之间的.
                 Randomize()
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
+                a1 = suijishushuzhi
 
                 xianzaishijianTimer1.Enabled = True ' 启用时间计算器
 
@@ -380,6 +382,7 @@ Partial Public Class Form1
                 '产生一个随机数,为下标变量.随机数是介于第1行,和最后一行之间的.
                 Randomize()
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
+                a1 = suijishushuzhi
 
                 xianzaishijianTimer1.Enabled = True ' 启用时间计算器
 
@@ -536,7 +539,7 @@ Partial Public Class Form1
 
         ' The mistake-set branches sit outside the mode blocks and read from cuotiguanlishujujilu,
         ' bounded by cuotijiluzhs. In both modes a1 advances one row per skip; random mode
-        ' additionally draws a row index.
+        ' additionally draws a row index, which 多选错题 keeps in a1.
         If shitiliexing = "判断错题" Then
             If chutimoshizhuangtai = "顺序模式" Then
                 a1 = a1 + 1
@@ -713,12 +716,12 @@ Partial Public Class Form1
 
         If shitiliexing = "多选错题" Then
             If chutimoshizhuangtai = "顺序模式" Then
-                a1 = a1 + 1
                 '如果是多选试题
-                If a1 > (cuotijiluzhs - 1) Then
+                If a1 + 1 > (cuotijiluzhs - 1) Then
                     MsgBox("错题模式多选题没有试题内容了", , "提示")
                     Exit Sub
                 End If
+                a1 = a1 + 1
 
                 tiaoguoshitishuliang = tiaoguoshitishuliang + 1
                 tiaoguoshitiLabel.Text = "跳过试题:" & tiaoguoshitishuliang
@@ -752,9 +755,8 @@ Partial Public Class Form1
                 shitidaanxianshiLabel.Text = "试题答案:"
             End If
             If chutimoshizhuangtai = "随机模式" Then
-                a1 = a1 + 1
                 '如果是多选试题
-                If a1 > (cuotijiluzhs - 1) Then
+                If suijishitibianhao > (cuotijiluzhs - 1) Then
                     MsgBox("错题模式多选题没有试题内容了", , "提示")
                     Exit Sub
                 End If
@@ -765,6 +767,7 @@ Partial Public Class Form1
                 '产生一个随机数,为下标变量.随机数是介于第1行,和最后一行之间的.
                 Randomize()
                 suijishushuzhi = Int((zhuidashuzhi - zhuixiaoshuzhi) * Rnd() + zhuixiaoshuzhi)
+                a1 = suijishushuzhi
 
                 dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                 shitibianhaoLabel.Text = "试题编号:" & dstbh '把试题编号显示

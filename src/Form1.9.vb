@@ -228,9 +228,9 @@ Partial Public Class Form1
         dataada.Fill(databiaoge)
         mingcijieshizhs = databiaoge.Rows.Count
         shitizhongshuLabel.Text = "试题总数:" & mingcijieshizhs & "题"
-        ' Questions are numbered from 1 up to the total. With an empty table the upper bound and
+        ' Question rows run from 0 up to the total - 1. With an empty table the upper bound and
         ' the progress bar maximum are both 0.
-        zhuixiaoshuzhi = 1
+        zhuixiaoshuzhi = 0
         zhuidashuzhi = mingcijieshizhs
         jindutiaoProgressBar1.Minimum = 0
         jindutiaoProgressBar1.Maximum = mingcijieshizhs
@@ -288,7 +288,7 @@ Partial Public Class Form1
         dataada.Fill(databiaoge)
         wendashitizhs = databiaoge.Rows.Count
         shitizhongshuLabel.Text = "试题总数:" & wendashitizhs & "题"
-        zhuixiaoshuzhi = 1
+        zhuixiaoshuzhi = 0
         zhuidashuzhi = wendashitizhs
         jindutiaoProgressBar1.Minimum = 0
         jindutiaoProgressBar1.Maximum = wendashitizhs

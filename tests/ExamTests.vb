@@ -3,9 +3,9 @@ Public Class ExamTests
 
     Private main As Form1
 
-    Private Sub Open()
+    Private Sub Open(Optional questions As Integer = 3)
         FreshDatabase()
-        SeedQuestions()
+        SeedQuestions(questions)
         main = MainWindow()
         main.Show()
     End Sub
@@ -172,6 +172,12 @@ Public Class ExamTests
             ClickOn(main.CheckBox3)
             ClickOn(main.tijiaoButton)
             Assert.Contains("多项选择题没有试题内容了", boxes.Texts)
+            ClickOn(main.tijiaoshijuanButton)
+            Assert.Equal({"1|2|1|多选试题"}, Values("select 当前考次||'|'||正确试题||'|'||错误试题||'|'||试题类型 from kaoshichengjijilu"))
+            Assert.Equal({"1"}, Values("select 多选试题考次 from kaocitongji"))
+            ClickOn(main.tijiaoshijuanButton)
+            Assert.Equal("请先开始考试", boxes.Texts.Last())
+            Assert.Equal(1, Rows("select * from kaoshichengjijilu").Rows.Count)
             ClickOn(main.kaishikaoshiButton)
             ClickOn(main.CheckBox1)
             ClickOn(main.tiaoguobentiButton)
@@ -183,30 +189,57 @@ Public Class ExamTests
     End Sub
 
     <Fact>
-    Public Sub Answer_InRandomOrder_RecordsTheWrongQuestionThatWasShown()
-        Open()
+    Public Sub Answer_InRandomOrder_AfterTheStartOrASkip_GoesToTheQuestionShown()
+        Open(10)
+        SeedWrongQuestions(10)
         Order(True)
-        For Each kind As String In {"判断试题", "单选试题", "多选试题"}
+        For Each kind As String In {"判断试题", "单选试题", "多选试题", "多选错题"}
+            For Each skip As Boolean In {False, True}
+                Choose(kind)
+                ClickOn(main.kaishikaoshiButton)
+                Dim first As String = main.shitineirongLabel.Text
+                Using boxes As New MessageBoxes
+                    ' Skip to another question, or for 多选错题 to the last one, past a refused skip.
+                    Do While skip AndAlso If(kind = "多选错题", Not boxes.Texts.Any(), main.shitineirongLabel.Text = first)
+                        ClickOn(main.tiaoguobentiButton)
+                    Loop
+                    Dim shown As String = main.shitineirongLabel.Text
+                    Dim n As String = shown.Substring(3)
+                    Select Case kind
+                        Case "判断试题"
+                            ClickOn(If(Val(n) Mod 2 = 1, main.cuowuRadioButton, main.zhengqueRadioButton))
+                            Assert.Equal(shown, Values("select 试题内容 from panduanticuotijilu").Last())
+                        Case "单选试题"
+                            ClickOn(main.RadioButton1)
+                            Assert.Equal(shown, Values("select 试题内容 from danxuanticuotijilu").Last())
+                        Case Else
+                            ClickOn(main.xianshidaanButton)
+                            Assert.Equal("试题答案:A" & n & " C" & n, main.shitidaanxianshiLabel.Text)
+                            Dim review As Boolean = kind = "多选错题"
+                            ClickOn(If(review, main.duoxuanCheckBox1, main.CheckBox1))
+                            ClickOn(If(review, main.duoxuanCheckBox3, main.CheckBox3))
+                            ClickOn(If(review, main.duoxuanchutitjan, main.tijiaoButton))
+                            Assert.Equal(1, shitizhengqueshuliang)
+                    End Select
+                End Using
+                If main.tuichukaochangButton.Enabled Then ClickOn(main.tuichukaochangButton)
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Start_InRandomOrder_OverOneQuestion_ShowsIt()
+        Open(1)
+        SeedWrongQuestions(2)
+        Order(True)
+        ClickOn(main.kaishikaoshiButton)
+        Assert.Equal("判断题1", main.shitineirongLabel.Text)
+        ClickOn(main.tuichukaochangButton)
+        For Each kind As String In {"单选试题", "多选试题", "名词解释", "问答试题", "判断错题", "单选错题", "多选错题"}
             Choose(kind)
             ClickOn(main.kaishikaoshiButton)
-            Dim shown As String = main.shitineirongLabel.Text
-            Using New MessageBoxes
-                Select Case kind
-                    Case "判断试题"
-                        Dim right As String = Values("select 试题答案 from panduanguanlitiku where 试题内容='" & shown & "'").Single()
-                        ClickOn(If(right = "正确", main.cuowuRadioButton, main.zhengqueRadioButton))
-                        Assert.Equal({shown}, Values("select 试题内容 from panduanticuotijilu"))
-                    Case "单选试题"
-                        ClickOn(main.RadioButton1)
-                        Assert.Equal({shown}, Values("select 试题内容 from danxuanticuotijilu"))
-                    Case "多选试题"
-                        ClickOn(main.CheckBox1)
-                        ClickOn(main.CheckBox2)
-                        ClickOn(main.tijiaoButton)
-                        Assert.Equal({shown}, Values("select 试题内容 from duoxiangxuanzhenticuotijilu"))
-                End Select
-            End Using
-            If main.tuichukaochangButton.Enabled Then ClickOn(main.tuichukaochangButton)
+            Assert.Contains(main.shitineirongLabel.Text, {"单选题1", "多选题1", "名词1", "问答1", "判断题2", "单选题2", "多选题2"})
+            ClickOn(main.tuichukaochangButton)
         Next
     End Sub
 
@@ -294,6 +327,12 @@ Public Class ExamTests
         ClickOn(main.duoxuanchutitjan)
         Assert.Equal("回答错误:1", main.huidacuowuLabel.Text)
         Assert.Equal("多选题3", main.shitineirongLabel.Text)
+        Using boxes As New MessageBoxes
+            ClickOn(main.tiaoguobentiButton)
+            Assert.Contains("错题模式多选题没有试题内容了", boxes.Texts)
+        End Using
+        ClickOn(main.xianshidaanButton)
+        Assert.Equal("试题答案:A3 C3", main.shitidaanxianshiLabel.Text)
         ClickOn(main.duoxuanCheckBox1)
         ClickOn(main.duoxuanCheckBox3)
         Using boxes As New MessageBoxes
@@ -301,7 +340,11 @@ Public Class ExamTests
             Assert.Contains("多选错题没有试题内容了", boxes.Texts)
         End Using
         Assert.True(shitizhengque)
-        ClickOn(main.tuichukaochangButton)
+        Using New MessageBoxes
+            ClickOn(main.tijiaoshijuanButton)
+        End Using
+        Dim score As kaoshichengji = Global.教育考试复习助理.My.MyProject.Forms.kaoshichengji
+        Assert.Equal({"正确试题:1", "错误试题:1"}, {score.zhengqueshitiLabel.Text, score.cuowushitiLabel.Text})
         shitizhengque = False
         Dim question As String = StartReview("多选错题", True)
         Assert.Equal("A" & question.Last(), main.duoxuanCheckBox1.Text)
@@ -335,6 +378,7 @@ Public Class ExamTests
         Assert.Equal("跳过试题:1", score.tiaoguoshitiLabel.Text)
         Assert.Equal({"1"}, Values("select 判断试题考次 from kaocitongji"))
         Assert.Equal({"1|1|1|判断试题"}, Values("select 当前考次||'|'||正确试题||'|'||跳过试题||'|'||试题类型 from kaoshichengjijilu"))
+        Assert.False(main.zantingkaoshiButton.Enabled)
         Using New MessageBoxes
             ClickOn(main.tijiaoshijuanButton)
         End Using

@@ -64,11 +64,11 @@ Public Module Helpers
     End Function
 
     ''' <summary>
-    ''' Three questions of each kind: 判断题i (正确 for odd i), 单选题i (options Ai to Di, right Bi),
-    ''' 多选题i (options Ai to Di, right Ai and Ci), 名词i and 问答i (answers 名词答案i, 问答答案i).
+    ''' Three (or last) questions of each kind: 判断题i (正确 for odd i), 单选题i (options Ai to Di,
+    ''' right Bi), 多选题i (options Ai to Di, right Ai and Ci), 名词i and 问答i (answers 名词答案i, 问答答案i).
     ''' </summary>
-    Public Sub SeedQuestions()
-        For i As Integer = 1 To 3
+    Public Sub SeedQuestions(Optional last As Integer = 3)
+        For i As Integer = 1 To last
             Exec("insert into panduanguanlitiku values(?,?,?,?)", i, i, "判断题" & i, If(i Mod 2 = 1, "正确", "错误"))
             Exec("insert into danxuanguanlitiku values(?,?,?,?,?,?,?,?,?)", i, i, "单选题" & i, "A" & i, "B" & i, "C" & i, "D" & i, "B" & i, " ")
             Exec("insert into duoxiangxuanzheshitiguanli values(?,?,?,?,?,?,?,?,?,?,?,?)", i, i, "多选题" & i, "A" & i, "B" & i, "C" & i, "D" & i, "A" & i, "", "C" & i, "", 2)
@@ -77,9 +77,9 @@ Public Module Helpers
         Next
     End Sub
 
-    ''' <summary>Two recorded wrong questions of each kind, for the 错题模式 reviews.</summary>
-    Public Sub SeedWrongQuestions()
-        For i As Integer = 2 To 3
+    ''' <summary>Recorded wrong questions of each kind, of questions 2 to last, for the 错题模式 reviews.</summary>
+    Public Sub SeedWrongQuestions(Optional last As Integer = 3)
+        For i As Integer = 2 To last
             Exec("insert into panduanticuotijilu values(?,?,?,?,?,'t')", i - 1, i, "判断题" & i, If(i = 2, "正确", "错误"), If(i = 2, "错误", "正确"))
             Exec("insert into danxuanticuotijilu values(?,?,?,?,?,?,?,?,?,'t')", i - 1, i, "单选题" & i, "A" & i, "B" & i, "C" & i, "D" & i, "A" & i, "B" & i)
             Exec("insert into duoxiangxuanzhenticuotijilu values(?,?,?,?,?,?,?,'错误',?,'',?,'','t')", i - 1, i, "多选题" & i, "A" & i, "B" & i, "C" & i, "D" & i, "A" & i, "C" & i)
