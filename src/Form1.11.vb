@@ -116,8 +116,8 @@ Partial Public Class Form1
             wanchengshitiLabel.Text = "完成试题:" & wanchengshitishuliang
             a1 = a1 + 1
             ' After the last question, the form is returned to its pre-session state. The start
-            ' button is enabled again, so the guard at the top blocks further submits until a new
-            ' session begins. The right, wrong and done counts stay for 提交试卷.
+            ' button stays off until 提交试卷 or 退出考场, and the check above refuses further
+            ' submits. The right, wrong and done counts stay for 提交试卷.
             If a1 > duoxuanshitizhs - 1 Then
                 MsgBox("多项选择题没有试题内容了", 0, "提示")
                 xianzaishijianLabel.Text = "现在时间:"
@@ -126,7 +126,6 @@ Partial Public Class Form1
                 kaoshizhuangtaiLabel.Text = "考试状态:"
                 shitineirongLabel.Text = ""
                 tingzhikaoshiButton.Enabled = False
-                kaishikaoshiButton.Enabled = True
                 zantingkaoshiButton.Enabled = False
                 jixukaoshiButton.Enabled = False
                 tiaoguobentiButton.Enabled = False
@@ -278,7 +277,6 @@ Partial Public Class Form1
                 kaoshizhuangtaiLabel.Text = "考试状态:"
                 shitineirongLabel.Text = ""
                 tingzhikaoshiButton.Enabled = False
-                kaishikaoshiButton.Enabled = True
                 zantingkaoshiButton.Enabled = False
                 jixukaoshiButton.Enabled = False
                 tiaoguobentiButton.Enabled = False

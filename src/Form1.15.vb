@@ -79,8 +79,8 @@ Partial Public Class Form1
       a1 = a1 + 1
       '单选初题没有试题内容
       If a1 > cuotijiluzhs - 1 Then
-        ' End of the rows: restore placeholder texts, zero the skip count, stop both timers and
-        ' re-enable start, so a new test can begin. The other counts stay for 提交试卷.
+        ' End of the rows: restore placeholder texts, zero the skip count and stop both timers.
+        ' Start stays off and the other counts stay for 提交试卷.
         MsgBox("多选错题没有试题内容了", vbOKOnly, "提示")
         xianzaishijianLabel.Text = "现在时间:"
         shitibianhaoLabel.Text = "试题编号:"
@@ -89,7 +89,6 @@ Partial Public Class Form1
         kaoshizhuangtaiLabel.Text = "考试状态:"
         shitineirongLabel.Text = ""
         tingzhikaoshiButton.Enabled = False
-        kaishikaoshiButton.Enabled = True
         zantingkaoshiButton.Enabled = False
         jixukaoshiButton.Enabled = False
         tiaoguobentiButton.Enabled = False
@@ -176,7 +175,6 @@ Partial Public Class Form1
         kaoshizhuangtaiLabel.Text = "考试状态:"
         shitineirongLabel.Text = ""
         tingzhikaoshiButton.Enabled = False
-        kaishikaoshiButton.Enabled = True
         zantingkaoshiButton.Enabled = False
         jixukaoshiButton.Enabled = False
         tiaoguobentiButton.Enabled = False

@@ -118,10 +118,10 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Submits the paper: the exam is scored and ended as 暂停考试 then 停止考试 do, only while it
-    ''' runs or has answers not yet scored.
+    ''' runs or has run to its end.
     ''' </summary>
     Private Sub tijiaoshijuanButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tijiaoshijuanButton.Click
-        If kaishikaoshiButton.Enabled And wanchengshitishuliang = 0 Then
+        If kaishikaoshiButton.Enabled Then
             MsgBox("请先开始考试", , "提示")
             Exit Sub
         End If

@@ -172,6 +172,7 @@ Public Class ExamTests
             ClickOn(main.CheckBox3)
             ClickOn(main.tijiaoButton)
             Assert.Contains("多项选择题没有试题内容了", boxes.Texts)
+            Assert.False(main.kaishikaoshiButton.Enabled)
             ClickOn(main.tijiaoshijuanButton)
             Assert.Equal({"1|2|1|多选试题"}, Values("select 当前考次||'|'||正确试题||'|'||错误试题||'|'||试题类型 from kaoshichengjijilu"))
             Assert.Equal({"1"}, Values("select 多选试题考次 from kaocitongji"))
@@ -339,6 +340,7 @@ Public Class ExamTests
             ClickOn(main.duoxuanchutitjan)
             Assert.Contains("多选错题没有试题内容了", boxes.Texts)
         End Using
+        Assert.False(main.kaishikaoshiButton.Enabled)
         Assert.True(shitizhengque)
         Using New MessageBoxes
             ClickOn(main.tijiaoshijuanButton)
