@@ -95,22 +95,25 @@ Partial Public Class Form1
                 ' closes a closed connection on its own; the Close below must run, or the next
                 ' Open throws because the connection is already open.
                 datas.Open()
-                ' OleDb binds "?" placeholders by position, not by name, so the six AddWithValue
-                ' calls below must stay in the same order as the column list.
-                datacmd.CommandText = "insert into panduanticuotijilu(编号,题号,试题内容,答题结果,正确答案,记录时间) values(?,?,?,?,?,?)"
-                ' datacmd is shared with the select queries, so its parameters are cleared before
-                ' and after the insert to keep them off other commands.
-                datacmd.Parameters.Clear()
-                datacmd.Parameters.AddWithValue("?", CStr(cuotibianhao))
-                datacmd.Parameters.AddWithValue("?", CStr(cuotitihao))
-                datacmd.Parameters.AddWithValue("?", CStr(cuotishitinierong))
-                datacmd.Parameters.AddWithValue("?", CStr(cuotidatijieguo))
-                datacmd.Parameters.AddWithValue("?", CStr(cuotizhengquedaan))
-                datacmd.Parameters.AddWithValue("?", CStr(cuotijilushijian))
-                datacmd.Connection = datas
-                datacmd.ExecuteNonQuery()
-                datacmd.Parameters.Clear()
-                datas.Close()
+                Try
+                    ' OleDb binds "?" placeholders by position, not by name, so the six AddWithValue
+                    ' calls below must stay in the same order as the column list.
+                    datacmd.CommandText = "insert into panduanticuotijilu(编号,题号,试题内容,答题结果,正确答案,记录时间) values(?,?,?,?,?,?)"
+                    ' datacmd is shared with the select queries, so its parameters are cleared before
+                    ' and after the insert to keep them off other commands.
+                    datacmd.Parameters.Clear()
+                    datacmd.Parameters.AddWithValue("?", CStr(cuotibianhao))
+                    datacmd.Parameters.AddWithValue("?", CStr(cuotitihao))
+                    datacmd.Parameters.AddWithValue("?", CStr(cuotishitinierong))
+                    datacmd.Parameters.AddWithValue("?", CStr(cuotidatijieguo))
+                    datacmd.Parameters.AddWithValue("?", CStr(cuotizhengquedaan))
+                    datacmd.Parameters.AddWithValue("?", CStr(cuotijilushijian))
+                    datacmd.Connection = datas
+                    datacmd.ExecuteNonQuery()
+                    datacmd.Parameters.Clear()
+                Finally
+                    datas.Close()
+                End Try
 
 
                 a1 = a1 + 1

@@ -244,30 +244,33 @@ Partial Public Class Form1
             n4(11) = "秒"
             cuotijilushijian = String.Concat(n4)
             datas.Open()
-            ' The command object is shared, so parameters left over from an earlier use are
-            ' removed before the insert binds its own.
-            datacmd.Parameters.Clear()
-            ' OleDb binds "?" placeholders by position and ignores parameter names. The
-            ' AddWithValue calls below must stay in the same order as this column list.
-            datacmd.CommandText = "insert into duoxiangxuanzhenticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,试题答案1,试题答案2,试题答案3,试题答案4,记录时间) values(?,?,?,?,?,?,?,?,?,?,?,?,?)"
-            datacmd.Parameters.AddWithValue("@bianhao", CStr(cuotibianhao))
-            datacmd.Parameters.AddWithValue("@tihao", CStr(cuotitihao))
-            datacmd.Parameters.AddWithValue("@neirong", cuotishitinierong)
-            datacmd.Parameters.AddWithValue("@xuanxiang1", dxx1)
-            datacmd.Parameters.AddWithValue("@xuanxiang2", dxx2)
-            datacmd.Parameters.AddWithValue("@xuanxiang3", dxx3)
-            datacmd.Parameters.AddWithValue("@xuanxiang4", dxx4)
-            datacmd.Parameters.AddWithValue("@jieguo", cuotidatijieguo)
-            datacmd.Parameters.AddWithValue("@daan1", shitidaan1)
-            datacmd.Parameters.AddWithValue("@daan2", shitidaan2)
-            datacmd.Parameters.AddWithValue("@daan3", shitidaan3)
-            datacmd.Parameters.AddWithValue("@daan4", shitidaan4)
-            datacmd.Parameters.AddWithValue("@shijian", cuotijilushijian)
-            datacmd.Connection = datas
-            datacmd.ExecuteNonQuery()
-            ' Clearing again leaves the shared command with no parameters for the next caller.
-            datacmd.Parameters.Clear()
-            datas.Close()
+            Try
+                ' The command object is shared, so parameters left over from an earlier use are
+                ' removed before the insert binds its own.
+                datacmd.Parameters.Clear()
+                ' OleDb binds "?" placeholders by position and ignores parameter names. The
+                ' AddWithValue calls below must stay in the same order as this column list.
+                datacmd.CommandText = "insert into duoxiangxuanzhenticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,试题答案1,试题答案2,试题答案3,试题答案4,记录时间) values(?,?,?,?,?,?,?,?,?,?,?,?,?)"
+                datacmd.Parameters.AddWithValue("@bianhao", CStr(cuotibianhao))
+                datacmd.Parameters.AddWithValue("@tihao", CStr(cuotitihao))
+                datacmd.Parameters.AddWithValue("@neirong", cuotishitinierong)
+                datacmd.Parameters.AddWithValue("@xuanxiang1", dxx1)
+                datacmd.Parameters.AddWithValue("@xuanxiang2", dxx2)
+                datacmd.Parameters.AddWithValue("@xuanxiang3", dxx3)
+                datacmd.Parameters.AddWithValue("@xuanxiang4", dxx4)
+                datacmd.Parameters.AddWithValue("@jieguo", cuotidatijieguo)
+                datacmd.Parameters.AddWithValue("@daan1", shitidaan1)
+                datacmd.Parameters.AddWithValue("@daan2", shitidaan2)
+                datacmd.Parameters.AddWithValue("@daan3", shitidaan3)
+                datacmd.Parameters.AddWithValue("@daan4", shitidaan4)
+                datacmd.Parameters.AddWithValue("@shijian", cuotijilushijian)
+                datacmd.Connection = datas
+                datacmd.ExecuteNonQuery()
+                ' Clearing again leaves the shared command with no parameters for the next caller.
+                datacmd.Parameters.Clear()
+            Finally
+                datas.Close()
+            End Try
             a1 = a1 + 1
             If a1 > duoxuanshitizhs - 1 Then
                 MsgBox("多项选择题没有试题内容了", 0, "提示")

@@ -25,6 +25,7 @@ Partial Public Class Form1
         ' Only the saved-mistakes true/false type is handled here. Any other type or mode string
         ' reloads the table and changes nothing else.
         If shitiliexing = "判断错题" Then
+            If a1 > cuotijiluzhs - 1 Then MsgBox("判断错题没有试题内容了", , "提示") : Exit Sub
             If chutimoshizhuangtai = "顺序模式" Then
                 ' Click can fire without the button ending up checked. The Checked test keeps such
                 ' clicks from being scored.
@@ -219,6 +220,7 @@ Partial Public Class Form1
         dataada.Fill(cuotiguanlishujujilu)
         cuotijiluzhs = cuotiguanlishujujilu.Rows.Count
         If shitiliexing = "判断错题" Then
+            If a1 > cuotijiluzhs - 1 Then MsgBox("判断错题没有试题内容了", , "提示") : Exit Sub
             If chutimoshizhuangtai = "顺序模式" Then
                 ' Only a click that leaves this option checked is scored.
                 If panduancuotizhengqueRadioButton.Checked Then

@@ -28,6 +28,7 @@ Partial Public Class Form1
             ' For any other question type, nothing past the reload runs, and the counters and
             ' labels stay as they were.
             If shitiliexing = "单选错题" Then
+                If a1 > cuotijiluzhs - 1 Then MsgBox("没有单选错题试题内容了", MsgBoxStyle.OkOnly, "提示") : Exit Sub
                 If chutimoshizhuangtai = "顺序模式" Then
                     '顺序模式的内容
                     If danxuanRadioButton1.Text = dstda Then
@@ -178,6 +179,7 @@ Partial Public Class Form1
             dataada.Fill(cuotiguanlishujujilu)
             cuotijiluzhs = cuotiguanlishujujilu.Rows.Count
             If shitiliexing = "单选错题" Then
+                If a1 > cuotijiluzhs - 1 Then MsgBox("没有单选错题试题内容了", MsgBoxStyle.OkOnly, "提示") : Exit Sub
                 If chutimoshizhuangtai = "顺序模式" Then
                     '顺序模式的内容
                     If danxuanRadioButton2.Text = dstda Then

@@ -26,6 +26,7 @@ Partial Public Class Form1
         ' Only the single-choice type is handled. For any other shitiliexing, the data is reloaded
         ' but no counter or display changes.
         If shitiliexing = "单选错题" Then
+            If a1 > cuotijiluzhs - 1 Then MsgBox("没有单选错题试题内容了", MsgBoxStyle.OkOnly, "提示") : Exit Sub
             If chutimoshizhuangtai = "顺序模式" Then
                 ' The answer is judged by exact string equality between the option's displayed
                 ' text and column 8. Any difference in whitespace or punctuation counts as wrong.
@@ -178,6 +179,7 @@ Partial Public Class Form1
         dataada.Fill(cuotiguanlishujujilu)
         cuotijiluzhs = cuotiguanlishujujilu.Rows.Count
         If shitiliexing = "单选错题" Then
+            If a1 > cuotijiluzhs - 1 Then MsgBox("没有单选错题试题内容了", MsgBoxStyle.OkOnly, "提示") : Exit Sub
             If chutimoshizhuangtai = "顺序模式" Then
                 If danxuanRadioButton4.Text = dstda Then
                     shitizhengqueshuliang = shitizhengqueshuliang + 1

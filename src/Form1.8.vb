@@ -148,28 +148,31 @@ Partial Public Class Form1
 
             '顺序记录入数据库
             datas.Open()
-            ' OLE DB binds the ? markers by position and ignores the parameter names, so the
-            ' AddWithValue calls below must stay in the same order as this column list.
-            datacmd.CommandText = "insert into danxuanticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,正确答案,记录时间) values(?,?,?,?,?,?,?,?,?,?)"
-            datacmd.Parameters.Clear()
-            ' CStr throws InvalidCastException on DBNull, so an empty cell in the question row
-            ' stops the insert.
-            datacmd.Parameters.AddWithValue("@编号", CStr(cuotibianhao))
-            datacmd.Parameters.AddWithValue("@题号", CStr(cuotitihao))
-            datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitinierong))
-            datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimushidxx1))
-            datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimushidxx2))
-            datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimushidxx3))
-            datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimushidxx4))
-            datacmd.Parameters.AddWithValue("@答题结果", CStr(cuotidatijieguo))
-            datacmd.Parameters.AddWithValue("@正确答案", CStr(cuotizhengquedaan))
-            datacmd.Parameters.AddWithValue("@记录时间", CStr(cuotijilushijian))
-            datacmd.Connection = datas
-            datacmd.ExecuteNonQuery()
-            datacmd.Parameters.Clear()
-            ' This leaves datas closed, so the Open on the next wrong answer does not find it
-            ' already open and throw.
-            datas.Close()
+            Try
+                ' OLE DB binds the ? markers by position and ignores the parameter names, so the
+                ' AddWithValue calls below must stay in the same order as this column list.
+                datacmd.CommandText = "insert into danxuanticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,正确答案,记录时间) values(?,?,?,?,?,?,?,?,?,?)"
+                datacmd.Parameters.Clear()
+                ' CStr throws InvalidCastException on DBNull, so an empty cell in the question row
+                ' stops the insert.
+                datacmd.Parameters.AddWithValue("@编号", CStr(cuotibianhao))
+                datacmd.Parameters.AddWithValue("@题号", CStr(cuotitihao))
+                datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitinierong))
+                datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimushidxx1))
+                datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimushidxx2))
+                datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimushidxx3))
+                datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimushidxx4))
+                datacmd.Parameters.AddWithValue("@答题结果", CStr(cuotidatijieguo))
+                datacmd.Parameters.AddWithValue("@正确答案", CStr(cuotizhengquedaan))
+                datacmd.Parameters.AddWithValue("@记录时间", CStr(cuotijilushijian))
+                datacmd.Connection = datas
+                datacmd.ExecuteNonQuery()
+                datacmd.Parameters.Clear()
+                ' This leaves datas closed, so the Open on the next wrong answer does not find it
+                ' already open and throw.
+            Finally
+                datas.Close()
+            End Try
 
         End If
 
@@ -252,23 +255,26 @@ Partial Public Class Form1
 
             '顺序记录,记入数据库
             datas.Open()
-            ' Parameters are positional here too; keep them in the order of the column list.
-            datacmd.CommandText = "insert into danxuanticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,正确答案,记录时间) values(?,?,?,?,?,?,?,?,?,?)"
-            datacmd.Parameters.Clear()
-            datacmd.Parameters.AddWithValue("@编号", CStr(cuotibianhao))
-            datacmd.Parameters.AddWithValue("@题号", CStr(cuotitihao))
-            datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitinierong))
-            datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimushidxx1))
-            datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimushidxx2))
-            datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimushidxx3))
-            datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimushidxx4))
-            datacmd.Parameters.AddWithValue("@答题结果", CStr(cuotidatijieguo))
-            datacmd.Parameters.AddWithValue("@正确答案", CStr(cuotizhengquedaan))
-            datacmd.Parameters.AddWithValue("@记录时间", CStr(cuotijilushijian))
-            datacmd.Connection = datas
-            datacmd.ExecuteNonQuery()
-            datacmd.Parameters.Clear()
-            datas.Close()
+            Try
+                ' Parameters are positional here too; keep them in the order of the column list.
+                datacmd.CommandText = "insert into danxuanticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,正确答案,记录时间) values(?,?,?,?,?,?,?,?,?,?)"
+                datacmd.Parameters.Clear()
+                datacmd.Parameters.AddWithValue("@编号", CStr(cuotibianhao))
+                datacmd.Parameters.AddWithValue("@题号", CStr(cuotitihao))
+                datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitinierong))
+                datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimushidxx1))
+                datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimushidxx2))
+                datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimushidxx3))
+                datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimushidxx4))
+                datacmd.Parameters.AddWithValue("@答题结果", CStr(cuotidatijieguo))
+                datacmd.Parameters.AddWithValue("@正确答案", CStr(cuotizhengquedaan))
+                datacmd.Parameters.AddWithValue("@记录时间", CStr(cuotijilushijian))
+                datacmd.Connection = datas
+                datacmd.ExecuteNonQuery()
+                datacmd.Parameters.Clear()
+            Finally
+                datas.Close()
+            End Try
         End If
 
         a1 = a1 + 1
@@ -344,23 +350,26 @@ Partial Public Class Form1
             cuotijilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
 
             datas.Open()
-            ' Parameters are positional here too; keep them in the order of the column list.
-            datacmd.CommandText = "insert into danxuanticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,正确答案,记录时间) values(?,?,?,?,?,?,?,?,?,?)"
-            datacmd.Parameters.Clear()
-            datacmd.Parameters.AddWithValue("@编号", CStr(cuotibianhao))
-            datacmd.Parameters.AddWithValue("@题号", CStr(cuotitihao))
-            datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitinierong))
-            datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimushidxx1))
-            datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimushidxx2))
-            datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimushidxx3))
-            datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimushidxx4))
-            datacmd.Parameters.AddWithValue("@答题结果", CStr(cuotidatijieguo))
-            datacmd.Parameters.AddWithValue("@正确答案", CStr(cuotizhengquedaan))
-            datacmd.Parameters.AddWithValue("@记录时间", CStr(cuotijilushijian))
-            datacmd.Connection = datas
-            datacmd.ExecuteNonQuery()
-            datacmd.Parameters.Clear()
-            datas.Close()
+            Try
+                ' Parameters are positional here too; keep them in the order of the column list.
+                datacmd.CommandText = "insert into danxuanticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,正确答案,记录时间) values(?,?,?,?,?,?,?,?,?,?)"
+                datacmd.Parameters.Clear()
+                datacmd.Parameters.AddWithValue("@编号", CStr(cuotibianhao))
+                datacmd.Parameters.AddWithValue("@题号", CStr(cuotitihao))
+                datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitinierong))
+                datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimushidxx1))
+                datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimushidxx2))
+                datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimushidxx3))
+                datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimushidxx4))
+                datacmd.Parameters.AddWithValue("@答题结果", CStr(cuotidatijieguo))
+                datacmd.Parameters.AddWithValue("@正确答案", CStr(cuotizhengquedaan))
+                datacmd.Parameters.AddWithValue("@记录时间", CStr(cuotijilushijian))
+                datacmd.Connection = datas
+                datacmd.ExecuteNonQuery()
+                datacmd.Parameters.Clear()
+            Finally
+                datas.Close()
+            End Try
         End If
 
         a1 = a1 + 1

@@ -63,26 +63,29 @@ Partial Public Class Form1
             ' ExecuteNonQuery needs an open connection. It is closed again afterwards so the later
             ' Fill calls find it closed, as they expect.
             datas.Open()
-            ' OleDb binds ? placeholders by position, so the parameters must be added in the same
-            ' order as this column list. The "?" names play no part.
-            datacmd.CommandText = "insert into danxuanticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,正确答案,记录时间) values(?,?,?,?,?,?,?,?,?,?)"
-            ' datacmd is shared with every query on the form, so parameters left over from earlier
-            ' commands are dropped first.
-            datacmd.Parameters.Clear()
-            datacmd.Parameters.AddWithValue("?", CStr(cuotibianhao))
-            datacmd.Parameters.AddWithValue("?", CStr(cuotitihao))
-            datacmd.Parameters.AddWithValue("?", cuotishitinierong)
-            datacmd.Parameters.AddWithValue("?", cuotimushidxx1)
-            datacmd.Parameters.AddWithValue("?", cuotimushidxx2)
-            datacmd.Parameters.AddWithValue("?", cuotimushidxx3)
-            datacmd.Parameters.AddWithValue("?", cuotimushidxx4)
-            datacmd.Parameters.AddWithValue("?", cuotidatijieguo)
-            datacmd.Parameters.AddWithValue("?", cuotizhengquedaan)
-            datacmd.Parameters.AddWithValue("?", cuotijilushijian)
-            datacmd.Connection = datas
-            datacmd.ExecuteNonQuery()
-            datacmd.Parameters.Clear()
-            datas.Close()
+            Try
+                ' OleDb binds ? placeholders by position, so the parameters must be added in the same
+                ' order as this column list. The "?" names play no part.
+                datacmd.CommandText = "insert into danxuanticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,正确答案,记录时间) values(?,?,?,?,?,?,?,?,?,?)"
+                ' datacmd is shared with every query on the form, so parameters left over from earlier
+                ' commands are dropped first.
+                datacmd.Parameters.Clear()
+                datacmd.Parameters.AddWithValue("?", CStr(cuotibianhao))
+                datacmd.Parameters.AddWithValue("?", CStr(cuotitihao))
+                datacmd.Parameters.AddWithValue("?", cuotishitinierong)
+                datacmd.Parameters.AddWithValue("?", cuotimushidxx1)
+                datacmd.Parameters.AddWithValue("?", cuotimushidxx2)
+                datacmd.Parameters.AddWithValue("?", cuotimushidxx3)
+                datacmd.Parameters.AddWithValue("?", cuotimushidxx4)
+                datacmd.Parameters.AddWithValue("?", cuotidatijieguo)
+                datacmd.Parameters.AddWithValue("?", cuotizhengquedaan)
+                datacmd.Parameters.AddWithValue("?", cuotijilushijian)
+                datacmd.Connection = datas
+                datacmd.ExecuteNonQuery()
+                datacmd.Parameters.Clear()
+            Finally
+                datas.Close()
+            End Try
         End If
 
         ' This loads the next row into the current-question fields. From here on, danxuanshitidaan
@@ -360,19 +363,22 @@ Partial Public Class Form1
            Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + _
            "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
                 datas.Open()
-                ' True/false records have no option columns, so only six placeholders are bound.
-                datacmd.CommandText = "insert into panduanticuotijilu(编号,题号,试题内容,答题结果,正确答案,记录时间) values(?,?,?,?,?,?)"
-                datacmd.Parameters.Clear()
-                datacmd.Parameters.AddWithValue("?", CStr(cuotibianhao))
-                datacmd.Parameters.AddWithValue("?", CStr(cuotitihao))
-                datacmd.Parameters.AddWithValue("?", cuotishitinierong)
-                datacmd.Parameters.AddWithValue("?", cuotidatijieguo)
-                datacmd.Parameters.AddWithValue("?", cuotizhengquedaan)
-                datacmd.Parameters.AddWithValue("?", cuotijilushijian)
-                datacmd.Connection = datas
-                datacmd.ExecuteNonQuery()
-                datacmd.Parameters.Clear()
-                datas.Close()
+                Try
+                    ' True/false records have no option columns, so only six placeholders are bound.
+                    datacmd.CommandText = "insert into panduanticuotijilu(编号,题号,试题内容,答题结果,正确答案,记录时间) values(?,?,?,?,?,?)"
+                    datacmd.Parameters.Clear()
+                    datacmd.Parameters.AddWithValue("?", CStr(cuotibianhao))
+                    datacmd.Parameters.AddWithValue("?", CStr(cuotitihao))
+                    datacmd.Parameters.AddWithValue("?", cuotishitinierong)
+                    datacmd.Parameters.AddWithValue("?", cuotidatijieguo)
+                    datacmd.Parameters.AddWithValue("?", cuotizhengquedaan)
+                    datacmd.Parameters.AddWithValue("?", cuotijilushijian)
+                    datacmd.Connection = datas
+                    datacmd.ExecuteNonQuery()
+                    datacmd.Parameters.Clear()
+                Finally
+                    datas.Close()
+                End Try
                 ' a1 advances only after the answer is logged, so the log above refers to the
                 ' answered row.
                 a1 = a1 + 1

@@ -289,6 +289,8 @@ Public Class ExamTests
         Using boxes As New MessageBoxes
             ClickOn(main.panduancuoticuowuRadioButton)
             Assert.Contains("判断错题没有试题内容了", boxes.Texts)
+            ClickOn(main.panduancuoticuowuRadioButton)
+            Assert.Equal("完成试题:2", main.wanchengshitiLabel.Text)
         End Using
         ClickOn(main.tijiaoshijuanButton)
         Dim score As kaoshichengji = Global.教育考试复习助理.My.MyProject.Forms.kaoshichengji
@@ -309,6 +311,8 @@ Public Class ExamTests
         Using boxes As New MessageBoxes
             ClickOn(main.danxuanRadioButton3)
             Assert.Equal("回答错误:1", main.huidacuowuLabel.Text)
+            ClickOn(main.danxuanRadioButton3)
+            Assert.Equal({"回答错误:1", "完成试题:2"}, {main.huidacuowuLabel.Text, main.wanchengshitiLabel.Text})
         End Using
         ClickOn(main.tuichukaochangButton)
         StartReview("单选错题", True)
