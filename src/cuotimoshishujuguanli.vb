@@ -138,7 +138,7 @@ Public Class cuotimoshishujuguanli
         If xuandingcuotiliexing = "判断试题" Then
             xuandingliexingLabel.Text = "选定类型:" & xuandingcuotiliexing '显示类型
             ' dangqianxuandingzhuangtai and dangqianxuandinghang are set only by the list click
-            ' and double-click handlers.
+            ' and double-click handlers; a delete or a change of type clears the selection.
             If dangqianxuandingzhuangtai = False Then
                 MsgBox("请先指定要删除的内容", , "提示")
             Else
@@ -171,7 +171,7 @@ Public Class cuotimoshishujuguanli
                         ' in this loop.
                         dstbh = cuotiguanlishujujilu.Rows(dangqianhang).Item(0) '编号
 
-                        datacmd.CommandText = ("update panduanticuotijilu set 编号='" & (dangqianhang + 1) & " 'where 编号=" & dstbh & "")
+                        datacmd.CommandText = ("update panduanticuotijilu set 编号='" & (dangqianhang + 1) & "' where 编号=" & dstbh & "")
                         datacmd.Connection = datas
                         dataada.SelectCommand = datacmd
                         datacmd.ExecuteNonQuery()
@@ -207,6 +207,7 @@ Public Class cuotimoshishujuguanli
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotijilushijian) '添加记录时间
                     Next
                     datas.Close()
+                    dangqianxuandingzhuangtai = False
                 End If
             End If
         End If
@@ -279,6 +280,7 @@ Public Class cuotimoshishujuguanli
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotijilushijian) '添加记录时间
                     Next
                     datas.Close()
+                    dangqianxuandingzhuangtai = False
                 End If
             End If
         End If
@@ -357,6 +359,7 @@ Public Class cuotimoshishujuguanli
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotijilushijian) '添加记录时间
                     Next
                     datas.Close()
+                    dangqianxuandingzhuangtai = False
                 End If
             End If
         End If
@@ -371,6 +374,7 @@ Public Class cuotimoshishujuguanli
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged '选择的类型改变
         '显示所有问题
         xuandingcuotiliexing = ComboBox1.SelectedItem.ToString '选定错题类型
+        dangqianxuandingzhuangtai = False
         If xuandingcuotiliexing = "判断试题" Then
             ' The three types use different column sets, so the old headers are removed before the
             ' new ones are added.

@@ -34,12 +34,9 @@ Public Class danxuanguanlitiku
         shitishuliangLabel.Text = "试题数量:" & danxuanshitizhs & "题"
 
 
-        ' With an empty table nothing below runs, so the list stays empty and the overall total
-        ' is not computed.
+        ' With an empty table the list stays empty and only the overall total is computed.
         danxuanListView.Items.Clear()
-        If danxuanshitizhs = 0 Then
-            Exit Sub
-        End If
+        dangqianxuandingzhuangtai = False
 
 
         ' Rows are added in table order, so the list index equals the databiaoge row index.
@@ -75,8 +72,8 @@ Public Class danxuanguanlitiku
         Next a1
         datas.Close()
 
-        ' The index is count - 1, which is at least 0 here because of the empty-table exit above.
-        danxuanListView.EnsureVisible(danxuanshitizhs - 1)
+        ' An empty table has no last row to show.
+        If danxuanshitizhs > 0 Then danxuanListView.EnsureVisible(danxuanshitizhs - 1)
         ' Each block closes datas before the next Open, because opening a connection that is
         ' already open throws.
         datas.Open()
@@ -123,7 +120,7 @@ Public Class danxuanguanlitiku
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ' The content and all four options must be non-empty. The answer is not checked and is
-        ' stored as "" when it was never set.
+        ' stored as "" when no answer button is on.
         If danxuanneirongTextBox.Text = "" Then
             MsgBox("试题内容为空")
             Exit Sub
@@ -144,6 +141,7 @@ Public Class danxuanguanlitiku
             MsgBox("试题选项四的内容为空")
             Exit Sub
         End If
+        If Not (RadioButton1.Checked Or RadioButton2.Checked Or RadioButton3.Checked Or RadioButton4.Checked) Then danxuanshitidaan = ""
         ' The duplicate check is an exact text match against the cached databiaoge, so that cache
         ' must be current. Yes inserts anyway; No or Cancel adds nothing.
         For a1 = 0 To danxuanshitizhs - 1
@@ -174,12 +172,11 @@ Public Class danxuanguanlitiku
                     datacmd.Parameters.AddWithValue("@p3", dxx2)
                     datacmd.Parameters.AddWithValue("@p4", dxx3)
                     datacmd.Parameters.AddWithValue("@p5", dxx4)
-                    ' The answer is whatever a radio button click or a list selection last put in
-                    ' danxuanshitidaan.
+                    ' The answer is the one the checked radio button put in danxuanshitidaan.
                     datacmd.Parameters.AddWithValue("@p6", If(danxuanshitidaan, ""))
                     ' The trailing space means the stored picture value is never an empty string,
-                    ' even when dsttp is Nothing.
-                    datacmd.Parameters.AddWithValue("@p7", dsttp & " ")
+                    ' even when inputdatafile is Nothing.
+                    datacmd.Parameters.AddWithValue("@p7", inputdatafile & " ")
                     datacmd.Connection = datas
                     datacmd.ExecuteNonQuery()
                     ' datacmd is shared, so its parameters are cleared before it is reused for the
@@ -215,9 +212,11 @@ Public Class danxuanguanlitiku
                     RadioButton1.Checked = False
                     RadioButton2.Checked = False
                     RadioButton3.Checked = False
-                    ' Only the radio buttons are cleared; danxuanshitidaan keeps its value, so the
-                    ' next add stores the same answer unless a radio button is clicked.
+                    ' With the radio buttons cleared, the next add stores no answer unless one is
+                    ' clicked.
                     RadioButton4.Checked = False
+                    guanlitiku_Load(sender, e)
+                    Form1.tikuzhongliangLabel.Text = tikuzhongliangLabel.Text
 
                     Exit Sub
 
@@ -246,7 +245,7 @@ Public Class danxuanguanlitiku
         datacmd.Parameters.AddWithValue("@p4", dxx3)
         datacmd.Parameters.AddWithValue("@p5", dxx4)
         datacmd.Parameters.AddWithValue("@p6", If(danxuanshitidaan, ""))
-        datacmd.Parameters.AddWithValue("@p7", dsttp & " ")
+        datacmd.Parameters.AddWithValue("@p7", inputdatafile & " ")
         datacmd.Connection = datas
         datacmd.ExecuteNonQuery()
         datacmd.Parameters.Clear()
@@ -259,6 +258,7 @@ Public Class danxuanguanlitiku
         ' The list is rebuilt from the refilled table so its indices line up with databiaoge
         ' again.
         danxuanListView.Items.Clear()
+        dangqianxuandingzhuangtai = False
 
         For a1 = 0 To danxuanshitizhs - 1
             dstbh = databiaoge.Rows(a1).Item(0)
@@ -412,6 +412,7 @@ Public Class danxuanguanlitiku
             shitishuliangLabel.Text = "试题数量:" & danxuanshitizhs & "题"
             datas.Close()
             danxuanListView.Items.Clear()
+            dangqianxuandingzhuangtai = False
             danxuanshitizhs = 0
             MsgBox("删除完毕", , "结果提示")
 
@@ -430,9 +431,8 @@ Public Class danxuanguanlitiku
         If tips = MsgBoxResult.Yes Then
             '删除数据库中的该条记录
             datas.Open()
-            ' The row is found by 编号 = list index + 1, e.g. the third row (index 2) deletes 编号
-            ' '3'. This holds only while 编号 equals position.
-            datacmd.CommandText = "delete from danxuanguanlitiku where 编号='" & dangqianxuandinghang + 1 & "' "
+            ' The row is found by the 编号 of the selected data row.
+            datacmd.CommandText = "delete from danxuanguanlitiku where 编号='" & databiaoge.Rows(dangqianxuandinghang).Item(0) & "' "
             datacmd.Connection = datas
             dataada.SelectCommand = datacmd
             datacmd.ExecuteNonQuery()
@@ -448,7 +448,7 @@ Public Class danxuanguanlitiku
             ' using count + 1 and index + 1.
             For dangqianhang = 0 To danxuanshitizhs - 1
                 dstbh = databiaoge.Rows(dangqianhang).Item(0)
-                datacmd.CommandText = "update danxuanguanlitiku set 编号='" & dangqianhang + 1 & " 'where 编号='" & dstbh & " '"
+                datacmd.CommandText = "update danxuanguanlitiku set 编号='" & dangqianhang + 1 & "' where 编号='" & dstbh & "'"
                 datacmd.Connection = datas
                 dataada.SelectCommand = datacmd
                 datacmd.ExecuteNonQuery()
@@ -456,7 +456,7 @@ Public Class danxuanguanlitiku
                 danxuanshitizhs = databiaoge.Rows.Count()
 
                 dsth = databiaoge.Rows(dangqianhang).Item(1)
-                datacmd.CommandText = "update danxuanguanlitiku set 题号='" & dangqianhang + 1 & " 'where 题号='" & dsth & " '"
+                datacmd.CommandText = "update danxuanguanlitiku set 题号='" & dangqianhang + 1 & "' where 题号='" & dsth & "'"
                 datacmd.Connection = datas
                 dataada.SelectCommand = datacmd
                 datacmd.ExecuteNonQuery()
@@ -473,6 +473,7 @@ Public Class danxuanguanlitiku
             danxuanshitizhs = databiaoge.Rows.Count()
             shitishuliangLabel.Text = "试题数量:" & danxuanshitizhs & "题"
             danxuanListView.Items.Clear()
+            dangqianxuandingzhuangtai = False
 
             For a1 = 0 To danxuanshitizhs - 1
                 dstbh = databiaoge.Rows(a1).Item(0)
@@ -574,10 +575,11 @@ Public Class danxuanguanlitiku
     End Sub
 
     ''' <summary>
-    ''' Updates the row whose 编号 is in dstbh, so a row must be selected first. Otherwise dstbh holds
-    ''' the last row's 编号 left by the latest list rebuild.
+    ''' Updates the row whose 编号 is in dstbh, so a row must be selected first. Every list rebuild
+    ''' clears the selection, since it leaves dstbh on the last row.
     ''' </summary>
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        If dangqianxuandingzhuangtai = False Then MsgBox("请先指定要修改的内容", , "提示") : Exit Sub
         danxuanshitineirong = danxuanneirongTextBox.Text
         dxx1 = xuanxiangTextBox1.Text
         dxx2 = xuanxiangTextBox2.Text
@@ -604,6 +606,7 @@ Public Class danxuanguanlitiku
         danxuanshitizhs = databiaoge.Rows.Count()
         shitishuliangLabel.Text = "试题数量:" & danxuanshitizhs & "题"
         danxuanListView.Items.Clear()
+        dangqianxuandingzhuangtai = False
 
         For a1 = 0 To danxuanshitizhs - 1
             dstbh = databiaoge.Rows(a1).Item(0)
@@ -669,11 +672,11 @@ Public Class danxuanguanlitiku
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        danxuanListView.EnsureVisible(0)
+        If danxuanshitizhs > 0 Then danxuanListView.EnsureVisible(0)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        danxuanListView.EnsureVisible(danxuanshitizhs - 1)
+        If danxuanshitizhs > 0 Then danxuanListView.EnsureVisible(danxuanshitizhs - 1)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -697,6 +700,7 @@ Public Class danxuanguanlitiku
             shitishuliangLabel.Text = "试题数量:" & danxuanshitizhs & "题"
             datas.Close()
             danxuanListView.Items.Clear()
+            dangqianxuandingzhuangtai = False
             ' The count is set to 0 explicitly so the count-based loops and scrolling treat the
             ' table as empty.
             danxuanshitizhs = 0

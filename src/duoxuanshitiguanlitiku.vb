@@ -23,6 +23,7 @@ Public Class duoxuanshitiguanlitiku
         datas.Close()
         shitishuliangLabel.Text = "试题数量:" & duoxuanshitizhs & "题"
         duoxuanListView.Items.Clear()
+        dangqianxuandingzhuangtai = False
         For a1 = 0 To duoxuanshitizhs - 1
             duoxuanListView.Items.Add(databiaoge.Rows(a1).Item(0).ToString)
             For lie As Integer = 1 To 11
@@ -143,8 +144,9 @@ Public Class duoxuanshitiguanlitiku
         CheckBox_Click(sender, e)
     End Sub
 
-    ''' <summary>Saves the inputs over the row whose 编号 is in dstbh (the one last selected).</summary>
+    ''' <summary>Saves the inputs over the row whose 编号 is in dstbh (the one selected since the list was last rebuilt).</summary>
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        If dangqianxuandingzhuangtai = False Then MsgBox("请先指定要修改的内容", , "提示") : Exit Sub
         datas.Open()
         datacmd.CommandText = "update duoxiangxuanzheshitiguanli set 试题内容=?,试题选项1=?,试题选项2=?,试题选项3=?,试题选项4=?,试题答案1=?,试题答案2=?,试题答案3=?,试题答案4=?,答案数量=? where 编号=?"
         datacmd.Parameters.Clear()

@@ -72,6 +72,7 @@ Public Class mingcijieshiguanlitiku
         mingcijieshineirong = ""
         '试题列表框清空重新加载
         mingcijieshiListView.Items.Clear()
+        dangqianxuandingzhuangtai = False
         For a1 = 0 To mingcijieshizhs - 1 Step 1
             dstbh = databiaoge.Rows(a1).Item(0)
             dsth = databiaoge.Rows(a1).Item(1)
@@ -177,6 +178,7 @@ wwwwxxxx:
         mingcijieshineirong = ""
         '试题列表框清空重新加载
         mingcijieshiListView.Items.Clear()
+        dangqianxuandingzhuangtai = False
         For a As Integer = 0 To mingcijieshizhs - 1 Step 1
             dstbh = databiaoge.Rows(a).Item(0)
             dsth = databiaoge.Rows(a).Item(1)
@@ -187,6 +189,8 @@ wwwwxxxx:
             mingcijieshiListView.Items(a).SubItems.Add(mingcijieshineirong)
             mingcijieshiListView.Items(a).SubItems.Add(mingcijieshicankaodaan)
         Next
+        mingcijieshiguanlitiku_Load(sender, e)
+        Form1.tikuzhongliangLabel.Text = tikuzhongliangLabel.Text
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -196,10 +200,11 @@ wwwwxxxx:
     End Sub
 
     ''' <summary>
-    ''' Updates the row whose 编号 equals dstbh. The list click handlers set dstbh to the clicked row,
-    ''' but every list reload leaves it at the last row.
+    ''' Updates the row whose 编号 equals dstbh. The list click handlers set dstbh to the clicked row;
+    ''' every list reload leaves it at the last row and so clears the selection.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        If dangqianxuandingzhuangtai = False Then MsgBox("请先指定要修改的内容", , "提示") : Exit Sub
         mingcijieshineirong = mcjsshitineirongTextBox.Text
         mingcijieshicankaodaan = cankaodaanTextBox.Text
 
@@ -230,6 +235,7 @@ wwwwxxxx:
 
         '试题列表框清空重新加载
         mingcijieshiListView.Items.Clear()
+        dangqianxuandingzhuangtai = False
         For a1 = 0 To mingcijieshizhs - 1 Step 1
             dstbh = databiaoge.Rows(a1).Item(0)
             dsth = databiaoge.Rows(a1).Item(1)
@@ -258,9 +264,8 @@ wwwwxxxx:
         If ppp = 6 Then '是
             '删除当前记录
             datas.Open()
-            ' The 编号 is taken as list position + 1, so selecting the third item (index 2) deletes
-            ' 编号 "3".
-            datacmd.CommandText = "delete from mingcijieshiguanlitiku where 编号='" & dangqianxuandinghang + 1 & "' "
+            ' The 编号 is taken from the selected data row.
+            datacmd.CommandText = "delete from mingcijieshiguanlitiku where 编号='" & databiaoge.Rows(dangqianxuandinghang).Item(0) & "' "
             datacmd.Connection = datas
             dataada.SelectCommand = datacmd
             datacmd.ExecuteNonQuery()
@@ -275,14 +280,14 @@ wwwwxxxx:
             '标签题号号自动排序
             For dangqianhang = 0 To mingcijieshizhs - 1 Step 1
                 dstbh = databiaoge.Rows(dangqianhang).Item(0)
-                datacmd.CommandText = "update mingcijieshiguanlitiku set 编号='" & dangqianhang + 1 & " 'where 编号='" & dstbh & " '"
+                datacmd.CommandText = "update mingcijieshiguanlitiku set 编号='" & dangqianhang + 1 & "' where 编号='" & dstbh & "'"
                 datacmd.Connection = datas
                 dataada.SelectCommand = datacmd
                 datacmd.ExecuteNonQuery()
                 dataada.Fill(databiaoge)
                 mingcijieshizhs = databiaoge.Rows.Count
                 dsth = databiaoge.Rows(dangqianhang).Item(1)
-                datacmd.CommandText = "update mingcijieshiguanlitiku set 题号='" & dangqianhang + 1 & " 'where 题号='" & dsth & " '"
+                datacmd.CommandText = "update mingcijieshiguanlitiku set 题号='" & dangqianhang + 1 & "' where 题号='" & dsth & "'"
                 datacmd.Connection = datas
                 dataada.SelectCommand = datacmd
                 datacmd.ExecuteNonQuery()
@@ -298,6 +303,7 @@ wwwwxxxx:
             shitishuliangLabel.Text = "试题数量:" & mingcijieshizhs & "题"
 
             mingcijieshiListView.Items.Clear()
+            dangqianxuandingzhuangtai = False
             For a1 = 0 To mingcijieshizhs - 1 Step 1
                 dstbh = databiaoge.Rows(a1).Item(0)
                 dsth = databiaoge.Rows(a1).Item(1)
@@ -384,6 +390,7 @@ wwwwxxxx:
             shitishuliangLabel.Text = "试题数量:" & databiaoge.Rows.Count & "题"
             datas.Close()
             mingcijieshiListView.Items.Clear()
+            dangqianxuandingzhuangtai = False
             ' Set to zero so the total below and Button8_Click see an empty bank.
             mingcijieshizhs = 0
             MsgBox("删除完毕", , "结果提示")
@@ -481,10 +488,9 @@ wwwwxxxx:
         datas.Close()
 
         shitishuliangLabel.Text = "试题数量:" & mingcijieshizhs & "题"
-        ' With no rows, the list is left empty and the totals below are not computed. The total
-        ' label then keeps its designer text.
+        ' With no rows, the list is left empty and only the totals below are computed.
         mingcijieshiListView.Items.Clear()
-        If mingcijieshizhs = 0 Then Return
+        dangqianxuandingzhuangtai = False
 
         '试题表加载到列表框
         For a1 = 0 To mingcijieshizhs - 1 Step 1
@@ -500,7 +506,7 @@ wwwwxxxx:
         datas.Close()
 
         '限制显示最后一题
-        mingcijieshiListView.EnsureVisible(mingcijieshizhs - 1)
+        If mingcijieshizhs > 0 Then mingcijieshiListView.EnsureVisible(mingcijieshizhs - 1)
 
         datas.Open()
         datacmd.CommandText = "select * from panduanguanlitiku"

@@ -19,9 +19,7 @@ Public Class panduanguanliku
         '///////////////////////////////////////////
         '读取所有判断试题内容,显示到listview
         panduanListView.Items.Clear()
-        If panduanshitizhs = 0 Then Exit Sub
-        ' The sub has already returned if the table is empty. In that case the list is left empty
-        ' and the bank total is not loaded.
+        dangqianxuandingzhuangtai = False
         For a1 = 0 To panduanshitizhs - 1
             dstbh = databiaoge.Rows(a1)(0)
             dsth = databiaoge.Rows(a1)(1)
@@ -36,8 +34,8 @@ Public Class panduanguanliku
             panduanListView.Items(a1).subitems.add(panduanshitidaan)
         Next a1
         datas.Close()
-        ' The early return above guarantees at least one row, so the last index is valid here.
-        panduanListView.EnsureVisible(panduanshitizhs - 1)
+        ' An empty bank has no last row to show.
+        If panduanshitizhs > 0 Then panduanListView.EnsureVisible(panduanshitizhs - 1)
         '////////////////加载其他所有试题数量
         datas.Open()
 
@@ -137,6 +135,8 @@ Public Class panduanguanliku
                     panduanshitineirong = ""
                     RadioButton1.Checked = False
                     RadioButton2.Checked = False
+                    panduanguanliku_Load(sender, e)
+                    Form1.tikuzhongliangLabel.Text = tikuzhongliangLabel.Text
                     Exit Sub
 
                 Else
@@ -167,6 +167,7 @@ Public Class panduanguanliku
         panduanshitizhs = databiaoge.Rows.Count
         shitishuliangLabel.Text = "试题数量:" & panduanshitizhs & "题"
         panduanListView.Items.Clear()
+        dangqianxuandingzhuangtai = False
         '读取所有判断试题内容,显示到listview
 
         For a1 = 0 To panduanshitizhs - 1
@@ -239,9 +240,11 @@ Public Class panduanguanliku
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ' The where clause matches on dstbh. A double-click sets it to the chosen row's 编号, but
-        ' every list refresh loop leaves it holding the last row's 编号, so an edit should follow a
-        ' double-click on the row to change.
+        ' The where clause matches the 编号 of the row chosen with a click or double-click. Every list
+        ' refresh clears the choice, so an edit needs a row chosen again.
+        If dangqianxuandingzhuangtai = False Then MsgBox("请先指定要修改的内容", , "提示") : Exit Sub
+        dstbh = databiaoge.Rows(dangqianxuandinghang)(0)
+        dsth = databiaoge.Rows(dangqianxuandinghang)(1)
         panduanshitineirong = panduanshitineirongTextBox.Text
 
         datas.Open()
@@ -268,6 +271,7 @@ Public Class panduanguanliku
         shitishuliangLabel.Text = "试题数量:" & panduanshitizhs & "题"
         '/读取数据到listview/////////////////////////////////
         panduanListView.Items.Clear()
+        dangqianxuandingzhuangtai = False
         For a1 = 0 To panduanshitizhs - 1
             dstbh = databiaoge.Rows(a1)(0)
             dsth = databiaoge.Rows(a1)(1)
@@ -295,9 +299,8 @@ Public Class panduanguanliku
         xuanze = MsgBox("你确定要删除指定内容吗?", MsgBoxStyle.YesNoCancel, "提示")
         If xuanze = MsgBoxResult.Yes Then
             datas.Open()
-            ' Rows are deleted by 编号 equal to the selected list index plus one, so this relies on
-            ' 编号 running 1..n in list order. Selecting the third row (index 2) deletes 编号 '3'.
-            datacmd.CommandText = "delete from panduanguanlitiku where 编号='" & (dangqianxuandinghang + 1) & "' "
+            ' The row is deleted by the 编号 of the selected data row.
+            datacmd.CommandText = "delete from panduanguanlitiku where 编号='" & databiaoge.Rows(dangqianxuandinghang)(0) & "' "
             datacmd.Connection = datas
             dataada.SelectCommand = datacmd
             datacmd.ExecuteNonQuery()
@@ -313,7 +316,7 @@ Public Class panduanguanliku
             ' rows 1,2,4,5 become 1,2,3,4.
             For dangqianhang = 0 To panduanshitizhs - 1
                 dstbh = databiaoge.Rows(dangqianhang)(0)
-                datacmd.CommandText = "update panduanguanlitiku set 编号='" & (dangqianhang + 1) & " 'where 编号='" & dstbh & " '"
+                datacmd.CommandText = "update panduanguanlitiku set 编号='" & (dangqianhang + 1) & "' where 编号='" & dstbh & "'"
                 datacmd.Connection = datas
                 dataada.SelectCommand = datacmd
                 datacmd.ExecuteNonQuery()
@@ -321,7 +324,7 @@ Public Class panduanguanliku
                 panduanshitizhs = databiaoge.Rows.Count
 
                 dsth = databiaoge.Rows(dangqianhang)(1)
-                datacmd.CommandText = "update panduanguanlitiku set 题号='" & (dangqianhang + 1) & " 'where 题号='" & dsth & " '"
+                datacmd.CommandText = "update panduanguanlitiku set 题号='" & (dangqianhang + 1) & "' where 题号='" & dsth & "'"
                 datacmd.Connection = datas
                 dataada.SelectCommand = datacmd
                 datacmd.ExecuteNonQuery()
@@ -336,6 +339,7 @@ Public Class panduanguanliku
             shitishuliangLabel.Text = "试题数量:" & panduanshitizhs & "题"
             '/读取数据到listview/////////////////////////////////
             panduanListView.Items.Clear()
+            dangqianxuandingzhuangtai = False
             For a1 = 0 To panduanshitizhs - 1
                 dstbh = databiaoge.Rows(a1)(0)
                 dsth = databiaoge.Rows(a1)(1)
@@ -407,6 +411,7 @@ Public Class panduanguanliku
             shitishuliangLabel.Text = "试题数量:" & databiaoge.Rows.Count & "题"
             datas.Close()
             panduanListView.Items.Clear()
+            dangqianxuandingzhuangtai = False
             ' Set directly since the table is now empty; the bank total below uses it.
             panduanshitizhs = 0
             MsgBox("删除完毕", MsgBoxStyle.OkOnly, "结果提示")
@@ -502,10 +507,10 @@ Public Class panduanguanliku
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
-        panduanListView.EnsureVisible(0)
+        If panduanshitizhs > 0 Then panduanListView.EnsureVisible(0)
     End Sub
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
-        panduanListView.EnsureVisible(panduanshitizhs - 1)
+        If panduanshitizhs > 0 Then panduanListView.EnsureVisible(panduanshitizhs - 1)
     End Sub
 End Class

@@ -67,6 +67,7 @@ Public Class wendashitiguanlitiku
                     wendashitineirong = ""
                     wendashiticankaodaan = ""
                     wendashitiListView.Items.Clear()
+                    dangqianxuandingzhuangtai = False
                     ' List items are added in databiaoge row order, and the click handlers rely on
                     ' item index being the same as row index.
                     For a2 = 0 To wendashitizhs - 1
@@ -80,6 +81,8 @@ Public Class wendashitiguanlitiku
                         wendashitiListView.Items.Item(a2).SubItems.Add(wendashiticankaodaan)
                     Next
                     datas.Close()
+                    wendashitiguanlitiku_Load(sender, e)
+                    Form1.tikuzhongliangLabel.Text = tikuzhongliangLabel.Text
                     Exit Sub
                 Else
                     Exit Sub
@@ -121,6 +124,7 @@ Public Class wendashitiguanlitiku
         wendashitineirong = ""
         wendashiticankaodaan = ""
         wendashitiListView.Items.Clear()
+        dangqianxuandingzhuangtai = False
         For a1 = 0 To wendashitizhs - 1
             dstbh = databiaoge.Rows(a1).Item(0)
             dsth = databiaoge.Rows(a1).Item(1)
@@ -185,10 +189,11 @@ Public Class wendashitiguanlitiku
 
     ''' <summary>
     ''' Writes the text boxes back to the row whose 编号 equals dstbh. dstbh and dsth come from the
-    ''' last list click, but any list refresh leaves them holding the last row's values. 编号 and 题号
-    ''' are written back unchanged.
+    ''' last list click; any list refresh leaves them holding the last row's values and so clears
+    ''' the selection. 编号 and 题号 are written back unchanged.
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        If dangqianxuandingzhuangtai = False Then MsgBox("请先指定要修改的内容", , "提示") : Exit Sub
         wendashitineirong = wendanneirongTextBox.Text
         wendashiticankaodaan = wendacankaodaanTextBox.Text
         datas.Open()
@@ -210,6 +215,7 @@ Public Class wendashitiguanlitiku
         wendashitizhs = databiaoge.Rows.Count
         shitishuliangLabel.Text = "试题数量:" & wendashitizhs & "题"
         wendashitiListView.Items.Clear()
+        dangqianxuandingzhuangtai = False
         For a1 = 0 To wendashitizhs - 1
             dstbh = databiaoge.Rows(a1).Item(0)
             dsth = databiaoge.Rows(a1).Item(1)
@@ -235,9 +241,8 @@ Public Class wendashitiguanlitiku
         ppp = MsgBox("你确定要删除指定内容吗?", vbYesNoCancel, "提示")
         If ppp = vbYes Then
             datas.Open()
-            ' The list row index + 1 is taken as 编号, which only holds while 编号 runs 1..n in list
-            ' order. The renumbering below keeps that true.
-            datacmd.CommandText = "delete from wendashitiguanlitiku where 编号='" & dangqianxuandinghang + 1 & "' "
+            ' The 编号 is taken from the selected data row.
+            datacmd.CommandText = "delete from wendashitiguanlitiku where 编号='" & databiaoge.Rows(dangqianxuandinghang).Item(0) & "' "
             datacmd.Connection = datas
             dataada.SelectCommand = datacmd
             datacmd.ExecuteNonQuery()
@@ -251,7 +256,7 @@ Public Class wendashitiguanlitiku
             ' which becomes 1,2,3.
             For dangqianhang = 0 To wendashitizhs - 1
                 dstbh = databiaoge.Rows(dangqianhang).Item(0)
-                datacmd.CommandText = "update wendashitiguanlitiku set 编号='" & dangqianhang + 1 & " 'where 编号='" & dstbh & " '"
+                datacmd.CommandText = "update wendashitiguanlitiku set 编号='" & dangqianhang + 1 & "' where 编号='" & dstbh & "'"
                 datacmd.Connection = datas
                 dataada.SelectCommand = datacmd
                 datacmd.ExecuteNonQuery()
@@ -259,7 +264,7 @@ Public Class wendashitiguanlitiku
                 wendashitizhs = databiaoge.Rows.Count
 
                 dsth = databiaoge.Rows(dangqianhang).Item(1)
-                datacmd.CommandText = "update wendashitiguanlitiku set 题号='" & dangqianhang + 1 & " 'where 题号='" & dsth & " '"
+                datacmd.CommandText = "update wendashitiguanlitiku set 题号='" & dangqianhang + 1 & "' where 题号='" & dsth & "'"
                 datacmd.Connection = datas
                 dataada.SelectCommand = datacmd
                 datacmd.ExecuteNonQuery()
@@ -274,6 +279,7 @@ Public Class wendashitiguanlitiku
             wendashitizhs = databiaoge.Rows.Count
             shitishuliangLabel.Text = "试题数量:" & wendashitizhs & "题"
             wendashitiListView.Items.Clear()
+            dangqianxuandingzhuangtai = False
             For a1 = 0 To wendashitizhs - 1
                 dstbh = databiaoge.Rows(a1).Item(0)
                 dsth = databiaoge.Rows(a1).Item(1)
@@ -342,6 +348,7 @@ Public Class wendashitiguanlitiku
             shitishuliangLabel.Text = "当前总数为:" & databiaoge.Rows.Count & "题"
             datas.Close()
             wendashitiListView.Items.Clear()
+            dangqianxuandingzhuangtai = False
             databiaoge.Reset()
             ' A zero count makes the last-row button skip scrolling.
             wendashitizhs = 0
@@ -415,12 +422,9 @@ Public Class wendashitiguanlitiku
         wendashitizhs = databiaoge.Rows.Count
         datas.Close()
         shitishuliangLabel.Text = "试题数量:" & wendashitizhs & "题"
-        ' With an empty bank this returns before filling the list and before the bank totals, so
-        ' tikuzhongliangLabel keeps its designer text.
+        ' With an empty bank the list stays empty and only the bank totals are loaded.
         wendashitiListView.Items.Clear()
-        If wendashitizhs = 0 Then
-            Exit Sub
-        End If
+        dangqianxuandingzhuangtai = False
         For a1 = 0 To wendashitizhs - 1
             dstbh = databiaoge.Rows(a1).Item(0)
             dsth = databiaoge.Rows(a1).Item(1)
@@ -434,8 +438,8 @@ Public Class wendashitiguanlitiku
 
         Next
         datas.Close()
-        ' The early return above guarantees at least one row here.
-        wendashitiListView.EnsureVisible(wendashitizhs - 1)
+        ' An empty bank has no last row to show.
+        If wendashitizhs > 0 Then wendashitiListView.EnsureVisible(wendashitizhs - 1)
 
         datas.Open()
         datacmd.CommandText = "select * from danxuanguanlitiku"

@@ -48,13 +48,20 @@ Public Class BankTests
         ClickOn(buttons(0))
         Assert.Equal(4, list.Items.Count)
         Assert.Equal("4|4|新题", numbered().Last())
+        Using boxes As New MessageBoxes
+            ClickOn(buttons(2))
+            Assert.Equal({"请先指定要修改的内容"}, boxes.Texts)
+        End Using
+        Assert.Equal("4|4|新题", numbered().Last())
         fill()
         content.Text = seeded & "1"
-        Using boxes As New MessageBoxes(DialogResult.No)
+        Using boxes As New MessageBoxes(DialogResult.Yes)
             ClickOn(buttons(0))
             Assert.Contains(duplicateMessage, boxes.Texts)
         End Using
-        Assert.Equal(4, numbered().Count)
+        Assert.Equal({5, 5}, {numbered().Count, list.Items.Count})
+        Assert.Equal("题库总量:17题", find("tikuzhongliangLabel").Text)
+        Assert.Equal("题库总量:17题", main.tikuzhongliangLabel.Text)
         ClickOn(buttons(1))
         Assert.Equal("", content.Text)
 
@@ -70,23 +77,47 @@ Public Class BankTests
         Using New MessageBoxes
             ClickOn(buttons(3))
         End Using
-        Assert.Equal({"1|1|改过的题", "2|2|" & seeded & "3", "3|3|新题"}, numbered())
-        Assert.Equal(3, list.Items.Count)
+        Assert.Equal({"1|1|改过的题", "2|2|" & seeded & "3", "3|3|新题", "4|4|" & seeded & "1"}, numbered())
+        Assert.Equal(4, list.Items.Count)
+        Using boxes As New MessageBoxes
+            ClickOn(buttons(3))
+            Assert.Equal({"请先指定要删除的内容"}, boxes.Texts)
+        End Using
+        Assert.Equal(4, numbered().Count)
         ClickOn(buttons(6))
         ClickOn(buttons(7))
 
         ClickOn(main.Controls.Find(kindButton, True).Single())
-        Assert.Equal("试题总数:3题", main.shitizhongshuLabel.Text)
+        Assert.Equal("试题总数:4题", main.shitizhongshuLabel.Text)
 
         Using New MessageBoxes
             ClickOn(buttons(4))
         End Using
         Assert.Empty(numbered())
         Assert.Equal(0, list.Items.Count)
+        ClickOn(buttons(6))
+        ClickOn(buttons(7))
         ClickOn(buttons(5))
         Assert.True(bank.IsDisposed)
         openBank()
         Assert.Equal(0, CType(Application.OpenForms(formName).Controls.Find(listName, True).Single(), ListView).Items.Count)
+        Assert.Equal("题库总量:12题", Application.OpenForms(formName).Controls.Find("tikuzhongliangLabel", True).Single().Text)
+    End Sub
+
+    <Fact>
+    Public Sub DanxuanBank_AddWithNoAnswerChosen_StoresNoAnswerAndNoPicture()
+        FreshDatabase()
+        SeedQuestions()
+        Dim main As Form1 = MainWindow()
+        main.Show()
+        main.MenuItem4.PerformClick()
+        Dim bank As danxuanguanlitiku = Global.教育考试复习助理.My.MyProject.Forms.danxuanguanlitiku
+        bank.danxuanneirongTextBox.Text = "新题"
+        For Each xuanxiang As TextBox In {bank.xuanxiangTextBox1, bank.xuanxiangTextBox2, bank.xuanxiangTextBox3, bank.xuanxiangTextBox4}
+            xuanxiang.Text = "项"
+        Next
+        ClickOn(bank.Button5)
+        Assert.Equal({"| "}, Values("select 试题答案||'|'||试题图片 from danxuanguanlitiku where 编号=4"))
     End Sub
 
     <Fact>
@@ -109,6 +140,11 @@ Public Class BankTests
             End Using
             Assert.Equal({"1|" & kind & "题3"}, Values("select 编号||'|'||试题内容 from " & table))
             Assert.Equal(1, manager.cuotiguanliListView.Items.Count)
+            Using boxes As New MessageBoxes
+                ClickOn(manager.Button2)
+                Assert.Equal({"请先指定要删除的内容"}, boxes.Texts)
+            End Using
+            Assert.Equal(1, Values("select * from " & table).Count)
             Using New MessageBoxes
                 ClickOn(manager.Button1)
             End Using
