@@ -53,24 +53,27 @@ Partial Public Class Form1
         jilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
         shijian = "退出软件"
         datas.Open()
-        datacmd.CommandText = "select * from shiyongjilu"
-        datacmd.Connection = datas
-        dataada.SelectCommand = datacmd
-        ' Clear first so Fill does not add rows to ones already loaded, which would inflate the
-        ' count used for the next number.
-        shiyongjilubiaoge.Clear()
-        dataada.Fill(shiyongjilubiaoge)
-        shiyongjiluzhongshu = shiyongjilubiaoge.Rows.Count
-        ' The new record number is the row count plus one, so with 12 logged rows the exit is
-        ' stored as 13.
-        shiyongjilubianhao = shiyongjiluzhongshu + 1
-        datacmd.CommandText = "insert into shiyongjilu(编号,记录时间,记录事件) values('" & shiyongjilubianhao & "','" & jilushijian & "','" & shijian & "')"
-        datacmd.Connection = datas
-        dataada.SelectCommand = datacmd
-        datacmd.ExecuteNonQuery()
+        Try
+            datacmd.CommandText = "select * from shiyongjilu"
+            datacmd.Connection = datas
+            dataada.SelectCommand = datacmd
+            ' Clear first so Fill does not add rows to ones already loaded, which would inflate the
+            ' count used for the next number.
+            shiyongjilubiaoge.Clear()
+            dataada.Fill(shiyongjilubiaoge)
+            shiyongjiluzhongshu = shiyongjilubiaoge.Rows.Count
+            ' The new record number is the row count plus one, so with 12 logged rows the exit is
+            ' stored as 13.
+            shiyongjilubianhao = shiyongjiluzhongshu + 1
+            datacmd.CommandText = "insert into shiyongjilu(编号,记录时间,记录事件) values('" & shiyongjilubianhao & "','" & jilushijian & "','" & shijian & "')"
+            datacmd.Connection = datas
+            dataada.SelectCommand = datacmd
+            datacmd.ExecuteNonQuery()
 
-        ' The connection is closed before the start window is closed, so it is not left open.
-        datas.Close()
+            ' The connection is closed before the start window is closed, so it is not left open.
+        Finally
+            datas.Close()
+        End Try
 
         ' Closing this window does not otherwise close the start window.
         My.Forms.start.Close()

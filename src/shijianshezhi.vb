@@ -15,6 +15,8 @@ Public Class shijianshezhi
     Dim jiaoyukaoshibianhao As Integer
     Dim jiaoyukaoshuzhs As Integer
     Private Sub shijianshezhi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Until a date is picked, the date to save is the one the picker shows.
+        shijiangeshi = DateTimePicker1.Value.Year & "." & DateTimePicker1.Value.Month & "." & DateTimePicker1.Value.Day
         datalianjie.ConnectionString = "Provider=Microsoft.ACE.OLEDB.12.0;data source= " & CurDir() & "\tiku.mdb"
         datalianjie.Open()
         datacmd.CommandText = "select * from daoshutianshu"
@@ -72,7 +74,7 @@ Public Class shijianshezhi
                 julikaoshishijianLabel.Text = "距离考试时间:"
                 julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Today, shijiangeshi)
             End If
-            If dangqianri > Now.Day Then
+            If dangqianye = Now.Month And dangqianri > Now.Day Then
                 xuandingkaoshishijianLabel.Text = "选定考试时间:" & dangqiannian & "年" & dangqianye & "月" & dangqianri & "日"
                 shijiangeshi = dangqiannian & "." & dangqianye & "." & dangqianri
                 julikaoshishijianLabel.Text = "距离考试时间:"
@@ -97,7 +99,7 @@ Public Class shijianshezhi
 
         If dangqiannian > Now.Year Then
 
-            If dangqianye < Now.Month Then
+            If dangqianye <= Now.Month Or dangqianri = Now.Day Then
                 xuandingkaoshishijianLabel.Text = "选定考试时间:" & dangqiannian & "年" & dangqianye & "月" & dangqianri & "日"
                 shijiangeshi = dangqiannian & "." & dangqianye & "." & dangqianri
                 julikaoshishijianLabel.Text = "距离考试时间:" & DateDiff("d", Today, shijiangeshi)
@@ -128,37 +130,40 @@ Public Class shijianshezhi
             Exit Sub
         End If
         datalianjie.Open()
-        ' jiaoyukaoshuzhs is never assigned in this class, so it stays 0 and the stored 编号 is 1.
-        jiaoyukaoshibianhao = jiaoyukaoshuzhs + 1
-        jiaoyukaoshimingcheng = jiaoyukaoshimingchengTextBox.Text
-        datacmd.CommandText = "insert into daoshutianshu(编号,教育考试名称,教育考试时间) values('" & jiaoyukaoshibianhao & "',?,'" & shijiangeshi & "')"
-        ' The command object is shared, so any parameter left from an earlier save must go before
-        ' the name is added.
-        datacmd.Parameters.Clear()
-        ' OleDb binds ? by position. The exam name goes in as this parameter.
-        datacmd.Parameters.AddWithValue("?", jiaoyukaoshimingcheng)
-        datacmd.Connection = datalianjie
-        dataada.SelectCommand = datacmd
-        datacmd.ExecuteNonQuery()
-        datacmd.Parameters.Clear()
-        datacmd.CommandText = "select * from daoshutianshu"
-        datacmd.Connection = datalianjie
-        dataada.SelectCommand = datacmd
-        databiaoge.Clear()
-        dataada.Fill(databiaoge)
+        Try
+            ' jiaoyukaoshuzhs is never assigned in this class, so it stays 0 and the stored 编号 is 1.
+            jiaoyukaoshibianhao = jiaoyukaoshuzhs + 1
+            jiaoyukaoshimingcheng = jiaoyukaoshimingchengTextBox.Text
+            datacmd.CommandText = "insert into daoshutianshu(编号,教育考试名称,教育考试时间) values('" & jiaoyukaoshibianhao & "',?,'" & shijiangeshi & "')"
+            ' The command object is shared, so any parameter left from an earlier save must go before
+            ' the name is added.
+            datacmd.Parameters.Clear()
+            ' OleDb binds ? by position. The exam name goes in as this parameter.
+            datacmd.Parameters.AddWithValue("?", jiaoyukaoshimingcheng)
+            datacmd.Connection = datalianjie
+            dataada.SelectCommand = datacmd
+            datacmd.ExecuteNonQuery()
+            datacmd.Parameters.Clear()
+            datacmd.CommandText = "select * from daoshutianshu"
+            datacmd.Connection = datalianjie
+            dataada.SelectCommand = datacmd
+            databiaoge.Clear()
+            dataada.Fill(databiaoge)
 
 
-        ' Reading the row back shows what was stored rather than what is in the textbox.
-        jiaoyukaoshimingcheng = databiaoge.Rows(0).Item(1)
-        ' DateDiff with "d" counts midnights crossed and ignores the time of day. From the 1st at
-        ' 23:00 to the 9th of the same month it gives 8.
-        shengyutian = DateDiff("d", Today, databiaoge.Rows(0).Item(2))
-        jiaoyukaomingchengLabel.Text = "教育考试名称:" & jiaoyukaoshimingcheng
-        julikaoshishijianLabel.Text = "距离考试时间:" & shengyutian
-        ' Pushes the new countdown to the main window as well.
-        Form1.tianshuxianshiLabel.Text = shengyutian
-        Form1.jiaoyukaomingchengLabel.Text = jiaoyukaoshimingcheng
-        datalianjie.Close()
+            ' Reading the row back shows what was stored rather than what is in the textbox.
+            jiaoyukaoshimingcheng = databiaoge.Rows(0).Item(1)
+            ' DateDiff with "d" counts midnights crossed and ignores the time of day. From the 1st at
+            ' 23:00 to the 9th of the same month it gives 8.
+            shengyutian = DateDiff("d", Today, databiaoge.Rows(0).Item(2))
+            jiaoyukaomingchengLabel.Text = "教育考试名称:" & jiaoyukaoshimingcheng
+            julikaoshishijianLabel.Text = "距离考试时间:" & shengyutian
+            ' Pushes the new countdown to the main window as well.
+            Form1.tianshuxianshiLabel.Text = shengyutian
+            Form1.jiaoyukaomingchengLabel.Text = jiaoyukaoshimingcheng
+        Finally
+            datalianjie.Close()
+        End Try
         MsgBox("保存设置成功", , "提示")
     End Sub
 

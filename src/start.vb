@@ -23,8 +23,8 @@ Public Class start
         Select Case chaozuoxitongweishu
             Case 32
                 MsgBox("不支持当前使用的32位操作系统，请使用64位操作系统")
-                ' Leaving here skips the timer start, so the main window never opens.
-                Exit Sub
+                ' The program ends here, so the main window never opens.
+                End
             Case 64
 
         End Select

@@ -42,13 +42,16 @@ Public Class zihaoshezhi
         ' only if that directory holds it.
         datas.ConnectionString = ("Provider=Microsoft.ACE.OLEDB.12.0;data source= " & CurDir() & "\tiku.mdb")
         datas.Open()
-        datacmd.CommandText = "select * from zihaoxinxishuju"
-        datacmd.Connection = datas
-        dataada.SelectCommand = datacmd
-        ' Clearing first keeps Rows(0) as the row just read if Fill runs again on this table.
-        databiaoge.Clear()
-        dataada.Fill(databiaoge)
-        datas.Close()
+        Try
+            datacmd.CommandText = "select * from zihaoxinxishuju"
+            datacmd.Connection = datas
+            dataada.SelectCommand = datacmd
+            ' Clearing first keeps Rows(0) as the row just read if Fill runs again on this table.
+            databiaoge.Clear()
+            dataada.Fill(databiaoge)
+        Finally
+            datas.Close()
+        End Try
         ' Columns are read by position from select *, so column 1 must be the font and column 2
         ' the size. An empty table makes Rows(0) throw.
         zihaoshezhiziti = databiaoge.Rows(0)(1)
@@ -166,36 +169,42 @@ Public Class zihaoshezhi
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         datas.Open()
-        zihaoshezhibianhao = 1
-        ' OleDb binds ? placeholders by position, not by name, so the three AddWithValue calls
-        ' must stay in 编号, 字体, 字号 order. With no WHERE clause every row is updated, and Load reads
-        ' only the first.
-        datacmd.CommandText = "update zihaoxinxishuju set 编号=?,字体=?,字号=?"
-        ' datacmd is shared with Load and Button2, so leftover parameters are cleared before these
-        ' are added.
-        datacmd.Parameters.Clear()
-        datacmd.Parameters.AddWithValue("编号", CStr(zihaoshezhibianhao))
-        datacmd.Parameters.AddWithValue("字体", If(zihaoshezhiziti, ""))
-        ' The size is stored as text, like the quoted '9' that Button2 writes.
-        datacmd.Parameters.AddWithValue("字号", CStr(zihaoshezhizihao))
+        Try
+            zihaoshezhibianhao = 1
+            ' OleDb binds ? placeholders by position, not by name, so the three AddWithValue calls
+            ' must stay in 编号, 字体, 字号 order. With no WHERE clause every row is updated, and Load reads
+            ' only the first.
+            datacmd.CommandText = "update zihaoxinxishuju set 编号=?,字体=?,字号=?"
+            ' datacmd is shared with Load and Button2, so leftover parameters are cleared before these
+            ' are added.
+            datacmd.Parameters.Clear()
+            datacmd.Parameters.AddWithValue("编号", CStr(zihaoshezhibianhao))
+            datacmd.Parameters.AddWithValue("字体", If(zihaoshezhiziti, ""))
+            ' The size is stored as text, like the quoted '9' that Button2 writes.
+            datacmd.Parameters.AddWithValue("字号", CStr(zihaoshezhizihao))
 
-        datacmd.Connection = datas
-        datacmd.ExecuteNonQuery() '更新数据时用到，插入行时也用到
-        datacmd.Parameters.Clear()
-        dataada.SelectCommand = datacmd
-        datas.Close()
+            datacmd.Connection = datas
+            datacmd.ExecuteNonQuery() '更新数据时用到，插入行时也用到
+            datacmd.Parameters.Clear()
+            dataada.SelectCommand = datacmd
+        Finally
+            datas.Close()
+        End Try
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         datas.Open()
-        zihaoshezhibianhao = 1
-        ' This only rewrites the database; the preview, both labels and the in-memory size keep
-        ' their current values.
-        datacmd.CommandText = "update zihaoxinxishuju set 编号='" & zihaoshezhibianhao & "',字体='宋体',字号='9'"
-        datacmd.Connection = datas
-        datacmd.ExecuteNonQuery() '更新数据时用到，插入行时也用到
-        dataada.SelectCommand = datacmd
-        datas.Close()
+        Try
+            zihaoshezhibianhao = 1
+            ' This only rewrites the database; the preview, both labels and the in-memory size keep
+            ' their current values.
+            datacmd.CommandText = "update zihaoxinxishuju set 编号='" & zihaoshezhibianhao & "',字体='宋体',字号='9'"
+            datacmd.Connection = datas
+            datacmd.ExecuteNonQuery() '更新数据时用到，插入行时也用到
+            dataada.SelectCommand = datacmd
+        Finally
+            datas.Close()
+        End Try
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click

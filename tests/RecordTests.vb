@@ -82,6 +82,18 @@ Public Class RecordTests
         Open()
         main.MenuItem5.PerformClick()
         Dim plan As shijianshezhi = Global.教育考试复习助理.My.MyProject.Forms.shijianshezhi
+        plan.jiaoyukaoshimingchengTextBox.Text = "教师资格考试"
+        Using New MessageBoxes
+            ClickOn(plan.Button1)
+            Assert.Equal("0", main.tianshuxianshiLabel.Text)
+            ClickOn(plan.Button4)
+        End Using
+        If Date.Today.Month > 1 AndAlso Date.Today.Day < 28 Then
+            plan.DateTimePicker1.Value = New Date(Date.Today.Year, Date.Today.Month - 1, Date.Today.Day + 1)
+            Assert.Equal("选定考试时间:月份错误", plan.xuandingkaoshishijianLabel.Text)
+        End If
+        plan.DateTimePicker1.Value = Date.Today.AddYears(1)
+        Assert.Equal("距离考试时间:" & (Date.Today.AddYears(1) - Date.Today).Days, plan.julikaoshishijianLabel.Text)
         Dim examDay As Date = Date.Today.AddYears(1).AddDays(-1)
         Dim daysLeft As Integer = (examDay - Date.Today).Days
         plan.DateTimePicker1.Value = examDay
