@@ -200,6 +200,7 @@ Partial Public Class Form1
             GroupBox2.Controls.Remove(duoxuanCheckBox2)
             GroupBox2.Controls.Remove(duoxuanCheckBox3)
             GroupBox2.Controls.Remove(duoxuanCheckBox4)
+            GroupBox2.Controls.Remove(duoxuanchutitjan)
 
             GroupBox2.Controls.Add(panduancuotizhengqueRadioButton)
             panduancuotizhengqueRadioButton.Location = New System.Drawing.Point(25, 270)
@@ -262,6 +263,7 @@ Partial Public Class Form1
             GroupBox2.Controls.Remove(duoxuanCheckBox2)
             GroupBox2.Controls.Remove(duoxuanCheckBox3)
             GroupBox2.Controls.Remove(duoxuanCheckBox4)
+            GroupBox2.Controls.Remove(duoxuanchutitjan)
 
 
             GroupBox2.Controls.Add(danxuanRadioButton1)
@@ -381,7 +383,7 @@ Partial Public Class Form1
             duoxuanCheckBox4.UseVisualStyleBackColor = True
             duoxuanCheckBox4.BringToFront()
 
-            ' Only the multiple-choice mode gets this submit button.
+            ' Only the multiple-choice mode gets this submit button; the other review kinds remove it.
             GroupBox2.Controls.Add(duoxuanchutitjan)
             duoxuanchutitjan.Location = New System.Drawing.Point(25, 390)
             duoxuanchutitjan.Name = "duoxuanchutitjan"
@@ -416,7 +418,7 @@ Partial Public Class Form1
     Private Sub CheckBox2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox2.Click
         If CheckBox2.Checked = True Then
             duoxuananniuxzsl = duoxuananniuxzsl + 1
-            shitixuanxiang1 = CheckBox1.Text.Length.ToString
+            shitixuanxiang1 = CheckBox2.Text.Length.ToString
             shitidaan1 = Len(databiaoge.Rows(a1).Item(7).ToString)
 
         End If
@@ -432,7 +434,7 @@ Partial Public Class Form1
     Private Sub CheckBox3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox3.Click
         If CheckBox3.Checked = True Then
             duoxuananniuxzsl = duoxuananniuxzsl + 1
-            shitixuanxiang1 = CheckBox1.Text.Length.ToString
+            shitixuanxiang1 = CheckBox3.Text.Length.ToString
             shitidaan1 = Len(databiaoge.Rows(a1).Item(7).ToString)
 
         End If
@@ -444,7 +446,7 @@ Partial Public Class Form1
     Private Sub CheckBox4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox4.Click
         If CheckBox4.Checked = True Then
             duoxuananniuxzsl = duoxuananniuxzsl + 1
-            shitixuanxiang1 = CheckBox1.Text.Length.ToString
+            shitixuanxiang1 = CheckBox4.Text.Length.ToString
             shitidaan1 = Len(databiaoge.Rows(a1).Item(7).ToString)
         End If
         If CheckBox4.Checked = False Then

@@ -307,7 +307,7 @@ Partial Public Class Form1
       Process.Start("http://www.2345.com/?kAFFILIATE_ID")
       ' Only the day of the month is kept here, with no month or year.
       nianju1 = System.DateTime.Now.Date.Day.ToString
-      nianju2 = System.DateTime.Now.Date.Hour.ToString
+      nianju2 = System.DateTime.Now.Hour.ToString
 
       ' Open throws if datas is already open, so the connection must be closed on entry. It is
       ' closed again below.

@@ -97,7 +97,7 @@ Partial Public Class Form1
         ' 1 is the font name and column 2 is the size.
         zihaoshezhiziti = zitixinxibiaoge.Rows(0)(1)
         zihaoshezhizihao = zitixinxibiaoge.Rows(0)(2)
-        shitineirongLabel.Font = New System.Drawing.Font("", zihaoshezhizihao)
+        shitineirongLabel.Font = New System.Drawing.Font(zihaoshezhiziti, zihaoshezhizihao)
 
         datas.Open()
         datacmd.CommandText = "select * from shiyongjilu"

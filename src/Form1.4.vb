@@ -562,7 +562,7 @@ Partial Public Class Form1
                 kaoshijiluzhongshu = kaoshijilubiaoge.Rows.Count
                 kaoshijilubianhao = kaoshijiluzhongshu + 1
                 kaoshijilushijian = System.DateTime.Now.Date.Year.ToString & "年" & System.DateTime.Now.Date.Month.ToString & "月" & System.DateTime.Now.Date.Day.ToString & "日" & System.DateTime.Now.Hour.ToString & "时" & System.DateTime.Now.Minute.ToString & "分" & System.DateTime.Now.Second.ToString & "秒"
-                kaoshishijian = "开始判断试题考试"
+                kaoshishijian = "开始判断试题错题考试"
                 datacmd.CommandText = "insert into kaoshijilu(编号,记录时间,记录事件) values('" & kaoshijilubianhao & "','" & kaoshijilushijian & "','" & kaoshishijian & "')"
                 datacmd.Connection = datas
                 datacmd.ExecuteNonQuery()
@@ -750,7 +750,7 @@ Partial Public Class Form1
                 ' Same count-plus-one numbering for the start entry.
                 kaoshijilubianhao = kaoshijiluzhongshu + 1
                 kaoshijilushijian = System.DateTime.Now.Date.Year.ToString & "年" & System.DateTime.Now.Date.Month.ToString & "月" & System.DateTime.Now.Date.Day.ToString & "日" & System.DateTime.Now.Hour.ToString & "时" & System.DateTime.Now.Minute.ToString & "分" & System.DateTime.Now.Second.ToString & "秒"
-                kaoshishijian = "开始单选试题考试"
+                kaoshishijian = "开始多选试题错题考试"
                 datacmd.CommandText = "insert into kaoshijilu(编号,记录时间,记录事件) values('" & kaoshijilubianhao & "','" & kaoshijilushijian & "','" & kaoshishijian & "')"
                 datacmd.Connection = datas
                 datacmd.ExecuteNonQuery()

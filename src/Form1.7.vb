@@ -532,7 +532,7 @@ Partial Public Class Form1
                 suijishitibianhao = suijishitibianhao + 1
                 jindutiaoProgressBar1.Value = suijishitibianhao '进度条显示
 
-                shitidaanxianshiLabel.Text = "试题答案:"
+                shitidaanxianshiLabel.Text = "问答试题参考答案显示:"
             End If
 
         End If
