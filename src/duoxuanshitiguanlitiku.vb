@@ -185,7 +185,6 @@ Public Class duoxuanshitiguanlitiku
         Next
         datacmd.Parameters.Clear()
         datas.Close()
-        dangqianxuandingzhuangtai = False
         shuaxinliebiao()
     End Sub
 
@@ -200,7 +199,6 @@ Public Class duoxuanshitiguanlitiku
         datacmd.Connection = datas
         datacmd.ExecuteNonQuery()
         datas.Close()
-        dangqianxuandingzhuangtai = False
         shuaxinliebiao()
         MsgBox("删除完毕", , "结果提示")
     End Sub
