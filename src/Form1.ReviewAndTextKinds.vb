@@ -124,7 +124,7 @@ Partial Public Class Form1
         panduanguanliku.Show()
     End Sub
 
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cuotimoshiButton.Click
+    Private Sub cuotimoshiButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cuotimoshiButton.Click
 
         If Not kaishikaoshiButton.Enabled Then
             MsgBox("正在考试中，不能换题", , "提示")
@@ -176,7 +176,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mingcijieshiButton.Click
+    Private Sub mingcijieshiButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mingcijieshiButton.Click
         If Not kaishikaoshiButton.Enabled Then
             MsgBox("正在考试中，不能换题", , "提示")
             Exit Sub
@@ -241,7 +241,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wendaButton.Click
+    Private Sub wendaButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wendaButton.Click
         If Not kaishikaoshiButton.Enabled Then
             MsgBox("正在考试中，不能换题", , "提示")
             Exit Sub

@@ -13,7 +13,7 @@ Partial Public Class Form1
     ''' Switches to sequential order and re-enables the random-mode button so the user can switch
     ''' back.
     ''' </summary>
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shunxumoshiButton.Click
+    Private Sub shunxumoshiButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shunxumoshiButton.Click
         '切换出题模式:顺序
         If kaishikaoshiButton.Enabled = False Then
             MsgBox("请在停止考试后再切换模式", , "提示")

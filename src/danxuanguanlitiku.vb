@@ -543,7 +543,7 @@ Public Class danxuanguanlitiku
 
     End Sub
 
-    Private Sub ListView1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles danxuanListView.Click
+    Private Sub danxuanListView_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles danxuanListView.Click
         ' The list index is used directly as the databiaoge row index.
         dangqianxuandinghang = danxuanListView.FocusedItem.Index
         dangqianxuandingzhuangtai = True
@@ -643,7 +643,7 @@ Public Class danxuanguanlitiku
     ''' <summary>
     ''' A double-click selects the row the same way a single click does.
     ''' </summary>
-    Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles danxuanListView.DoubleClick
+    Private Sub danxuanListView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles danxuanListView.DoubleClick
         dangqianxuandinghang = danxuanListView.FocusedItem.Index
         dangqianxuandingzhuangtai = True
         dstbh = databiaoge.Rows(dangqianxuandinghang).Item(0)

@@ -30,7 +30,7 @@ Public Class jiaoyukaoshifuxizhulishiyongjilu
         shiyongjilushujuListView.EnsureVisible(shiyongjiluzhongshu - 1)
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
     End Sub
 

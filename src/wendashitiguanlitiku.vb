@@ -398,7 +398,7 @@ Public Class wendashitiguanlitiku
         wendacankaodaanTextBox.Text = wendashiticankaodaan
     End Sub
 
-    Private Sub wendashitiguanlitiku_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wendashitiListView.Click
+    Private Sub wendashitiListView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles wendashitiListView.Click
         dangqianxuandinghang = wendashitiListView.FocusedItem.Index
         dangqianxuandingzhuangtai = True
         dstbh = databiaoge.Rows(dangqianxuandinghang).Item(0)
