@@ -1,12 +1,4 @@
-Imports System.Data.OleDb
-Imports System.Media
-Imports System.Windows.Forms
-Imports System
-Imports System.Security
-
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     Friend WithEvents guanggaoqidongjs As System.Windows.Forms.Timer
     Friend WithEvents MenuItem18 As System.Windows.Forms.MenuItem
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox

@@ -3,8 +3,6 @@
 ''' showing the answer, submitting the paper, the two clocks and the 单选 question bank menu.
 ''' </summary>
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Switches the screen to a question kind, as each kind's handler does: refused while an exam
     ''' runs; otherwise every kind's answer controls are removed and this kind's are put one under

@@ -1,6 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     Dim guanggaojiludata As New DataTable
     Dim guanggaojilushuliang As Integer
     Dim guanggaobianhao As Integer

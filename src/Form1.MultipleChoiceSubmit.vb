@@ -1,7 +1,4 @@
-Imports System.Data.OleDb
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Grades the current multiple-choice question and advances the session. A question counts as
     ''' right when the number of matched options and the number ticked both equal the answer count

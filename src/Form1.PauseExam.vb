@@ -1,6 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Pause and resume set their buttons to opposite states, so only one of the two can be clicked
     ''' at a time and neither handler runs twice in a row.

@@ -1,7 +1,4 @@
-Imports System.Data.OleDb
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Handles a "true" answer: a match with panduanshitidaan counts as correct, otherwise the
     ''' question is logged to panduanticuotijilu; either way the next row is loaded.

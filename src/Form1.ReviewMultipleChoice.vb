@@ -1,8 +1,5 @@
 Option Strict Off
-Imports System.Data.OleDb
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
   ''' <summary>
   ''' Grades the ticked options against the current row, updates the tallies and loads the next row.
   ''' If the rows run out, it resets the whole screen instead.

@@ -1,7 +1,4 @@
-Imports System.Math
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Handles a click on the first option as an answer. Each click counts exactly one answer,
     ''' advances a1 by one row and shows the next question.

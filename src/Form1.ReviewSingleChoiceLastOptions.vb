@@ -1,6 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Checks option 3 against the stored answer, updates the counters, then loads the next wrong
     ''' question into the labels and the four options. An enabled start button means the exam has

@@ -1,6 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Handles an answer given with this option. Its Text is compared with pdtdaan, so the button
     ''' caption must match the stored answer string exactly to count as correct.

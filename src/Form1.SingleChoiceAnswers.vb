@@ -1,10 +1,7 @@
 Option Strict Off
 Option Explicit On
-Imports System.Data.OleDb
 
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Mistakes table, reloaded on every answer; only its row count is used here.
     ''' </summary>

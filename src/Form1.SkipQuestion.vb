@@ -1,6 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Handles the skip button. It moves to the next question, or to a random one, of the current
     ''' type and shows its text and options. It then raises the skip count and the progress bar.

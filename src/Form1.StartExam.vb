@@ -1,9 +1,4 @@
-Imports System.Data.SqlClient
-Imports System.Data.OleDb
-
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' Starts an exam. The loading mode (sequential or random) and the question kind select one
     ''' branch. That branch shows the first question, switches the exam buttons and timers on, and

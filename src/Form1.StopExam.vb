@@ -1,6 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' This is the stop handler. For a question-bank quiz it logs the stop, raises that type's
     ''' attempt count, shows and stores the score, and then resets the screen. Review quizzes only

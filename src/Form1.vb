@@ -1,6 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
     ''' <summary>
     ''' WithEvents lets Handles clauses bind to these fields. Assigning a new control to a field
     ''' moves its handlers to that control, and setting the field to Nothing detaches them.

@@ -1,5 +1,4 @@
 Option Explicit On
-Imports System.Data.OleDb
 ''' <summary>
 ''' Form that lists the recorded wrong answers of one question type and deletes them, either all at
 ''' once or one selected row followed by renumbering. Every handler reuses the same connection
