@@ -31,7 +31,7 @@ Partial Public Class Form1
     Friend WithEvents duoxuanCheckBox2 As New System.Windows.Forms.CheckBox
     Friend WithEvents duoxuanCheckBox3 As New System.Windows.Forms.CheckBox
     Friend WithEvents duoxuanCheckBox4 As New System.Windows.Forms.CheckBox
-    Friend WithEvents duoxuanchutitjan As New System.Windows.Forms.Button
+    Friend WithEvents duoxuancuotitijiaoButton As New System.Windows.Forms.Button
     Friend WithEvents tihaoLabel As New System.Windows.Forms.Label
 
     ''' <summary>

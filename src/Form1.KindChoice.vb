@@ -18,7 +18,7 @@ Partial Public Class Form1
         For Each yichu As Control In New Control() {zhengqueRadioButton, cuowuRadioButton, RadioButton1, RadioButton2, RadioButton3, RadioButton4,
                 CheckBox1, CheckBox2, CheckBox3, CheckBox4, tijiaoButton, shitidaanxianshiLabel, panduancuotizhengqueRadioButton, panduancuoticuowuRadioButton,
                 danxuanRadioButton1, danxuanRadioButton2, danxuanRadioButton3, danxuanRadioButton4,
-                duoxuanCheckBox1, duoxuanCheckBox2, duoxuanCheckBox3, duoxuanCheckBox4, duoxuanchutitjan}
+                duoxuanCheckBox1, duoxuanCheckBox2, duoxuanCheckBox3, duoxuanCheckBox4, duoxuancuotitijiaoButton}
             GroupBox2.Controls.Remove(yichu)
         Next
         GroupBox3.Controls.Remove(cuotiliebiaoComboBox)

@@ -216,7 +216,7 @@ Partial Public Class Form1
             ' id 6.
             cuotibianhao = cuotijiluzhs + 1 '错题编号借已有错题记录总条数在加1作为新的编号
             cuotitihao = databiaoge.Rows(a1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1).Item(2)
+            cuotishitineirong = databiaoge.Rows(a1).Item(2)
             dxx1 = databiaoge.Rows(a1).Item(3)
             dxx2 = databiaoge.Rows(a1).Item(4)
             dxx3 = databiaoge.Rows(a1).Item(5)
@@ -250,7 +250,7 @@ Partial Public Class Form1
                 datacmd.CommandText = "insert into duoxiangxuanzhenticuotijilu(编号,题号,试题内容,试题选项一,试题选项二,试题选项三,试题选项四,答题结果,试题答案1,试题答案2,试题答案3,试题答案4,记录时间) values(?,?,?,?,?,?,?,?,?,?,?,?,?)"
                 datacmd.Parameters.AddWithValue("@bianhao", CStr(cuotibianhao))
                 datacmd.Parameters.AddWithValue("@tihao", CStr(cuotitihao))
-                datacmd.Parameters.AddWithValue("@neirong", cuotishitinierong)
+                datacmd.Parameters.AddWithValue("@neirong", cuotishitineirong)
                 datacmd.Parameters.AddWithValue("@xuanxiang1", dxx1)
                 datacmd.Parameters.AddWithValue("@xuanxiang2", dxx2)
                 datacmd.Parameters.AddWithValue("@xuanxiang3", dxx3)

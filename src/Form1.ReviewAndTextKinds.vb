@@ -47,11 +47,11 @@ Partial Public Class Form1
             ' stays unique only while existing 编号 run from 1 to n without gaps.
             cuotibianhao = cuotijiluzhs + 1
             cuotitihao = databiaoge.Rows(a1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1).Item(2)
-            cuotimushidxx1 = databiaoge.Rows(a1).Item(3)
-            cuotimushidxx2 = databiaoge.Rows(a1).Item(4)
-            cuotimushidxx3 = databiaoge.Rows(a1).Item(5)
-            cuotimushidxx4 = databiaoge.Rows(a1).Item(6)
+            cuotishitineirong = databiaoge.Rows(a1).Item(2)
+            cuotimoshidxx1 = databiaoge.Rows(a1).Item(3)
+            cuotimoshidxx2 = databiaoge.Rows(a1).Item(4)
+            cuotimoshidxx3 = databiaoge.Rows(a1).Item(5)
+            cuotimoshidxx4 = databiaoge.Rows(a1).Item(6)
             cuotidatijieguo = RadioButton4.Text.ToString()
             cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
             ' The fields are not zero-padded, so 9:05:07 is written as 9时5分7秒.
@@ -70,11 +70,11 @@ Partial Public Class Form1
                 datacmd.Parameters.Clear()
                 datacmd.Parameters.AddWithValue("?", CStr(cuotibianhao))
                 datacmd.Parameters.AddWithValue("?", CStr(cuotitihao))
-                datacmd.Parameters.AddWithValue("?", cuotishitinierong)
-                datacmd.Parameters.AddWithValue("?", cuotimushidxx1)
-                datacmd.Parameters.AddWithValue("?", cuotimushidxx2)
-                datacmd.Parameters.AddWithValue("?", cuotimushidxx3)
-                datacmd.Parameters.AddWithValue("?", cuotimushidxx4)
+                datacmd.Parameters.AddWithValue("?", cuotishitineirong)
+                datacmd.Parameters.AddWithValue("?", cuotimoshidxx1)
+                datacmd.Parameters.AddWithValue("?", cuotimoshidxx2)
+                datacmd.Parameters.AddWithValue("?", cuotimoshidxx3)
+                datacmd.Parameters.AddWithValue("?", cuotimoshidxx4)
                 datacmd.Parameters.AddWithValue("?", cuotidatijieguo)
                 datacmd.Parameters.AddWithValue("?", cuotizhengquedaan)
                 datacmd.Parameters.AddWithValue("?", cuotijilushijian)
@@ -204,7 +204,7 @@ Partial Public Class Form1
         GroupBox2.Controls.Remove(duoxuanCheckBox2)
         GroupBox2.Controls.Remove(duoxuanCheckBox3)
         GroupBox2.Controls.Remove(duoxuanCheckBox4)
-        GroupBox2.Controls.Remove(duoxuanchutitjan)
+        GroupBox2.Controls.Remove(duoxuancuotitijiaoButton)
 
         GroupBox2.Controls.Add(shitidaanxianshiLabel)
         shitidaanxianshiLabel.Location = New Point(25, 270)
@@ -269,7 +269,7 @@ Partial Public Class Form1
         GroupBox2.Controls.Remove(duoxuanCheckBox2)
         GroupBox2.Controls.Remove(duoxuanCheckBox3)
         GroupBox2.Controls.Remove(duoxuanCheckBox4)
-        GroupBox2.Controls.Remove(duoxuanchutitjan)
+        GroupBox2.Controls.Remove(duoxuancuotitijiaoButton)
         GroupBox2.Controls.Add(shitidaanxianshiLabel)
         shitidaanxianshiLabel.Location = New Point(25, 270)
         shitidaanxianshiLabel.Name = "wendastdaxs"
@@ -352,7 +352,7 @@ Partial Public Class Form1
                 ' Here a1 has not been advanced yet, so row a1 is the question being answered.
                 cuotibianhao = cuotijiluzhs + 1
                 cuotitihao = databiaoge.Rows(a1).Item(1)
-                cuotishitinierong = databiaoge.Rows(a1).Item(2)
+                cuotishitineirong = databiaoge.Rows(a1).Item(2)
                 cuotidatijieguo = cuowuRadioButton.Text.ToString()
                 ' In the true/false table the answer is column 3, not column 7 as in the
                 ' single-choice table.
@@ -367,7 +367,7 @@ Partial Public Class Form1
                     datacmd.Parameters.Clear()
                     datacmd.Parameters.AddWithValue("?", CStr(cuotibianhao))
                     datacmd.Parameters.AddWithValue("?", CStr(cuotitihao))
-                    datacmd.Parameters.AddWithValue("?", cuotishitinierong)
+                    datacmd.Parameters.AddWithValue("?", cuotishitineirong)
                     datacmd.Parameters.AddWithValue("?", cuotidatijieguo)
                     datacmd.Parameters.AddWithValue("?", cuotizhengquedaan)
                     datacmd.Parameters.AddWithValue("?", cuotijilushijian)

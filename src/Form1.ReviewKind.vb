@@ -81,7 +81,7 @@ Partial Public Class Form1
                 ' the question just answered; moving the increment above them would log the next
                 ' question instead.
                 cuotitihao = databiaoge.Rows(a1)(1)
-                cuotishitinierong = databiaoge.Rows(a1)(2)
+                cuotishitineirong = databiaoge.Rows(a1)(2)
                 ' The given answer is logged as the button's caption.
                 cuotidatijieguo = zhengqueRadioButton.Text.ToString()
                 cuotizhengquedaan = databiaoge.Rows(a1)(3)
@@ -101,7 +101,7 @@ Partial Public Class Form1
                     datacmd.Parameters.Clear()
                     datacmd.Parameters.AddWithValue("?", CStr(cuotibianhao))
                     datacmd.Parameters.AddWithValue("?", CStr(cuotitihao))
-                    datacmd.Parameters.AddWithValue("?", CStr(cuotishitinierong))
+                    datacmd.Parameters.AddWithValue("?", CStr(cuotishitineirong))
                     datacmd.Parameters.AddWithValue("?", CStr(cuotidatijieguo))
                     datacmd.Parameters.AddWithValue("?", CStr(cuotizhengquedaan))
                     datacmd.Parameters.AddWithValue("?", CStr(cuotijilushijian))
@@ -197,7 +197,7 @@ Partial Public Class Form1
             GroupBox2.Controls.Remove(duoxuanCheckBox2)
             GroupBox2.Controls.Remove(duoxuanCheckBox3)
             GroupBox2.Controls.Remove(duoxuanCheckBox4)
-            GroupBox2.Controls.Remove(duoxuanchutitjan)
+            GroupBox2.Controls.Remove(duoxuancuotitijiaoButton)
 
             GroupBox2.Controls.Add(panduancuotizhengqueRadioButton)
             panduancuotizhengqueRadioButton.Location = New System.Drawing.Point(25, 270)
@@ -260,7 +260,7 @@ Partial Public Class Form1
             GroupBox2.Controls.Remove(duoxuanCheckBox2)
             GroupBox2.Controls.Remove(duoxuanCheckBox3)
             GroupBox2.Controls.Remove(duoxuanCheckBox4)
-            GroupBox2.Controls.Remove(duoxuanchutitjan)
+            GroupBox2.Controls.Remove(duoxuancuotitijiaoButton)
 
 
             GroupBox2.Controls.Add(danxuanRadioButton1)
@@ -381,11 +381,11 @@ Partial Public Class Form1
             duoxuanCheckBox4.BringToFront()
 
             ' Only the multiple-choice mode gets this submit button; the other review kinds remove it.
-            GroupBox2.Controls.Add(duoxuanchutitjan)
-            duoxuanchutitjan.Location = New System.Drawing.Point(25, 390)
-            duoxuanchutitjan.Name = "duoxuanchutitjan"
-            duoxuanchutitjan.Text = "提交"
-            duoxuanchutitjan.BringToFront()
+            GroupBox2.Controls.Add(duoxuancuotitijiaoButton)
+            duoxuancuotitijiaoButton.Location = New System.Drawing.Point(25, 390)
+            duoxuancuotitijiaoButton.Name = "duoxuancuotitijiaoButton"
+            duoxuancuotitijiaoButton.Text = "提交"
+            duoxuancuotitijiaoButton.BringToFront()
             ' The answer label sits beside the submit button, above the exam buttons.
             GroupBox2.Controls.Add(shitidaanxianshiLabel)
             shitidaanxianshiLabel.Location = New System.Drawing.Point(110, 393)

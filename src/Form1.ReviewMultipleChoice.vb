@@ -4,7 +4,7 @@ Partial Public Class Form1
   ''' Grades the ticked options against the current row, updates the tallies and loads the next row.
   ''' If the rows run out, it resets the whole screen instead.
   ''' </summary>
-  Private Sub duoxuanchutitjan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles duoxuanchutitjan.Click
+  Private Sub duoxuancuotitijiaoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles duoxuancuotitijiaoButton.Click
     '开始错题考试按钮启用，设置为 True，那么开始错题考试已经点击，否则开始错题考试未点击，不能继续往下执行以下程序
     If kaishikaoshiButton.Enabled = True Then
       MsgBox("请先开始多选错题试题考试", vbOKOnly, "提示")
@@ -17,7 +17,7 @@ Partial Public Class Form1
       Exit Sub
     End If
     daanshuliang = Enumerable.Range(8, 4).Count(Function(lie) Len(cuotiguanlishujujilu.Rows(a1).Item(lie).ToString) <> 0) '正确答案数量
-    Dim xuanzhognyi As Boolean = False
+    Dim xuanzhongyi As Boolean = False
     Dim xuanzhonger As Boolean = False
     Dim xuanzhongsan As Boolean = False
     Dim xuanzhongsi As Boolean = False
@@ -29,7 +29,7 @@ Partial Public Class Form1
       If Len(cuotiguanlishujujilu.Rows(a1).Item(yi).ToString) <> 0 And duoxuanCheckBox1.Checked = True Then
         If duoxuanCheckBox1.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(8).ToString Then
           xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
-          xuanzhognyi = True
+          xuanzhongyi = True
         End If
         Exit For
       End If

@@ -48,20 +48,20 @@ Partial Public Class Form1
                         dstbh = cuotiguanlishujujilu.Rows(a1)(0)
                         dsth = cuotiguanlishujujilu.Rows(a1)(1)
                         danxuanshitineirong = cuotiguanlishujujilu.Rows(a1)(2)
-                        cuotimushidxx1 = cuotiguanlishujujilu.Rows(a1)(3)
-                        cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1)(4)
-                        cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1)(5)
-                        cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1)(6)
+                        cuotimoshidxx1 = cuotiguanlishujujilu.Rows(a1)(3)
+                        cuotimoshidxx2 = cuotiguanlishujujilu.Rows(a1)(4)
+                        cuotimoshidxx3 = cuotiguanlishujujilu.Rows(a1)(5)
+                        cuotimoshidxx4 = cuotiguanlishujujilu.Rows(a1)(6)
                         dstda = cuotiguanlishujujilu.Rows(a1)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = danxuanshitineirong
                         ' All four option texts are replaced, whichever button was picked. The
                         ' next click compares the new text against the newly loaded answer.
-                        danxuanRadioButton1.Text = cuotimushidxx1
-                        danxuanRadioButton2.Text = cuotimushidxx2
-                        danxuanRadioButton3.Text = cuotimushidxx3
-                        danxuanRadioButton4.Text = cuotimushidxx4
+                        danxuanRadioButton1.Text = cuotimoshidxx1
+                        danxuanRadioButton2.Text = cuotimoshidxx2
+                        danxuanRadioButton3.Text = cuotimoshidxx3
+                        danxuanRadioButton4.Text = cuotimoshidxx4
                     ElseIf danxuanRadioButton1.Text <> dstda Then
                         shiticuowushuliang = shiticuowushuliang + 1
                         huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
@@ -76,18 +76,18 @@ Partial Public Class Form1
                         dstbh = cuotiguanlishujujilu.Rows(a1)(0)
                         dsth = cuotiguanlishujujilu.Rows(a1)(1)
                         dstnr = cuotiguanlishujujilu.Rows(a1)(2)
-                        cuotimushidxx1 = cuotiguanlishujujilu.Rows(a1)(3)
-                        cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1)(4)
-                        cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1)(5)
-                        cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1)(6)
+                        cuotimoshidxx1 = cuotiguanlishujujilu.Rows(a1)(3)
+                        cuotimoshidxx2 = cuotiguanlishujujilu.Rows(a1)(4)
+                        cuotimoshidxx3 = cuotiguanlishujujilu.Rows(a1)(5)
+                        cuotimoshidxx4 = cuotiguanlishujujilu.Rows(a1)(6)
                         dstda = cuotiguanlishujujilu.Rows(a1)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
-                        danxuanRadioButton1.Text = cuotimushidxx1
-                        danxuanRadioButton2.Text = cuotimushidxx2
-                        danxuanRadioButton3.Text = cuotimushidxx3
-                        danxuanRadioButton4.Text = cuotimushidxx4
+                        danxuanRadioButton1.Text = cuotimoshidxx1
+                        danxuanRadioButton2.Text = cuotimoshidxx2
+                        danxuanRadioButton3.Text = cuotimoshidxx3
+                        danxuanRadioButton4.Text = cuotimoshidxx4
                     End If
                 End If
                 ' This is a separate If rather than an ElseIf. The two mode strings cannot both
@@ -114,18 +114,18 @@ Partial Public Class Form1
                         dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi)(0)
                         dsth = cuotiguanlishujujilu.Rows(suijishushuzhi)(1)
                         dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi)(2)
-                        cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi)(3)
-                        cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi)(4)
-                        cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi)(5)
-                        cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi)(6)
+                        cuotimoshidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi)(3)
+                        cuotimoshidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi)(4)
+                        cuotimoshidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi)(5)
+                        cuotimoshidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi)(6)
                         dstda = cuotiguanlishujujilu.Rows(suijishushuzhi)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
-                        danxuanRadioButton1.Text = cuotimushidxx1
-                        danxuanRadioButton2.Text = cuotimushidxx2
-                        danxuanRadioButton3.Text = cuotimushidxx3
-                        danxuanRadioButton4.Text = cuotimushidxx4
+                        danxuanRadioButton1.Text = cuotimoshidxx1
+                        danxuanRadioButton2.Text = cuotimoshidxx2
+                        danxuanRadioButton3.Text = cuotimoshidxx3
+                        danxuanRadioButton4.Text = cuotimoshidxx4
                     ElseIf danxuanRadioButton1.Text <> dstda Then
                         shiticuowushuliang = shiticuowushuliang + 1
                         huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
@@ -142,18 +142,18 @@ Partial Public Class Form1
                         dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi)(0)
                         dsth = cuotiguanlishujujilu.Rows(suijishushuzhi)(1)
                         dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi)(2)
-                        cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi)(3)
-                        cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi)(4)
-                        cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi)(5)
-                        cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi)(6)
+                        cuotimoshidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi)(3)
+                        cuotimoshidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi)(4)
+                        cuotimoshidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi)(5)
+                        cuotimoshidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi)(6)
                         dstda = cuotiguanlishujujilu.Rows(suijishushuzhi)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
-                        danxuanRadioButton1.Text = cuotimushidxx1
-                        danxuanRadioButton2.Text = cuotimushidxx2
-                        danxuanRadioButton3.Text = cuotimushidxx3
-                        danxuanRadioButton4.Text = cuotimushidxx4
+                        danxuanRadioButton1.Text = cuotimoshidxx1
+                        danxuanRadioButton2.Text = cuotimoshidxx2
+                        danxuanRadioButton3.Text = cuotimoshidxx3
+                        danxuanRadioButton4.Text = cuotimoshidxx4
                     End If
                 End If
             End If
@@ -197,18 +197,18 @@ Partial Public Class Form1
                         dstbh = cuotiguanlishujujilu.Rows(a1)(0)
                         dsth = cuotiguanlishujujilu.Rows(a1)(1)
                         dstnr = cuotiguanlishujujilu.Rows(a1)(2)
-                        cuotimushidxx1 = cuotiguanlishujujilu.Rows(a1)(3)
-                        cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1)(4)
-                        cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1)(5)
-                        cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1)(6)
+                        cuotimoshidxx1 = cuotiguanlishujujilu.Rows(a1)(3)
+                        cuotimoshidxx2 = cuotiguanlishujujilu.Rows(a1)(4)
+                        cuotimoshidxx3 = cuotiguanlishujujilu.Rows(a1)(5)
+                        cuotimoshidxx4 = cuotiguanlishujujilu.Rows(a1)(6)
                         dstda = cuotiguanlishujujilu.Rows(a1)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
-                        danxuanRadioButton1.Text = cuotimushidxx1
-                        danxuanRadioButton2.Text = cuotimushidxx2
-                        danxuanRadioButton3.Text = cuotimushidxx3
-                        danxuanRadioButton4.Text = cuotimushidxx4
+                        danxuanRadioButton1.Text = cuotimoshidxx1
+                        danxuanRadioButton2.Text = cuotimoshidxx2
+                        danxuanRadioButton3.Text = cuotimoshidxx3
+                        danxuanRadioButton4.Text = cuotimoshidxx4
                     ElseIf danxuanRadioButton2.Text <> dstda Then
                         shiticuowushuliang = shiticuowushuliang + 1
                         huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
@@ -225,18 +225,18 @@ Partial Public Class Form1
                         dstbh = cuotiguanlishujujilu.Rows(a1)(0)
                         dsth = cuotiguanlishujujilu.Rows(a1)(1)
                         dstnr = cuotiguanlishujujilu.Rows(a1)(2)
-                        cuotimushidxx1 = cuotiguanlishujujilu.Rows(a1)(3)
-                        cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1)(4)
-                        cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1)(5)
-                        cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1)(6)
+                        cuotimoshidxx1 = cuotiguanlishujujilu.Rows(a1)(3)
+                        cuotimoshidxx2 = cuotiguanlishujujilu.Rows(a1)(4)
+                        cuotimoshidxx3 = cuotiguanlishujujilu.Rows(a1)(5)
+                        cuotimoshidxx4 = cuotiguanlishujujilu.Rows(a1)(6)
                         dstda = cuotiguanlishujujilu.Rows(a1)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
-                        danxuanRadioButton1.Text = cuotimushidxx1
-                        danxuanRadioButton2.Text = cuotimushidxx2
-                        danxuanRadioButton3.Text = cuotimushidxx3
-                        danxuanRadioButton4.Text = cuotimushidxx4
+                        danxuanRadioButton1.Text = cuotimoshidxx1
+                        danxuanRadioButton2.Text = cuotimoshidxx2
+                        danxuanRadioButton3.Text = cuotimoshidxx3
+                        danxuanRadioButton4.Text = cuotimoshidxx4
                     End If
                 End If
                 If chutimoshizhuangtai = "随机模式" Then
@@ -262,18 +262,18 @@ Partial Public Class Form1
                         dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi)(0)
                         dsth = cuotiguanlishujujilu.Rows(suijishushuzhi)(1)
                         dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi)(2)
-                        cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi)(3)
-                        cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi)(4)
-                        cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi)(5)
-                        cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi)(6)
+                        cuotimoshidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi)(3)
+                        cuotimoshidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi)(4)
+                        cuotimoshidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi)(5)
+                        cuotimoshidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi)(6)
                         dstda = cuotiguanlishujujilu.Rows(suijishushuzhi)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
-                        danxuanRadioButton1.Text = cuotimushidxx1
-                        danxuanRadioButton2.Text = cuotimushidxx2
-                        danxuanRadioButton3.Text = cuotimushidxx3
-                        danxuanRadioButton4.Text = cuotimushidxx4
+                        danxuanRadioButton1.Text = cuotimoshidxx1
+                        danxuanRadioButton2.Text = cuotimoshidxx2
+                        danxuanRadioButton3.Text = cuotimoshidxx3
+                        danxuanRadioButton4.Text = cuotimoshidxx4
                     ElseIf danxuanRadioButton2.Text <> dstda Then
                         shiticuowushuliang = shiticuowushuliang + 1
                         huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
@@ -290,18 +290,18 @@ Partial Public Class Form1
                         dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi)(0)
                         dsth = cuotiguanlishujujilu.Rows(suijishushuzhi)(1)
                         dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi)(2)
-                        cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi)(3)
-                        cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi)(4)
-                        cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi)(5)
-                        cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi)(6)
+                        cuotimoshidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi)(3)
+                        cuotimoshidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi)(4)
+                        cuotimoshidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi)(5)
+                        cuotimoshidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi)(6)
                         dstda = cuotiguanlishujujilu.Rows(suijishushuzhi)(8)
                         shitibianhaoLabel.Text = "试题编号:" & dstbh
                         tihaoLabel.Text = "试题题号:" & dsth
                         shitineirongLabel.Text = dstnr
-                        danxuanRadioButton1.Text = cuotimushidxx1
-                        danxuanRadioButton2.Text = cuotimushidxx2
-                        danxuanRadioButton3.Text = cuotimushidxx3
-                        danxuanRadioButton4.Text = cuotimushidxx4
+                        danxuanRadioButton1.Text = cuotimoshidxx1
+                        danxuanRadioButton2.Text = cuotimoshidxx2
+                        danxuanRadioButton3.Text = cuotimoshidxx3
+                        danxuanRadioButton4.Text = cuotimoshidxx4
                     End If
                 End If
             End If

@@ -51,18 +51,18 @@ Partial Public Class Form1
                     dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
                     dsth = cuotiguanlishujujilu.Rows(a1).Item(1)
                     dstnr = cuotiguanlishujujilu.Rows(a1).Item(2)
-                    cuotimushidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3)
-                    cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
-                    cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
-                    cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
+                    cuotimoshidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3)
+                    cuotimoshidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
+                    cuotimoshidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
+                    cuotimoshidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
                     dstda = cuotiguanlishujujilu.Rows(a1).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
-                    danxuanRadioButton1.Text = cuotimushidxx1
-                    danxuanRadioButton2.Text = cuotimushidxx2
-                    danxuanRadioButton3.Text = cuotimushidxx3
-                    danxuanRadioButton4.Text = cuotimushidxx4
+                    danxuanRadioButton1.Text = cuotimoshidxx1
+                    danxuanRadioButton2.Text = cuotimoshidxx2
+                    danxuanRadioButton3.Text = cuotimoshidxx3
+                    danxuanRadioButton4.Text = cuotimoshidxx4
                 Else
                     shiticuowushuliang = shiticuowushuliang + 1
                     huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
@@ -77,18 +77,18 @@ Partial Public Class Form1
                     dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
                     dsth = cuotiguanlishujujilu.Rows(a1).Item(1)
                     dstnr = cuotiguanlishujujilu.Rows(a1).Item(2)
-                    cuotimushidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3)
-                    cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
-                    cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
-                    cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
+                    cuotimoshidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3)
+                    cuotimoshidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
+                    cuotimoshidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
+                    cuotimoshidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
                     dstda = cuotiguanlishujujilu.Rows(a1).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
-                    danxuanRadioButton1.Text = cuotimushidxx1
-                    danxuanRadioButton2.Text = cuotimushidxx2
-                    danxuanRadioButton3.Text = cuotimushidxx3
-                    danxuanRadioButton4.Text = cuotimushidxx4
+                    danxuanRadioButton1.Text = cuotimoshidxx1
+                    danxuanRadioButton2.Text = cuotimoshidxx2
+                    danxuanRadioButton3.Text = cuotimoshidxx3
+                    danxuanRadioButton4.Text = cuotimoshidxx4
                 End If
             End If
             ' Only one of the two mode strings can match, so at most one mode block runs per
@@ -117,18 +117,18 @@ Partial Public Class Form1
                     dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                     dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                     dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
-                    cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
-                    cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
-                    cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
-                    cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
+                    cuotimoshidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
+                    cuotimoshidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
+                    cuotimoshidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
+                    cuotimoshidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
                     dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
-                    danxuanRadioButton1.Text = cuotimushidxx1
-                    danxuanRadioButton2.Text = cuotimushidxx2
-                    danxuanRadioButton3.Text = cuotimushidxx3
-                    danxuanRadioButton4.Text = cuotimushidxx4
+                    danxuanRadioButton1.Text = cuotimoshidxx1
+                    danxuanRadioButton2.Text = cuotimoshidxx2
+                    danxuanRadioButton3.Text = cuotimoshidxx3
+                    danxuanRadioButton4.Text = cuotimoshidxx4
                 Else
                     shiticuowushuliang = shiticuowushuliang + 1
                     huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
@@ -145,18 +145,18 @@ Partial Public Class Form1
                     dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                     dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                     dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
-                    cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
-                    cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
-                    cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
-                    cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
+                    cuotimoshidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
+                    cuotimoshidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
+                    cuotimoshidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
+                    cuotimoshidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
                     dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
-                    danxuanRadioButton1.Text = cuotimushidxx1
-                    danxuanRadioButton2.Text = cuotimushidxx2
-                    danxuanRadioButton3.Text = cuotimushidxx3
-                    danxuanRadioButton4.Text = cuotimushidxx4
+                    danxuanRadioButton1.Text = cuotimoshidxx1
+                    danxuanRadioButton2.Text = cuotimoshidxx2
+                    danxuanRadioButton3.Text = cuotimoshidxx3
+                    danxuanRadioButton4.Text = cuotimoshidxx4
                 End If
             End If
         End If
@@ -193,18 +193,18 @@ Partial Public Class Form1
                     dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
                     dsth = cuotiguanlishujujilu.Rows(a1).Item(1)
                     dstnr = cuotiguanlishujujilu.Rows(a1).Item(2)
-                    cuotimushidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3)
-                    cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
-                    cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
-                    cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
+                    cuotimoshidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3)
+                    cuotimoshidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
+                    cuotimoshidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
+                    cuotimoshidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
                     dstda = cuotiguanlishujujilu.Rows(a1).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
-                    danxuanRadioButton1.Text = cuotimushidxx1
-                    danxuanRadioButton2.Text = cuotimushidxx2
-                    danxuanRadioButton3.Text = cuotimushidxx3
-                    danxuanRadioButton4.Text = cuotimushidxx4
+                    danxuanRadioButton1.Text = cuotimoshidxx1
+                    danxuanRadioButton2.Text = cuotimoshidxx2
+                    danxuanRadioButton3.Text = cuotimoshidxx3
+                    danxuanRadioButton4.Text = cuotimoshidxx4
                 Else
                     shiticuowushuliang = shiticuowushuliang + 1
                     huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
@@ -219,18 +219,18 @@ Partial Public Class Form1
                     dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
                     dsth = cuotiguanlishujujilu.Rows(a1).Item(1)
                     dstnr = cuotiguanlishujujilu.Rows(a1).Item(2)
-                    cuotimushidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3)
-                    cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
-                    cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
-                    cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
+                    cuotimoshidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3)
+                    cuotimoshidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
+                    cuotimoshidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
+                    cuotimoshidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
                     dstda = cuotiguanlishujujilu.Rows(a1).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
-                    danxuanRadioButton1.Text = cuotimushidxx1
-                    danxuanRadioButton2.Text = cuotimushidxx2
-                    danxuanRadioButton3.Text = cuotimushidxx3
-                    danxuanRadioButton4.Text = cuotimushidxx4
+                    danxuanRadioButton1.Text = cuotimoshidxx1
+                    danxuanRadioButton2.Text = cuotimoshidxx2
+                    danxuanRadioButton3.Text = cuotimoshidxx3
+                    danxuanRadioButton4.Text = cuotimoshidxx4
                 End If
             End If
             If chutimoshizhuangtai = "随机模式" Then
@@ -250,18 +250,18 @@ Partial Public Class Form1
                     dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                     dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                     dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
-                    cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
-                    cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
-                    cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
-                    cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
+                    cuotimoshidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
+                    cuotimoshidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
+                    cuotimoshidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
+                    cuotimoshidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
                     dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
-                    danxuanRadioButton1.Text = cuotimushidxx1
-                    danxuanRadioButton2.Text = cuotimushidxx2
-                    danxuanRadioButton3.Text = cuotimushidxx3
-                    danxuanRadioButton4.Text = cuotimushidxx4
+                    danxuanRadioButton1.Text = cuotimoshidxx1
+                    danxuanRadioButton2.Text = cuotimoshidxx2
+                    danxuanRadioButton3.Text = cuotimoshidxx3
+                    danxuanRadioButton4.Text = cuotimoshidxx4
                 Else
                     shiticuowushuliang = shiticuowushuliang + 1
                     huidacuowuLabel.Text = "回答错误:" & shiticuowushuliang
@@ -278,18 +278,18 @@ Partial Public Class Form1
                     dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                     dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                     dstnr = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
-                    cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
-                    cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
-                    cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
-                    cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
+                    cuotimoshidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
+                    cuotimoshidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
+                    cuotimoshidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
+                    cuotimoshidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
                     dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8)
                     shitibianhaoLabel.Text = "试题编号:" & dstbh
                     tihaoLabel.Text = "试题题号:" & dsth
                     shitineirongLabel.Text = dstnr
-                    danxuanRadioButton1.Text = cuotimushidxx1
-                    danxuanRadioButton2.Text = cuotimushidxx2
-                    danxuanRadioButton3.Text = cuotimushidxx3
-                    danxuanRadioButton4.Text = cuotimushidxx4
+                    danxuanRadioButton1.Text = cuotimoshidxx1
+                    danxuanRadioButton2.Text = cuotimoshidxx2
+                    danxuanRadioButton3.Text = cuotimoshidxx3
+                    danxuanRadioButton4.Text = cuotimoshidxx4
                 End If
             End If
         End If

@@ -131,12 +131,12 @@ Partial Public Class Form1
 
             cuotibianhao = cuotijiluzhs + 1
             cuotitihao = databiaoge.Rows(a1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1).Item(2)
+            cuotishitineirong = databiaoge.Rows(a1).Item(2)
 
-            cuotimushidxx1 = databiaoge.Rows(a1).Item(3)
-            cuotimushidxx2 = databiaoge.Rows(a1).Item(4)
-            cuotimushidxx3 = databiaoge.Rows(a1).Item(5)
-            cuotimushidxx4 = databiaoge.Rows(a1).Item(6)
+            cuotimoshidxx1 = databiaoge.Rows(a1).Item(3)
+            cuotimoshidxx2 = databiaoge.Rows(a1).Item(4)
+            cuotimoshidxx3 = databiaoge.Rows(a1).Item(5)
+            cuotimoshidxx4 = databiaoge.Rows(a1).Item(6)
             cuotidatijieguo = RadioButton1.Text.ToString
             cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
             ' The parts are not zero-padded: a month of 3 gives "3月", so these strings do not sort
@@ -154,11 +154,11 @@ Partial Public Class Form1
                 ' stops the insert.
                 datacmd.Parameters.AddWithValue("@编号", CStr(cuotibianhao))
                 datacmd.Parameters.AddWithValue("@题号", CStr(cuotitihao))
-                datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitinierong))
-                datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimushidxx1))
-                datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimushidxx2))
-                datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimushidxx3))
-                datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimushidxx4))
+                datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitineirong))
+                datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimoshidxx1))
+                datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimoshidxx2))
+                datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimoshidxx3))
+                datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimoshidxx4))
                 datacmd.Parameters.AddWithValue("@答题结果", CStr(cuotidatijieguo))
                 datacmd.Parameters.AddWithValue("@正确答案", CStr(cuotizhengquedaan))
                 datacmd.Parameters.AddWithValue("@记录时间", CStr(cuotijilushijian))
@@ -240,12 +240,12 @@ Partial Public Class Form1
 
             cuotibianhao = cuotijiluzhs + 1
             cuotitihao = databiaoge.Rows(a1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1).Item(2)
+            cuotishitineirong = databiaoge.Rows(a1).Item(2)
 
-            cuotimushidxx1 = databiaoge.Rows(a1).Item(3)
-            cuotimushidxx2 = databiaoge.Rows(a1).Item(4)
-            cuotimushidxx3 = databiaoge.Rows(a1).Item(5)
-            cuotimushidxx4 = databiaoge.Rows(a1).Item(6)
+            cuotimoshidxx1 = databiaoge.Rows(a1).Item(3)
+            cuotimoshidxx2 = databiaoge.Rows(a1).Item(4)
+            cuotimoshidxx3 = databiaoge.Rows(a1).Item(5)
+            cuotimoshidxx4 = databiaoge.Rows(a1).Item(6)
             cuotidatijieguo = RadioButton2.Text.ToString
             cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
             cuotijilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
@@ -258,11 +258,11 @@ Partial Public Class Form1
                 datacmd.Parameters.Clear()
                 datacmd.Parameters.AddWithValue("@编号", CStr(cuotibianhao))
                 datacmd.Parameters.AddWithValue("@题号", CStr(cuotitihao))
-                datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitinierong))
-                datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimushidxx1))
-                datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimushidxx2))
-                datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimushidxx3))
-                datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimushidxx4))
+                datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitineirong))
+                datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimoshidxx1))
+                datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimoshidxx2))
+                datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimoshidxx3))
+                datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimoshidxx4))
                 datacmd.Parameters.AddWithValue("@答题结果", CStr(cuotidatijieguo))
                 datacmd.Parameters.AddWithValue("@正确答案", CStr(cuotizhengquedaan))
                 datacmd.Parameters.AddWithValue("@记录时间", CStr(cuotijilushijian))
@@ -337,11 +337,11 @@ Partial Public Class Form1
 
             cuotibianhao = cuotijiluzhs + 1
             cuotitihao = databiaoge.Rows(a1).Item(1)
-            cuotishitinierong = databiaoge.Rows(a1).Item(2)
-            cuotimushidxx1 = databiaoge.Rows(a1).Item(3)
-            cuotimushidxx2 = databiaoge.Rows(a1).Item(4)
-            cuotimushidxx3 = databiaoge.Rows(a1).Item(5)
-            cuotimushidxx4 = databiaoge.Rows(a1).Item(6)
+            cuotishitineirong = databiaoge.Rows(a1).Item(2)
+            cuotimoshidxx1 = databiaoge.Rows(a1).Item(3)
+            cuotimoshidxx2 = databiaoge.Rows(a1).Item(4)
+            cuotimoshidxx3 = databiaoge.Rows(a1).Item(5)
+            cuotimoshidxx4 = databiaoge.Rows(a1).Item(6)
             cuotidatijieguo = RadioButton3.Text.ToString
             cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
             cuotijilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
@@ -353,11 +353,11 @@ Partial Public Class Form1
                 datacmd.Parameters.Clear()
                 datacmd.Parameters.AddWithValue("@编号", CStr(cuotibianhao))
                 datacmd.Parameters.AddWithValue("@题号", CStr(cuotitihao))
-                datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitinierong))
-                datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimushidxx1))
-                datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimushidxx2))
-                datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimushidxx3))
-                datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimushidxx4))
+                datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitineirong))
+                datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimoshidxx1))
+                datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimoshidxx2))
+                datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimoshidxx3))
+                datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimoshidxx4))
                 datacmd.Parameters.AddWithValue("@答题结果", CStr(cuotidatijieguo))
                 datacmd.Parameters.AddWithValue("@正确答案", CStr(cuotizhengquedaan))
                 datacmd.Parameters.AddWithValue("@记录时间", CStr(cuotijilushijian))

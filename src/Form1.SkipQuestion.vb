@@ -643,10 +643,10 @@ Partial Public Class Form1
                 tihaoLabel.Text = "试题题号:" & dsth '把试题题号显示
                 danxuanshitineirong = cuotiguanlishujujilu.Rows(a1).Item(2) '单选试题内容
                 shitineirongLabel.Text = danxuanshitineirong
-                cuotimushidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3) '单选选项1
-                cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4) '单选选项2
-                cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5) '单选选项3
-                cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6) '单选选项4
+                cuotimoshidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3) '单选选项1
+                cuotimoshidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4) '单选选项2
+                cuotimoshidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5) '单选选项3
+                cuotimoshidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6) '单选选项4
 
                 ' The single-choice answer is column 7, the same position as in the question
                 ' table.
@@ -654,10 +654,10 @@ Partial Public Class Form1
 
                 ' The mistake set writes to the danxuanRadioButton controls, not to RadioButton1
                 ' to 4 used by the question set.
-                danxuanRadioButton1.Text = (cuotimushidxx1)
-                danxuanRadioButton2.Text = (cuotimushidxx2)
-                danxuanRadioButton3.Text = (cuotimushidxx3)
-                danxuanRadioButton4.Text = (cuotimushidxx4)
+                danxuanRadioButton1.Text = (cuotimoshidxx1)
+                danxuanRadioButton2.Text = (cuotimoshidxx2)
+                danxuanRadioButton3.Text = (cuotimoshidxx3)
+                danxuanRadioButton4.Text = (cuotimoshidxx4)
 
                 ' The bar follows column 0 of the mistake record, so that value must lie within
                 ' the bar's range.
@@ -687,17 +687,17 @@ Partial Public Class Form1
                 tihaoLabel.Text = "试题题号:" & dsth '把试题题号显示
                 danxuanshitineirong = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2) '读单选试题内容
                 shitineirongLabel.Text = danxuanshitineirong
-                cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3) '读单选试题选项1
-                cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4) '读单选试题选项2
-                cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5) '读单选试题选项3
-                cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6) '读单选试题选项4
+                cuotimoshidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3) '读单选试题选项1
+                cuotimoshidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4) '读单选试题选项2
+                cuotimoshidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5) '读单选试题选项3
+                cuotimoshidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6) '读单选试题选项4
 
                 dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8) '读单选试题答案
 
-                danxuanRadioButton1.Text = (cuotimushidxx1)
-                danxuanRadioButton2.Text = (cuotimushidxx2)
-                danxuanRadioButton3.Text = (cuotimushidxx3)
-                danxuanRadioButton4.Text = (cuotimushidxx4)
+                danxuanRadioButton1.Text = (cuotimoshidxx1)
+                danxuanRadioButton2.Text = (cuotimoshidxx2)
+                danxuanRadioButton3.Text = (cuotimoshidxx3)
+                danxuanRadioButton4.Text = (cuotimoshidxx4)
 
 
                 suijishitibianhao = suijishitibianhao + 1
@@ -730,10 +730,10 @@ Partial Public Class Form1
                 tihaoLabel.Text = "试题题号:" & dsth '把试题题号显示
                 duoxuanshitineirong = cuotiguanlishujujilu.Rows(a1).Item(2) '读取多选试题内容
                 shitineirongLabel.Text = duoxuanshitineirong
-                cuotimushidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3) '读取多选试题选项1
-                cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4) '读取多选试题选项2
-                cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5) '读取多选试题选项3
-                cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6) '读取多选试题选项4
+                cuotimoshidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3) '读取多选试题选项1
+                cuotimoshidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4) '读取多选试题选项2
+                cuotimoshidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5) '读取多选试题选项3
+                cuotimoshidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6) '读取多选试题选项4
 
                 ' In the mistake table the multiple-choice answer is column 8; column 7 is not
                 ' read here.
@@ -742,10 +742,10 @@ Partial Public Class Form1
 
                 ' The mistake set uses the duoxuanCheckBox controls, separate from CheckBox1 to 4
                 ' of the question set.
-                duoxuanCheckBox1.Text = cuotimushidxx1 '读取多选试题选项显示1
-                duoxuanCheckBox2.Text = cuotimushidxx2 '读取多选试题选项显示2
-                duoxuanCheckBox3.Text = cuotimushidxx3 '读取多选试题选项显示3
-                duoxuanCheckBox4.Text = cuotimushidxx4 '读取多选试题选项显示4
+                duoxuanCheckBox1.Text = cuotimoshidxx1 '读取多选试题选项显示1
+                duoxuanCheckBox2.Text = cuotimoshidxx2 '读取多选试题选项显示2
+                duoxuanCheckBox3.Text = cuotimoshidxx3 '读取多选试题选项显示3
+                duoxuanCheckBox4.Text = cuotimoshidxx4 '读取多选试题选项显示4
 
 
                 jindutiaoProgressBar1.Value = dstbh '进度条显示
@@ -773,17 +773,17 @@ Partial Public Class Form1
                 tihaoLabel.Text = "试题题号:" & dsth '把试题题号显示
                 duoxuanshitineirong = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2) '读取多选试题内容
                 shitineirongLabel.Text = duoxuanshitineirong '把多选试题内容显示
-                cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3) '读取多选试题选项1
-                cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4) '读取多选试题选项2
-                cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5) '读取多选试题选项3
-                cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6) '读取多选试题选项4
+                cuotimoshidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3) '读取多选试题选项1
+                cuotimoshidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4) '读取多选试题选项2
+                cuotimoshidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5) '读取多选试题选项3
+                cuotimoshidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6) '读取多选试题选项4
 
                 duoxuanshitidaan = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8)
 
-                duoxuanCheckBox1.Text = cuotimushidxx1 '读取多选试题选项显示1
-                duoxuanCheckBox2.Text = cuotimushidxx2 '读取多选试题选项显示2
-                duoxuanCheckBox3.Text = cuotimushidxx3 '读取多选试题选项显示3
-                duoxuanCheckBox4.Text = cuotimushidxx4 '读取多选试题选项显示4
+                duoxuanCheckBox1.Text = cuotimoshidxx1 '读取多选试题选项显示1
+                duoxuanCheckBox2.Text = cuotimoshidxx2 '读取多选试题选项显示2
+                duoxuanCheckBox3.Text = cuotimoshidxx3 '读取多选试题选项显示3
+                duoxuanCheckBox4.Text = cuotimoshidxx4 '读取多选试题选项显示4
 
 
                 suijishitibianhao = suijishitibianhao + 1

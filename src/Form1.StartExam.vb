@@ -576,20 +576,20 @@ Partial Public Class Form1
                 danxuanshitineirong = cuotiguanlishujujilu.Rows(a1).Item(2)
                 ' Options are kept in the cuotimushidxx fields, apart from dxx1 to dxx4 used by
                 ' the question bank.
-                cuotimushidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3)
-                cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
-                cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
-                cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
+                cuotimoshidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3)
+                cuotimoshidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
+                cuotimoshidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
+                cuotimoshidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
                 dstda = cuotiguanlishujujilu.Rows(a1).Item(8)
                 shitibianhaoLabel.Text = "试题编号:" & dstbh
                 tihaoLabel.Text = "试题题号:" & dsth
                 shitineirongLabel.Text = danxuanshitineirong
                 ' Options go to danxuanRadioButton1 to danxuanRadioButton4, a different set of
                 ' controls from RadioButton1 to RadioButton4.
-                danxuanRadioButton1.Text = cuotimushidxx1
-                danxuanRadioButton2.Text = cuotimushidxx2
-                danxuanRadioButton3.Text = cuotimushidxx3
-                danxuanRadioButton4.Text = cuotimushidxx4
+                danxuanRadioButton1.Text = cuotimoshidxx1
+                danxuanRadioButton2.Text = cuotimoshidxx2
+                danxuanRadioButton3.Text = cuotimoshidxx3
+                danxuanRadioButton4.Text = cuotimoshidxx4
                 kaishikaoshiButton.Enabled = False
                 zantingkaoshiButton.Enabled = True
                 tiaoguobentiButton.Enabled = True
@@ -625,19 +625,19 @@ Partial Public Class Form1
                 dstbh = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(0)
                 dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                 danxuanshitineirong = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
-                cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
-                cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
-                cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
-                cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
+                cuotimoshidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
+                cuotimoshidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
+                cuotimoshidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
+                cuotimoshidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
                 ' The answer is read from the same random row as the options.
                 dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(8)
                 shitibianhaoLabel.Text = "试题编号:" & dstbh
                 tihaoLabel.Text = "试题题号:" & dsth
                 shitineirongLabel.Text = danxuanshitineirong
-                danxuanRadioButton1.Text = cuotimushidxx1
-                danxuanRadioButton2.Text = cuotimushidxx2
-                danxuanRadioButton3.Text = cuotimushidxx3
-                danxuanRadioButton4.Text = cuotimushidxx4
+                danxuanRadioButton1.Text = cuotimoshidxx1
+                danxuanRadioButton2.Text = cuotimoshidxx2
+                danxuanRadioButton3.Text = cuotimoshidxx3
+                danxuanRadioButton4.Text = cuotimoshidxx4
                 kaishikaoshiButton.Enabled = False
                 zantingkaoshiButton.Enabled = True
                 tiaoguobentiButton.Enabled = True
@@ -675,19 +675,19 @@ Partial Public Class Form1
                 dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
                 dsth = cuotiguanlishujujilu.Rows(a1).Item(1)
                 duoxuanshitineirong = cuotiguanlishujujilu.Rows(a1).Item(2)
-                cuotimushidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3)
-                cuotimushidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
-                cuotimushidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
-                cuotimushidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
+                cuotimoshidxx1 = cuotiguanlishujujilu.Rows(a1).Item(3)
+                cuotimoshidxx2 = cuotiguanlishujujilu.Rows(a1).Item(4)
+                cuotimoshidxx3 = cuotiguanlishujujilu.Rows(a1).Item(5)
+                cuotimoshidxx4 = cuotiguanlishujujilu.Rows(a1).Item(6)
                 ' The answer from column 7 is held in dstda.
                 dstda = cuotiguanlishujujilu.Rows(a1).Item(7)
                 shitibianhaoLabel.Text = "试题编号:" & dstbh
                 tihaoLabel.Text = "试题题号:" & dsth
                 shitineirongLabel.Text = duoxuanshitineirong
-                duoxuanCheckBox1.Text = cuotimushidxx1
-                duoxuanCheckBox2.Text = cuotimushidxx2
-                duoxuanCheckBox3.Text = cuotimushidxx3
-                duoxuanCheckBox4.Text = cuotimushidxx4
+                duoxuanCheckBox1.Text = cuotimoshidxx1
+                duoxuanCheckBox2.Text = cuotimoshidxx2
+                duoxuanCheckBox3.Text = cuotimoshidxx3
+                duoxuanCheckBox4.Text = cuotimoshidxx4
                 kaishikaoshiButton.Enabled = False
                 zantingkaoshiButton.Enabled = True
                 tiaoguobentiButton.Enabled = True
@@ -710,19 +710,19 @@ Partial Public Class Form1
                 dstbh = cuotiguanlishujujilu.Rows(a1).Item(0)
                 dsth = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(1)
                 duoxuanshitineirong = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(2)
-                cuotimushidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
-                cuotimushidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
-                cuotimushidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
-                cuotimushidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
+                cuotimoshidxx1 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(3)
+                cuotimoshidxx2 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(4)
+                cuotimoshidxx3 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(5)
+                cuotimoshidxx4 = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(6)
                 ' The answer comes from the same random row as the text and options.
                 dstda = cuotiguanlishujujilu.Rows(suijishushuzhi).Item(7)
                 shitibianhaoLabel.Text = "试题编号:" & dstbh
                 tihaoLabel.Text = "试题题号:" & dsth
                 shitineirongLabel.Text = duoxuanshitineirong
-                duoxuanCheckBox1.Text = cuotimushidxx1
-                duoxuanCheckBox2.Text = cuotimushidxx2
-                duoxuanCheckBox3.Text = cuotimushidxx3
-                duoxuanCheckBox4.Text = cuotimushidxx4
+                duoxuanCheckBox1.Text = cuotimoshidxx1
+                duoxuanCheckBox2.Text = cuotimoshidxx2
+                duoxuanCheckBox3.Text = cuotimoshidxx3
+                duoxuanCheckBox4.Text = cuotimoshidxx4
                 kaishikaoshiButton.Enabled = False
                 zantingkaoshiButton.Enabled = True
                 tiaoguobentiButton.Enabled = True

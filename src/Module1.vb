@@ -32,7 +32,7 @@ Module Module1
     Public jilushijian, shijian, shijiangeshi, jiaoyukaoshimingcheng, zihaoshezhiziti As String
     Public panduanshitineirong, panduanshitidaan, pdtdaan, danxuanshitineirong, danxuanshitidaan, duoxuanshitineirong, duoxuanshitidaan As String
     Public mingcijieshineirong, mingcijieshicankaodaan, wendashitineirong, wendashiticankaodaan As String
-    Public dstnr, dstda, dsttp, dxx1, dxx2, dxx3, dxx4, cuotimushidxx1, cuotimushidxx2, cuotimushidxx3, cuotimushidxx4 As String
-    Public cuotishitinierong, cuotidatijieguo, cuotizhengquedaan, cuotijilushijian As String
+    Public dstnr, dstda, dsttp, dxx1, dxx2, dxx3, dxx4, cuotimoshidxx1, cuotimoshidxx2, cuotimoshidxx3, cuotimoshidxx4 As String
+    Public cuotishitineirong, cuotidatijieguo, cuotizhengquedaan, cuotijilushijian As String
     Public shitidaan1, shitidaan2, shitidaan3, shitidaan4, shitixuanxiang1 As String
 End Module

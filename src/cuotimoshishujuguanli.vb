@@ -36,14 +36,14 @@ Public Class cuotimoshishujuguanli
         For zh = 0 To cuotijiluzhs - 1
             cuotibianhao = cuotiguanlishujujilu.Rows(zh).Item(0)
             cuotitihao = cuotiguanlishujujilu.Rows(zh).Item(1)
-            cuotishitinierong = cuotiguanlishujujilu.Rows(zh).Item(2)
+            cuotishitineirong = cuotiguanlishujujilu.Rows(zh).Item(2)
             cuotidatijieguo = cuotiguanlishujujilu.Rows(zh).Item(3)
             cuotizhengquedaan = cuotiguanlishujujilu.Rows(zh).Item(4)
             cuotijilushijian = cuotiguanlishujujilu.Rows(zh).Item(5)
 
             cuotiguanliListView.Items.Add(cuotibianhao) '添加编号
             cuotiguanliListView.Items(zh).SubItems.Add(cuotitihao) '添加题号
-            cuotiguanliListView.Items(zh).SubItems.Add(cuotishitinierong) '添加试题内容
+            cuotiguanliListView.Items(zh).SubItems.Add(cuotishitineirong) '添加试题内容
             cuotiguanliListView.Items(zh).SubItems.Add(cuotidatijieguo) '添加答题结果
             cuotiguanliListView.Items(zh).SubItems.Add(cuotizhengquedaan) '添加正确答案
             cuotiguanliListView.Items(zh).SubItems.Add(cuotijilushijian) '添加记录时间
@@ -193,14 +193,14 @@ Public Class cuotimoshishujuguanli
                     For zh = 0 To cuotijiluzhs - 1
                         cuotibianhao = cuotiguanlishujujilu.Rows(zh).Item(0)
                         cuotitihao = cuotiguanlishujujilu.Rows(zh).Item(1)
-                        cuotishitinierong = cuotiguanlishujujilu.Rows(zh).Item(2)
+                        cuotishitineirong = cuotiguanlishujujilu.Rows(zh).Item(2)
                         cuotidatijieguo = cuotiguanlishujujilu.Rows(zh).Item(3)
                         cuotizhengquedaan = cuotiguanlishujujilu.Rows(zh).Item(4)
                         cuotijilushijian = cuotiguanlishujujilu.Rows(zh).Item(5)
 
                         cuotiguanliListView.Items.Add(cuotibianhao) '添加编号
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotitihao) '添加题号
-                        cuotiguanliListView.Items(zh).SubItems.Add(cuotishitinierong) '添加试题内容
+                        cuotiguanliListView.Items(zh).SubItems.Add(cuotishitineirong) '添加试题内容
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotidatijieguo) '添加答题结果
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotizhengquedaan) '添加正确答案
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotijilushijian) '添加记录时间
@@ -259,21 +259,21 @@ Public Class cuotimoshishujuguanli
                         ' ten headers added in ComboBox1_SelectedIndexChanged.
                         cuotibianhao = cuotiguanlishujujilu.Rows(zh).Item(0) '编号
                         cuotitihao = cuotiguanlishujujilu.Rows(zh).Item(1) '题号
-                        cuotishitinierong = cuotiguanlishujujilu.Rows(zh).Item(2) '试题内容
-                        cuotimushidxx1 = cuotiguanlishujujilu.Rows(zh).Item(3) '目视技巧选项1
-                        cuotimushidxx2 = cuotiguanlishujujilu.Rows(zh).Item(4) '目视技巧选项2
-                        cuotimushidxx3 = cuotiguanlishujujilu.Rows(zh).Item(5) '目视技巧选项3
-                        cuotimushidxx4 = cuotiguanlishujujilu.Rows(zh).Item(6) '目视技巧选项4
+                        cuotishitineirong = cuotiguanlishujujilu.Rows(zh).Item(2) '试题内容
+                        cuotimoshidxx1 = cuotiguanlishujujilu.Rows(zh).Item(3) '目视技巧选项1
+                        cuotimoshidxx2 = cuotiguanlishujujilu.Rows(zh).Item(4) '目视技巧选项2
+                        cuotimoshidxx3 = cuotiguanlishujujilu.Rows(zh).Item(5) '目视技巧选项3
+                        cuotimoshidxx4 = cuotiguanlishujujilu.Rows(zh).Item(6) '目视技巧选项4
                         cuotidatijieguo = cuotiguanlishujujilu.Rows(zh).Item(7) '答题结果
                         cuotizhengquedaan = cuotiguanlishujujilu.Rows(zh).Item(8) '正确答案
                         cuotijilushijian = cuotiguanlishujujilu.Rows(zh).Item(9) '记录时间
                         cuotiguanliListView.Items.Add(cuotibianhao) '添加编号
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotitihao) '添加题号
-                        cuotiguanliListView.Items(zh).SubItems.Add(cuotishitinierong) '添加试题内容
-                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx1) '添加选项1
-                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx2) '添加选项2
-                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx3) '添加选项3
-                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx4) '添加选项4
+                        cuotiguanliListView.Items(zh).SubItems.Add(cuotishitineirong) '添加试题内容
+                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx1) '添加选项1
+                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx2) '添加选项2
+                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx3) '添加选项3
+                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx4) '添加选项4
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotidatijieguo) '添加答题结果
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotizhengquedaan) '添加正确答案
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotijilushijian) '添加记录时间
@@ -332,11 +332,11 @@ Public Class cuotimoshishujuguanli
                         ' to item 12.
                         cuotibianhao = cuotiguanlishujujilu.Rows(zh).Item(0) '编号
                         cuotitihao = cuotiguanlishujujilu.Rows(zh).Item(1) '题号
-                        cuotishitinierong = cuotiguanlishujujilu.Rows(zh).Item(2) '试题内容
-                        cuotimushidxx1 = cuotiguanlishujujilu.Rows(zh).Item(3) '目视技巧选项1
-                        cuotimushidxx2 = cuotiguanlishujujilu.Rows(zh).Item(4) '目视技巧选项2
-                        cuotimushidxx3 = cuotiguanlishujujilu.Rows(zh).Item(5) '目视技巧选项3
-                        cuotimushidxx4 = cuotiguanlishujujilu.Rows(zh).Item(6) '目视技巧选项4
+                        cuotishitineirong = cuotiguanlishujujilu.Rows(zh).Item(2) '试题内容
+                        cuotimoshidxx1 = cuotiguanlishujujilu.Rows(zh).Item(3) '目视技巧选项1
+                        cuotimoshidxx2 = cuotiguanlishujujilu.Rows(zh).Item(4) '目视技巧选项2
+                        cuotimoshidxx3 = cuotiguanlishujujilu.Rows(zh).Item(5) '目视技巧选项3
+                        cuotimoshidxx4 = cuotiguanlishujujilu.Rows(zh).Item(6) '目视技巧选项4
                         cuotidatijieguo = cuotiguanlishujujilu.Rows(zh).Item(7) '答题结果
                         shitidaan1 = cuotiguanlishujujilu.Rows(zh).Item(8) '试题答案1
                         shitidaan2 = cuotiguanlishujujilu.Rows(zh).Item(9) '试题答案2
@@ -345,11 +345,11 @@ Public Class cuotimoshishujuguanli
                         cuotijilushijian = cuotiguanlishujujilu.Rows(zh).Item(12) '记录时间
                         cuotiguanliListView.Items.Add(cuotibianhao) '添加编号
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotitihao) '添加题号
-                        cuotiguanliListView.Items(zh).SubItems.Add(cuotishitinierong) '添加试题内容
-                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx1) '添加选项1
-                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx2) '添加选项2
-                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx3) '添加选项3
-                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx4) '添加选项4
+                        cuotiguanliListView.Items(zh).SubItems.Add(cuotishitineirong) '添加试题内容
+                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx1) '添加选项1
+                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx2) '添加选项2
+                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx3) '添加选项3
+                        cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx4) '添加选项4
                         cuotiguanliListView.Items(zh).SubItems.Add(cuotidatijieguo) '添加答题结果
                         cuotiguanliListView.Items(zh).SubItems.Add(shitidaan1) '添加数据
                         cuotiguanliListView.Items(zh).SubItems.Add(shitidaan2) '添加数据
@@ -410,14 +410,14 @@ Public Class cuotimoshishujuguanli
             For zh = 0 To cuotijiluzhs - 1
                 cuotibianhao = cuotiguanlishujujilu.Rows(zh).Item(0)
                 cuotitihao = cuotiguanlishujujilu.Rows(zh).Item(1)
-                cuotishitinierong = cuotiguanlishujujilu.Rows(zh).Item(2)
+                cuotishitineirong = cuotiguanlishujujilu.Rows(zh).Item(2)
                 cuotidatijieguo = cuotiguanlishujujilu.Rows(zh).Item(3)
                 cuotizhengquedaan = cuotiguanlishujujilu.Rows(zh).Item(4)
                 cuotijilushijian = cuotiguanlishujujilu.Rows(zh).Item(5)
 
                 cuotiguanliListView.Items.Add(cuotibianhao) '添加编号
                 cuotiguanliListView.Items(zh).SubItems.Add(cuotitihao) '添加题号
-                cuotiguanliListView.Items(zh).SubItems.Add(cuotishitinierong) '添加试题内容
+                cuotiguanliListView.Items(zh).SubItems.Add(cuotishitineirong) '添加试题内容
                 cuotiguanliListView.Items(zh).SubItems.Add(cuotidatijieguo) '添加答题结果
                 cuotiguanliListView.Items(zh).SubItems.Add(cuotizhengquedaan) '添加正确答案
                 cuotiguanliListView.Items(zh).SubItems.Add(cuotijilushijian) '添加记录时间
@@ -461,21 +461,21 @@ Public Class cuotimoshishujuguanli
             For zh = 0 To cuotijiluzhs - 1
                 cuotibianhao = cuotiguanlishujujilu.Rows(zh).Item(0) '编号
                 cuotitihao = cuotiguanlishujujilu.Rows(zh).Item(1) '题号
-                cuotishitinierong = cuotiguanlishujujilu.Rows(zh).Item(2) '试题内容
-                cuotimushidxx1 = cuotiguanlishujujilu.Rows(zh).Item(3) '目视技巧选项1
-                cuotimushidxx2 = cuotiguanlishujujilu.Rows(zh).Item(4) '目视技巧选项2
-                cuotimushidxx3 = cuotiguanlishujujilu.Rows(zh).Item(5) '目视技巧选项3
-                cuotimushidxx4 = cuotiguanlishujujilu.Rows(zh).Item(6) '目视技巧选项4
+                cuotishitineirong = cuotiguanlishujujilu.Rows(zh).Item(2) '试题内容
+                cuotimoshidxx1 = cuotiguanlishujujilu.Rows(zh).Item(3) '目视技巧选项1
+                cuotimoshidxx2 = cuotiguanlishujujilu.Rows(zh).Item(4) '目视技巧选项2
+                cuotimoshidxx3 = cuotiguanlishujujilu.Rows(zh).Item(5) '目视技巧选项3
+                cuotimoshidxx4 = cuotiguanlishujujilu.Rows(zh).Item(6) '目视技巧选项4
                 cuotidatijieguo = cuotiguanlishujujilu.Rows(zh).Item(7) '答题结果
                 cuotizhengquedaan = cuotiguanlishujujilu.Rows(zh).Item(8) '正确答案
                 cuotijilushijian = cuotiguanlishujujilu.Rows(zh).Item(9) '记录时间
                 cuotiguanliListView.Items.Add(cuotibianhao) '添加编号
                 cuotiguanliListView.Items(zh).SubItems.Add(cuotitihao) '添加题号
-                cuotiguanliListView.Items(zh).SubItems.Add(cuotishitinierong) '添加试题内容
-                cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx1) '添加选项1
-                cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx2) '添加选项2
-                cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx3) '添加选项3
-                cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx4) '添加选项4
+                cuotiguanliListView.Items(zh).SubItems.Add(cuotishitineirong) '添加试题内容
+                cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx1) '添加选项1
+                cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx2) '添加选项2
+                cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx3) '添加选项3
+                cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx4) '添加选项4
                 cuotiguanliListView.Items(zh).SubItems.Add(cuotidatijieguo) '添加答题结果
                 cuotiguanliListView.Items(zh).SubItems.Add(cuotizhengquedaan) '添加正确答案
                 cuotiguanliListView.Items(zh).SubItems.Add(cuotijilushijian) '添加记录时间
@@ -522,11 +522,11 @@ Public Class cuotimoshishujuguanli
             For zh = 0 To cuotijiluzhs - 1
                 cuotibianhao = cuotiguanlishujujilu.Rows(zh).Item(0) '编号
                 cuotitihao = cuotiguanlishujujilu.Rows(zh).Item(1) '题号
-                cuotishitinierong = cuotiguanlishujujilu.Rows(zh).Item(2) '试题内容
-                cuotimushidxx1 = cuotiguanlishujujilu.Rows(zh).Item(3) '目视技巧选项1
-                cuotimushidxx2 = cuotiguanlishujujilu.Rows(zh).Item(4) '目视技巧选项2
-                cuotimushidxx3 = cuotiguanlishujujilu.Rows(zh).Item(5) '目视技巧选项3
-                cuotimushidxx4 = cuotiguanlishujujilu.Rows(zh).Item(6) '目视技巧选项4
+                cuotishitineirong = cuotiguanlishujujilu.Rows(zh).Item(2) '试题内容
+                cuotimoshidxx1 = cuotiguanlishujujilu.Rows(zh).Item(3) '目视技巧选项1
+                cuotimoshidxx2 = cuotiguanlishujujilu.Rows(zh).Item(4) '目视技巧选项2
+                cuotimoshidxx3 = cuotiguanlishujujilu.Rows(zh).Item(5) '目视技巧选项3
+                cuotimoshidxx4 = cuotiguanlishujujilu.Rows(zh).Item(6) '目视技巧选项4
                 cuotidatijieguo = cuotiguanlishujujilu.Rows(zh).Item(7) '答题结果
                 shitidaan1 = cuotiguanlishujujilu.Rows(zh).Item(8) '试题答案1
                 shitidaan2 = cuotiguanlishujujilu.Rows(zh).Item(9) '试题答案2
@@ -535,11 +535,11 @@ Public Class cuotimoshishujuguanli
                 cuotijilushijian = cuotiguanlishujujilu.Rows(zh).Item(12) '记录时间
                 cuotiguanliListView.Items.Add(cuotibianhao) '添加编号
                 cuotiguanliListView.Items(zh).SubItems.Add(cuotitihao) '添加题号
-                cuotiguanliListView.Items(zh).SubItems.Add(cuotishitinierong) '添加试题内容
-                cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx1) '添加选项1
-                cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx2) '添加选项2
-                cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx3) '添加选项3
-                cuotiguanliListView.Items(zh).SubItems.Add(cuotimushidxx4) '添加选项4
+                cuotiguanliListView.Items(zh).SubItems.Add(cuotishitineirong) '添加试题内容
+                cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx1) '添加选项1
+                cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx2) '添加选项2
+                cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx3) '添加选项3
+                cuotiguanliListView.Items(zh).SubItems.Add(cuotimoshidxx4) '添加选项4
                 cuotiguanliListView.Items(zh).SubItems.Add(cuotidatijieguo) '添加答题结果
                 cuotiguanliListView.Items(zh).SubItems.Add(shitidaan1) '添加数据
                 cuotiguanliListView.Items(zh).SubItems.Add(shitidaan2) '添加数据

@@ -59,7 +59,7 @@ Public Class ExamTests
         Choose("单选错题")
         Assert.True(Shown(main.danxuanRadioButton1, main.danxuanRadioButton4, main.shitidaanxianshiLabel))
         Choose("多选错题")
-        Assert.True(Shown(main.duoxuanCheckBox1, main.duoxuanCheckBox4, main.duoxuanchutitjan, main.shitidaanxianshiLabel))
+        Assert.True(Shown(main.duoxuanCheckBox1, main.duoxuanCheckBox4, main.duoxuancuotitijiaoButton, main.shitidaanxianshiLabel))
         Assert.False(Shown(main.danxuanRadioButton1))
     End Sub
 
@@ -219,7 +219,7 @@ Public Class ExamTests
                             Dim review As Boolean = kind = "多选错题"
                             ClickOn(If(review, main.duoxuanCheckBox1, main.CheckBox1))
                             ClickOn(If(review, main.duoxuanCheckBox3, main.CheckBox3))
-                            ClickOn(If(review, main.duoxuanchutitjan, main.tijiaoButton))
+                            ClickOn(If(review, main.duoxuancuotitijiaoButton, main.tijiaoButton))
                             Assert.Equal(1, shitizhengqueshuliang)
                     End Select
                 End Using
@@ -329,7 +329,7 @@ Public Class ExamTests
         ClickOn(main.duoxuanCheckBox1)
         ClickOn(main.duoxuanCheckBox2)
         ClickOn(main.duoxuanCheckBox3)
-        ClickOn(main.duoxuanchutitjan)
+        ClickOn(main.duoxuancuotitijiaoButton)
         Assert.Equal("回答错误:1", main.huidacuowuLabel.Text)
         Assert.Equal("多选题3", main.shitineirongLabel.Text)
         Using boxes As New MessageBoxes
@@ -341,7 +341,7 @@ Public Class ExamTests
         ClickOn(main.duoxuanCheckBox1)
         ClickOn(main.duoxuanCheckBox3)
         Using boxes As New MessageBoxes
-            ClickOn(main.duoxuanchutitjan)
+            ClickOn(main.duoxuancuotitijiaoButton)
             Assert.Contains("多选错题没有试题内容了", boxes.Texts)
         End Using
         Assert.False(main.kaishikaoshiButton.Enabled)
@@ -357,7 +357,7 @@ Public Class ExamTests
         ClickOn(main.duoxuanCheckBox1)
         ClickOn(main.duoxuanCheckBox3)
         Using boxes As New MessageBoxes
-            ClickOn(main.duoxuanchutitjan)
+            ClickOn(main.duoxuancuotitijiaoButton)
         End Using
         Assert.True(shitizhengque)
     End Sub
