@@ -47,7 +47,7 @@ Partial Public Class Form1
             ' A checked box adds 1 only when its text equals column 7. If every answer column is
             ' empty, nothing is counted.
             If CheckBox1.Checked = True Then
-                If CheckBox1.Text.ToString = databiaoge.Rows(a1).Item(7).ToString Then
+                If CheckBox1.Text = databiaoge.Rows(a1).Item(7).ToString Then
                     xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
                     boolcheckbox1 = True
                     Exit For
@@ -63,7 +63,7 @@ Partial Public Class Form1
 
             ' Checkbox 2 follows the same pattern, but its text is compared with column 8.
             If CheckBox2.Checked = True Then
-                If CheckBox2.Text.ToString = databiaoge.Rows(a1).Item(8).ToString Then
+                If CheckBox2.Text = databiaoge.Rows(a1).Item(8).ToString Then
                     xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
                     boolcheckbox2 = True
                     Exit For
@@ -79,7 +79,7 @@ Partial Public Class Form1
 
             ' Checkbox 3 follows the same pattern, but its text is compared with column 9.
             If CheckBox3.Checked = True Then
-                If CheckBox3.Text.ToString = databiaoge.Rows(a1).Item(9).ToString Then
+                If CheckBox3.Text = databiaoge.Rows(a1).Item(9).ToString Then
                     xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
                     boolcheckbox3 = True
                     Exit For
@@ -96,7 +96,7 @@ Partial Public Class Form1
 
             ' Checkbox 4 follows the same pattern, but its text is compared with column 10.
             If CheckBox4.Checked = True Then
-                If CheckBox4.Text.ToString = databiaoge.Rows(a1).Item(10).ToString Then
+                If CheckBox4.Text = databiaoge.Rows(a1).Item(10).ToString Then
                     xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
                     boolcheckbox4 = True
                     Exit For

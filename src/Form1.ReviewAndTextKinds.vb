@@ -52,7 +52,7 @@ Partial Public Class Form1
             cuotimoshidxx2 = databiaoge.Rows(a1).Item(4)
             cuotimoshidxx3 = databiaoge.Rows(a1).Item(5)
             cuotimoshidxx4 = databiaoge.Rows(a1).Item(6)
-            cuotidatijieguo = RadioButton4.Text.ToString()
+            cuotidatijieguo = RadioButton4.Text
             cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
             ' The fields are not zero-padded, so 9:05:07 is written as 9时5分7秒.
             cuotijilushijian = "" + Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + _
@@ -353,7 +353,7 @@ Partial Public Class Form1
                 cuotibianhao = cuotijiluzhs + 1
                 cuotitihao = databiaoge.Rows(a1).Item(1)
                 cuotishitineirong = databiaoge.Rows(a1).Item(2)
-                cuotidatijieguo = cuowuRadioButton.Text.ToString()
+                cuotidatijieguo = cuowuRadioButton.Text
                 ' In the true/false table the answer is column 3, not column 7 as in the
                 ' single-choice table.
                 cuotizhengquedaan = databiaoge.Rows(a1).Item(3)

@@ -83,7 +83,7 @@ Partial Public Class Form1
                 cuotitihao = databiaoge.Rows(a1)(1)
                 cuotishitineirong = databiaoge.Rows(a1)(2)
                 ' The given answer is logged as the button's caption.
-                cuotidatijieguo = zhengqueRadioButton.Text.ToString()
+                cuotidatijieguo = zhengqueRadioButton.Text
                 cuotizhengquedaan = databiaoge.Rows(a1)(3)
                 ' Built from separate fields with no zero padding, e.g. 14时7分9秒 rather than
                 ' 14时07分09秒.
@@ -101,10 +101,10 @@ Partial Public Class Form1
                     datacmd.Parameters.Clear()
                     datacmd.Parameters.AddWithValue("?", CStr(cuotibianhao))
                     datacmd.Parameters.AddWithValue("?", CStr(cuotitihao))
-                    datacmd.Parameters.AddWithValue("?", CStr(cuotishitineirong))
-                    datacmd.Parameters.AddWithValue("?", CStr(cuotidatijieguo))
-                    datacmd.Parameters.AddWithValue("?", CStr(cuotizhengquedaan))
-                    datacmd.Parameters.AddWithValue("?", CStr(cuotijilushijian))
+                    datacmd.Parameters.AddWithValue("?", cuotishitineirong)
+                    datacmd.Parameters.AddWithValue("?", cuotidatijieguo)
+                    datacmd.Parameters.AddWithValue("?", cuotizhengquedaan)
+                    datacmd.Parameters.AddWithValue("?", cuotijilushijian)
                     datacmd.Connection = datas
                     datacmd.ExecuteNonQuery()
                     datacmd.Parameters.Clear()
@@ -146,8 +146,8 @@ Partial Public Class Form1
     ''' the answer controls in GroupBox2.
     ''' </summary>
     Private Sub cuotiliebiaoComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cuotiliebiaoComboBox.SelectedIndexChanged
-        cuotiliexingLabel.Text = "错题类型:" & cuotiliebiaoComboBox.Text.ToString
-        shitiliexing = cuotiliebiaoComboBox.Text.ToString
+        cuotiliexingLabel.Text = "错题类型:" & cuotiliebiaoComboBox.Text
+        shitiliexing = cuotiliebiaoComboBox.Text
 
         If shitiliexing = "判断错题" Then
             ' The connection is opened before Fill so the adapter leaves it open; it is closed

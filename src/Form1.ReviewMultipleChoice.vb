@@ -27,7 +27,7 @@ Partial Public Class Form1
     ' the same for options 2, 3 and 4 with columns 9, 10 and 11.
     For yi = 8 To 11
       If Len(cuotiguanlishujujilu.Rows(a1).Item(yi).ToString) <> 0 And duoxuanCheckBox1.Checked = True Then
-        If duoxuanCheckBox1.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(8).ToString Then
+        If duoxuanCheckBox1.Text = cuotiguanlishujujilu.Rows(a1).Item(8).ToString Then
           xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
           xuanzhongyi = True
         End If
@@ -36,7 +36,7 @@ Partial Public Class Form1
     Next yi
     For er = 8 To 11
       If Len(cuotiguanlishujujilu.Rows(a1).Item(er).ToString) <> 0 And duoxuanCheckBox2.Checked = True Then
-        If duoxuanCheckBox2.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(9).ToString Then
+        If duoxuanCheckBox2.Text = cuotiguanlishujujilu.Rows(a1).Item(9).ToString Then
           xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
           xuanzhonger = True
         End If
@@ -45,7 +45,7 @@ Partial Public Class Form1
     Next er
     For san = 8 To 11
       If Len(cuotiguanlishujujilu.Rows(a1).Item(san).ToString) <> 0 And duoxuanCheckBox3.Checked = True Then
-        If duoxuanCheckBox3.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(10).ToString Then
+        If duoxuanCheckBox3.Text = cuotiguanlishujujilu.Rows(a1).Item(10).ToString Then
           xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
           xuanzhongsan = True
         End If
@@ -54,7 +54,7 @@ Partial Public Class Form1
     Next san
     For si = 8 To 11
       If Len(cuotiguanlishujujilu.Rows(a1).Item(si).ToString) <> 0 And duoxuanCheckBox4.Checked = True Then
-        If duoxuanCheckBox4.Text.ToString = cuotiguanlishujujilu.Rows(a1).Item(11).ToString Then
+        If duoxuanCheckBox4.Text = cuotiguanlishujujilu.Rows(a1).Item(11).ToString Then
           xuanzhongzhengqueshuliang = xuanzhongzhengqueshuliang + 1
           xuanzhongsi = True
         End If

@@ -137,7 +137,7 @@ Partial Public Class Form1
             cuotimoshidxx2 = databiaoge.Rows(a1).Item(4)
             cuotimoshidxx3 = databiaoge.Rows(a1).Item(5)
             cuotimoshidxx4 = databiaoge.Rows(a1).Item(6)
-            cuotidatijieguo = RadioButton1.Text.ToString
+            cuotidatijieguo = RadioButton1.Text
             cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
             ' The parts are not zero-padded: a month of 3 gives "3月", so these strings do not sort
             ' as text in time order.
@@ -154,14 +154,14 @@ Partial Public Class Form1
                 ' stops the insert.
                 datacmd.Parameters.AddWithValue("@编号", CStr(cuotibianhao))
                 datacmd.Parameters.AddWithValue("@题号", CStr(cuotitihao))
-                datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitineirong))
-                datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimoshidxx1))
-                datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimoshidxx2))
-                datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimoshidxx3))
-                datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimoshidxx4))
-                datacmd.Parameters.AddWithValue("@答题结果", CStr(cuotidatijieguo))
-                datacmd.Parameters.AddWithValue("@正确答案", CStr(cuotizhengquedaan))
-                datacmd.Parameters.AddWithValue("@记录时间", CStr(cuotijilushijian))
+                datacmd.Parameters.AddWithValue("@试题内容", cuotishitineirong)
+                datacmd.Parameters.AddWithValue("@试题选项一", cuotimoshidxx1)
+                datacmd.Parameters.AddWithValue("@试题选项二", cuotimoshidxx2)
+                datacmd.Parameters.AddWithValue("@试题选项三", cuotimoshidxx3)
+                datacmd.Parameters.AddWithValue("@试题选项四", cuotimoshidxx4)
+                datacmd.Parameters.AddWithValue("@答题结果", cuotidatijieguo)
+                datacmd.Parameters.AddWithValue("@正确答案", cuotizhengquedaan)
+                datacmd.Parameters.AddWithValue("@记录时间", cuotijilushijian)
                 datacmd.Connection = datas
                 datacmd.ExecuteNonQuery()
                 datacmd.Parameters.Clear()
@@ -246,7 +246,7 @@ Partial Public Class Form1
             cuotimoshidxx2 = databiaoge.Rows(a1).Item(4)
             cuotimoshidxx3 = databiaoge.Rows(a1).Item(5)
             cuotimoshidxx4 = databiaoge.Rows(a1).Item(6)
-            cuotidatijieguo = RadioButton2.Text.ToString
+            cuotidatijieguo = RadioButton2.Text
             cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
             cuotijilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
 
@@ -258,14 +258,14 @@ Partial Public Class Form1
                 datacmd.Parameters.Clear()
                 datacmd.Parameters.AddWithValue("@编号", CStr(cuotibianhao))
                 datacmd.Parameters.AddWithValue("@题号", CStr(cuotitihao))
-                datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitineirong))
-                datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimoshidxx1))
-                datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimoshidxx2))
-                datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimoshidxx3))
-                datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimoshidxx4))
-                datacmd.Parameters.AddWithValue("@答题结果", CStr(cuotidatijieguo))
-                datacmd.Parameters.AddWithValue("@正确答案", CStr(cuotizhengquedaan))
-                datacmd.Parameters.AddWithValue("@记录时间", CStr(cuotijilushijian))
+                datacmd.Parameters.AddWithValue("@试题内容", cuotishitineirong)
+                datacmd.Parameters.AddWithValue("@试题选项一", cuotimoshidxx1)
+                datacmd.Parameters.AddWithValue("@试题选项二", cuotimoshidxx2)
+                datacmd.Parameters.AddWithValue("@试题选项三", cuotimoshidxx3)
+                datacmd.Parameters.AddWithValue("@试题选项四", cuotimoshidxx4)
+                datacmd.Parameters.AddWithValue("@答题结果", cuotidatijieguo)
+                datacmd.Parameters.AddWithValue("@正确答案", cuotizhengquedaan)
+                datacmd.Parameters.AddWithValue("@记录时间", cuotijilushijian)
                 datacmd.Connection = datas
                 datacmd.ExecuteNonQuery()
                 datacmd.Parameters.Clear()
@@ -342,7 +342,7 @@ Partial Public Class Form1
             cuotimoshidxx2 = databiaoge.Rows(a1).Item(4)
             cuotimoshidxx3 = databiaoge.Rows(a1).Item(5)
             cuotimoshidxx4 = databiaoge.Rows(a1).Item(6)
-            cuotidatijieguo = RadioButton3.Text.ToString
+            cuotidatijieguo = RadioButton3.Text
             cuotizhengquedaan = databiaoge.Rows(a1).Item(7)
             cuotijilushijian = Date.Now.Date.Year.ToString + "年" + Date.Now.Date.Month.ToString + "月" + Date.Now.Date.Day.ToString + "日" + Date.Now.Hour.ToString + "时" + Date.Now.Minute.ToString + "分" + Date.Now.Second.ToString + "秒"
 
@@ -353,14 +353,14 @@ Partial Public Class Form1
                 datacmd.Parameters.Clear()
                 datacmd.Parameters.AddWithValue("@编号", CStr(cuotibianhao))
                 datacmd.Parameters.AddWithValue("@题号", CStr(cuotitihao))
-                datacmd.Parameters.AddWithValue("@试题内容", CStr(cuotishitineirong))
-                datacmd.Parameters.AddWithValue("@试题选项一", CStr(cuotimoshidxx1))
-                datacmd.Parameters.AddWithValue("@试题选项二", CStr(cuotimoshidxx2))
-                datacmd.Parameters.AddWithValue("@试题选项三", CStr(cuotimoshidxx3))
-                datacmd.Parameters.AddWithValue("@试题选项四", CStr(cuotimoshidxx4))
-                datacmd.Parameters.AddWithValue("@答题结果", CStr(cuotidatijieguo))
-                datacmd.Parameters.AddWithValue("@正确答案", CStr(cuotizhengquedaan))
-                datacmd.Parameters.AddWithValue("@记录时间", CStr(cuotijilushijian))
+                datacmd.Parameters.AddWithValue("@试题内容", cuotishitineirong)
+                datacmd.Parameters.AddWithValue("@试题选项一", cuotimoshidxx1)
+                datacmd.Parameters.AddWithValue("@试题选项二", cuotimoshidxx2)
+                datacmd.Parameters.AddWithValue("@试题选项三", cuotimoshidxx3)
+                datacmd.Parameters.AddWithValue("@试题选项四", cuotimoshidxx4)
+                datacmd.Parameters.AddWithValue("@答题结果", cuotidatijieguo)
+                datacmd.Parameters.AddWithValue("@正确答案", cuotizhengquedaan)
+                datacmd.Parameters.AddWithValue("@记录时间", cuotijilushijian)
                 datacmd.Connection = datas
                 datacmd.ExecuteNonQuery()
                 datacmd.Parameters.Clear()

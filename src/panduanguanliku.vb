@@ -467,14 +467,14 @@ Public Class panduanguanliku
     ''' </summary>
     Private Sub RadioButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.Click
         If RadioButton1.Checked = True Then
-            panduanshitidaan = RadioButton1.Text.ToString
+            panduanshitidaan = RadioButton1.Text
             shitidaanLabel.Text = "试题答案:" & panduanshitidaan
         End If
     End Sub
 
     Private Sub RadioButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.Click
         If RadioButton2.Checked = True Then
-            panduanshitidaan = RadioButton2.Text.ToString
+            panduanshitidaan = RadioButton2.Text
             shitidaanLabel.Text = "试题答案:" & panduanshitidaan
         End If
 

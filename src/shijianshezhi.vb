@@ -46,9 +46,9 @@ Public Class shijianshezhi
 
     Private Sub DateTimePicker1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTimePicker1.ValueChanged
 
-        dangqiannian = CType(DateTimePicker1.Value, Date).Year
-        dangqianye = CType(DateTimePicker1.Value, Date).Month
-        dangqianri = CType(DateTimePicker1.Value, Date).Day
+        dangqiannian = DateTimePicker1.Value.Year
+        dangqianye = DateTimePicker1.Value.Month
+        dangqianri = DateTimePicker1.Value.Day
 
         ' A year before the current one is rejected, and the other labels are left as they were.
         If dangqiannian < Now.Year Then
