@@ -10,7 +10,7 @@ Partial Public Class Form1
         ' An enabled start button means no session is running. Submitting is refused until a
         ' session starts.
         If kaishikaoshiButton.Enabled = True Then
-            MsgBox("请先开始多选试题考试", 0, "提示")
+            MsgBox("请先开始多选试题考试", MsgBoxStyle.OkOnly, "提示")
             Exit Sub
         End If
         ' The matched count is reset before any early exit, so a rejected submit never carries a
@@ -19,18 +19,18 @@ Partial Public Class Form1
         ' a1 indexes databiaoge rows. Past the last question there is no row to read, so nothing
         ' below may run.
         If a1 > duoxuanshitizhs - 1 Then
-            MsgBox("多项选择题没有试题内容了", 0, "提示")
+            MsgBox("多项选择题没有试题内容了", MsgBoxStyle.OkOnly, "提示")
             Exit Sub
         End If
         daanshuliang = databiaoge.Rows(a1).Item(11) '获取试题答案数量
         If duoxuananniuxzsl = 0 Then
-            MsgBox("多项选择题没有选择任何选项", 0, "提示")
+            MsgBox("多项选择题没有选择任何选项", MsgBoxStyle.OkOnly, "提示")
             Exit Sub
         End If
         ' A multiple-choice answer needs at least two ticked options. Zero and one are rejected
         ' before any grading.
         If duoxuananniuxzsl = 1 Then
-            MsgBox("多项选择题要求选中至少2个选项", 0, "提示")
+            MsgBox("多项选择题要求选中至少2个选项", MsgBoxStyle.OkOnly, "提示")
             Exit Sub
         End If
         Dim boolcheckbox1 As Boolean
@@ -116,7 +116,7 @@ Partial Public Class Form1
             ' button stays off until 提交试卷 or 退出考场, and the check above refuses further
             ' submits. The right, wrong and done counts stay for 提交试卷.
             If a1 > duoxuanshitizhs - 1 Then
-                MsgBox("多项选择题没有试题内容了", 0, "提示")
+                MsgBox("多项选择题没有试题内容了", MsgBoxStyle.OkOnly, "提示")
                 xianzaishijianLabel.Text = "现在时间:"
                 shitibianhaoLabel.Text = "试题编号:"
                 kaoshijishiLabel.Text = "考试计时:"
@@ -270,7 +270,7 @@ Partial Public Class Form1
             End Try
             a1 = a1 + 1
             If a1 > duoxuanshitizhs - 1 Then
-                MsgBox("多项选择题没有试题内容了", 0, "提示")
+                MsgBox("多项选择题没有试题内容了", MsgBoxStyle.OkOnly, "提示")
                 xianzaishijianLabel.Text = "现在时间:"
                 shitibianhaoLabel.Text = "试题编号:"
                 kaoshijishiLabel.Text = "考试计时:"

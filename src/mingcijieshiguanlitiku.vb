@@ -2,7 +2,7 @@
 Public Class mingcijieshiguanlitiku
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim ppp As MsgBoxResult
+        Dim tips As MsgBoxResult
 
         If mcjsshitineirongTextBox.Text = "" Then
             MsgBox("名语解释输入内容为空", , "提示")
@@ -16,14 +16,14 @@ Public Class mingcijieshiguanlitiku
 
 
         ' Duplicate check against column 2 (the question text) of every loaded row. It relies on
-        ' mingcijieshizhs matching the row count of databiaoge. Style 3 is Yes/No/Cancel. Yes (6)
-        ' jumps to wwwwxxxx and inserts the duplicate anyway; No or Cancel adds nothing.
+        ' mingcijieshizhs matching the row count of databiaoge. Yes jumps to tianjiashiti and
+        ' inserts the duplicate anyway; No or Cancel adds nothing.
         For a1 = 0 To mingcijieshizhs - 1 Step 1 '检测题库是否有相同的试题存在
             dstnr = databiaoge.Rows(a1).Item(2)
             If mcjsshitineirongTextBox.Text = dstnr Then
-                ppp = MsgBox("当前试题内容在试题库中已经存在", 3, "添加提示")
-                If ppp = 6 Then '是
-                    GoTo wwwwxxxx
+                tips = MsgBox("当前试题内容在试题库中已经存在", MsgBoxStyle.YesNoCancel, "添加提示")
+                If tips = MsgBoxResult.Yes Then '是
+                    GoTo tianjiashiti
                 Else
                     Return
                 End If
@@ -136,7 +136,7 @@ Public Class mingcijieshiguanlitiku
 
 ' Reached only when the user confirms adding a question that already exists. The insert is the
 ' same as the normal path.
-wwwwxxxx:
+tianjiashiti:
         dstbh = mingcijieshizhs + 1
         dsth = mingcijieshizhs + 1
         mingcijieshineirong = mcjsshitineirongTextBox.Text
@@ -253,14 +253,14 @@ wwwwxxxx:
     ''' Deletes the row chosen in the list, then renumbers the rest.
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim ppp As MsgBoxResult
+        Dim tips As MsgBoxResult
         ' This flag is set only by the list click handlers.
         If dangqianxuandingzhuangtai = False Then
             MsgBox("请先指定要删除的内容", , "提示")
             Return
         End If
-        ppp = MsgBox("你确定要删除指定内容吗?", 3, "提示")
-        If ppp = 6 Then '是
+        tips = MsgBox("你确定要删除指定内容吗?", MsgBoxStyle.YesNoCancel, "提示")
+        If tips = MsgBoxResult.Yes Then '是
             '删除当前记录
             datas.Open()
             ' The 编号 is taken from the selected data row.
@@ -371,9 +371,9 @@ wwwwxxxx:
             Return
         End If
 
-        Dim ppp As MsgBoxResult
-        ppp = MsgBox("您确定要全部删除题库的内容吗？将不可恢复", 3, "删除提示")
-        If ppp = 6 Then
+        Dim tips As MsgBoxResult
+        tips = MsgBox("您确定要全部删除题库的内容吗？将不可恢复", MsgBoxStyle.YesNoCancel, "删除提示")
+        If tips = MsgBoxResult.Yes Then
 
             datas.Open()
             ' Nothing calls ExecuteNonQuery here. Fill below runs this command text, so the delete

@@ -13,7 +13,7 @@ Public Class shijianshezhi
     Public dataada As New OleDb.OleDbDataAdapter
     Public databiaoge As New DataTable
     Dim jiaoyukaoshibianhao As Integer
-    Dim jiaoyukaoshuzhs As Integer
+    Dim jiaoyukaoshizhs As Integer
     Private Sub shijianshezhi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Until a date is picked, the date to save is the one the picker shows.
         shijiangeshi = DateTimePicker1.Value.Year & "." & DateTimePicker1.Value.Month & "." & DateTimePicker1.Value.Day
@@ -131,8 +131,8 @@ Public Class shijianshezhi
         End If
         datalianjie.Open()
         Try
-            ' jiaoyukaoshuzhs is never assigned in this class, so it stays 0 and the stored 编号 is 1.
-            jiaoyukaoshibianhao = jiaoyukaoshuzhs + 1
+            ' jiaoyukaoshizhs is never assigned in this class, so it stays 0 and the stored 编号 is 1.
+            jiaoyukaoshibianhao = jiaoyukaoshizhs + 1
             jiaoyukaoshimingcheng = jiaoyukaoshimingchengTextBox.Text
             datacmd.CommandText = "insert into daoshutianshu(编号,教育考试名称,教育考试时间) values('" & jiaoyukaoshibianhao & "',?,'" & shijiangeshi & "')"
             ' The command object is shared, so any parameter left from an earlier save must go before

@@ -237,9 +237,9 @@ Public Class wendashitiguanlitiku
             MsgBox("请先指定要删除的内容", , "提示")
             Exit Sub
         End If
-        Dim ppp
-        ppp = MsgBox("你确定要删除指定内容吗?", vbYesNoCancel, "提示")
-        If ppp = vbYes Then
+        Dim tips
+        tips = MsgBox("你确定要删除指定内容吗?", vbYesNoCancel, "提示")
+        If tips = vbYes Then
             datas.Open()
             ' The 编号 is taken from the selected data row.
             datacmd.CommandText = "delete from wendashitiguanlitiku where 编号='" & databiaoge.Rows(dangqianxuandinghang).Item(0) & "' "
